@@ -1,0 +1,6 @@
+Imports System.Data.OleDb
+
+
+Partial Public Module Module3
+
+End Module
