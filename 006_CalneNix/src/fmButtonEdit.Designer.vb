@@ -90,7 +90,7 @@ Partial Class fmButtonEdit
         'btnButtonEditTitle
         '
         Me.btnButtonEditTitle.Location = New System.Drawing.Point(12, 52)
-        Me.btnButtonEditTitle.Size = New System.Drawing.Size(120, 34)
+        Me.btnButtonEditTitle.Size = New System.Drawing.Size(126, 34)
         Me.btnButtonEditTitle.Text = "TITLE"
         Me.btnButtonEditTitle.BackColor = System.Drawing.Color.DimGray
         Me.btnButtonEditTitle.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -102,7 +102,7 @@ Partial Class fmButtonEdit
         'btnButtonEditBG
         '
         Me.btnButtonEditBG.Location = New System.Drawing.Point(12, 92)
-        Me.btnButtonEditBG.Size = New System.Drawing.Size(120, 34)
+        Me.btnButtonEditBG.Size = New System.Drawing.Size(126, 34)
         Me.btnButtonEditBG.Text = "BACKGROUND"
         Me.btnButtonEditBG.BackColor = System.Drawing.Color.DimGray
         Me.btnButtonEditBG.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -114,7 +114,7 @@ Partial Class fmButtonEdit
         'btnButtonDelete
         '
         Me.btnButtonDelete.Location = New System.Drawing.Point(12, 132)
-        Me.btnButtonDelete.Size = New System.Drawing.Size(120, 34)
+        Me.btnButtonDelete.Size = New System.Drawing.Size(126, 34)
         Me.btnButtonDelete.Text = "DELETE"
         Me.btnButtonDelete.BackColor = System.Drawing.Color.DimGray
         Me.btnButtonDelete.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -126,7 +126,7 @@ Partial Class fmButtonEdit
         'EditAlignTopButton
         '
         Me.EditAlignTopButton.Location = New System.Drawing.Point(12, 172)
-        Me.EditAlignTopButton.Size = New System.Drawing.Size(120, 34)
+        Me.EditAlignTopButton.Size = New System.Drawing.Size(126, 34)
         Me.EditAlignTopButton.Text = "TOP"
         Me.EditAlignTopButton.BackColor = System.Drawing.Color.DimGray
         Me.EditAlignTopButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -138,7 +138,7 @@ Partial Class fmButtonEdit
         'EditAlignBottomButton
         '
         Me.EditAlignBottomButton.Location = New System.Drawing.Point(12, 212)
-        Me.EditAlignBottomButton.Size = New System.Drawing.Size(120, 34)
+        Me.EditAlignBottomButton.Size = New System.Drawing.Size(126, 34)
         Me.EditAlignBottomButton.Text = "BOTTOM"
         Me.EditAlignBottomButton.BackColor = System.Drawing.Color.DimGray
         Me.EditAlignBottomButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -150,7 +150,7 @@ Partial Class fmButtonEdit
         'EditAlignLeftButton
         '
         Me.EditAlignLeftButton.Location = New System.Drawing.Point(12, 252)
-        Me.EditAlignLeftButton.Size = New System.Drawing.Size(120, 34)
+        Me.EditAlignLeftButton.Size = New System.Drawing.Size(126, 34)
         Me.EditAlignLeftButton.Text = "LEFT"
         Me.EditAlignLeftButton.BackColor = System.Drawing.Color.DimGray
         Me.EditAlignLeftButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -162,7 +162,7 @@ Partial Class fmButtonEdit
         'EditAlignRightButton
         '
         Me.EditAlignRightButton.Location = New System.Drawing.Point(12, 292)
-        Me.EditAlignRightButton.Size = New System.Drawing.Size(120, 34)
+        Me.EditAlignRightButton.Size = New System.Drawing.Size(126, 34)
         Me.EditAlignRightButton.Text = "RIGHT"
         Me.EditAlignRightButton.BackColor = System.Drawing.Color.DimGray
         Me.EditAlignRightButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat

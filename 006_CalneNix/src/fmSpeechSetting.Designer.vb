@@ -15,10 +15,14 @@ Partial Class fmSpeechSetting
         '
         'lblOK
         '
+        Me.lblOK.Location = New System.Drawing.Point(404, 423)
+        Me.lblOK.Size = New System.Drawing.Size(110, 36)
         Me.lblOK.Text = "儲存"
         '
         'lblCancel
         '
+        Me.lblCancel.Location = New System.Drawing.Point(276, 423)
+        Me.lblCancel.Size = New System.Drawing.Size(110, 36)
         Me.lblCancel.Text = "關閉"
         '
         'lblWakeUp
