@@ -23,7 +23,22 @@ public class CustomLabel : Label
 
             e.Graphics.DrawString(Text, Font, brush, targetHeader, format);
         }
-        else base.OnPaint(e);
+        else
+        {
+            base.OnPaint(e);
+            // The value line sits along the bottom edge, under the button's name.
+            TextRenderer.DrawText(e.Graphics, CustomNameAndValue, Font, new Rectangle(0, Height - Font.Height, Width, Font.Height), ForeColor, TextFormatFlags.HorizontalCenter);
+        }
+    }
+
+    string customNameAndValue = "";
+    /// <summary>
+    /// The value text that sensors and triggers put on the button, e.g. "26,55.5".
+    /// </summary>
+    public string CustomNameAndValue
+    {
+        get { return customNameAndValue; }
+        set { customNameAndValue = value ?? ""; Invalidate(); }
     }
 
     private Font FindBestFitFont(Graphics g, string text, Font font, Size proposedSize)

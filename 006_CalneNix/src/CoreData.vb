@@ -1,4 +1,4 @@
-Class CoreData
+Public Class CoreData
     Public iAlive As Long
     Public CoreDataDetails As New List(Of CoreDataDetail)
 

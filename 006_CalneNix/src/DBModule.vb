@@ -1,10 +1,10 @@
-Imports System.Data.OleDb
+Imports JetOleDb
 
 ''' <summary>
 ''' Keeps a trial usage counter in table Trail, as the text in cValue of the single row whose cid is
 ''' '0'.
 ''' </summary>
-Class DBModule
+Public Class DBModule
     Public DBUpdateCount As Integer = 0
     Public TrailCopyrighted As Boolean = True
     Public objCon As OleDbConnection

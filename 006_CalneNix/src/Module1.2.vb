@@ -8,7 +8,7 @@ Imports Hsui
 ''' fields initialize in declaration order the first time any member is touched, so a field read by
 ''' an earlier initializer is still Nothing.
 ''' </summary>
-Module Module1
+Partial Module Module1
     Public TaskbarNotifier1 As BraraNixUserControls.TaskbarNotifier
 
     ''' <summary>
@@ -492,7 +492,7 @@ Module Module1
 
     Public DefineLogHeight As Integer = Screen.PrimaryScreen.Bounds.Height 'for Use ResizeToScreen Function
     Public DefineLogWidth As Integer = 1280 'for Use ResizeToScreen Function
-    Public frmRatio As Double = 1.0
+    Public frmRatio As Single = 1.0
     ''' <summary>
     ''' 记录背景右
     ''' </summary>

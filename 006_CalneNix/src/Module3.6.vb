@@ -225,14 +225,14 @@ Partial Module Module3
                         ' In hex mode a leading "*" is removed. For example, "*A0 01" becomes "A0
                         ' 01".
                         If SubClass1Content(i).TriggerSendSignalIsHex = True And SubClass1Content(i).TriggerSendSignalCmd(j).StartsWith("*") = True Then
-                            ComTriggerData1.ComTriggerData = SubClass1Content(i).TriggerSendSignalCmd(j).Substring(1, SubClass1Content(i).TriggerSendSignalCmd(j).Length - 1)
+                            ComTriggerData1.dj = SubClass1Content(i).TriggerSendSignalCmd(j).Substring(1, SubClass1Content(i).TriggerSendSignalCmd(j).Length - 1)
                         ElseIf SubClass1Content(i).TriggerSendSignalIsHex = True Then
-                            ComTriggerData1.ComTriggerData = SubClass1Content(i).TriggerSendSignalCmd(j)
+                            ComTriggerData1.dj = SubClass1Content(i).TriggerSendSignalCmd(j)
                         Else
-                            ComTriggerData1.ComTriggerData = SubClass1Content(i).TriggerSendSignalCmd(j)
+                            ComTriggerData1.dj = SubClass1Content(i).TriggerSendSignalCmd(j)
                         End If
                         ComTriggerData1.IgnorePeriod = SubClass1Content(i).TriggerSendSignalNextTriggerPeriod(j)
-                        If ComTriggerData1.ComTriggerData <> "" Then
+                        If ComTriggerData1.dj <> "" Then
                             ComTriggerDic.Add(ComTriggerData1)
                         Else
                             Console.WriteLine("")
@@ -262,7 +262,7 @@ Partial Module Module3
 
                 If SubClass1Content(i).SerialDevice_IsEnable = True Then
                     ' If no serial device has this Uuid, the device is skipped with no log entry.
-                    Dim Device As SerialDevice = AllSerialDevice.Find(Function(f) f.Uuid = SubClass1Content(i).SerialDeviceID)
+                    Dim Device As SerialDevice = AllSerialDevice.Find(Function(f) f.Guid = SubClass1Content(i).SerialDevice_Guid)
                     If Device IsNot Nothing Then
                         Dim SerialPort As New RJCP.IO.Ports.SerialPortStream(Device.PortName, Integer.Parse(Device.Baudrate), 8, RJCP.IO.Ports.Parity.None, RJCP.IO.Ports.StopBits.One)
 
@@ -304,7 +304,7 @@ Partial Module Module3
                             If SubClass1Content(i).sFunction(j).ModuleID.Contains("ID =") Then
 
                                 SerialDeviceID = Regex.Split(SubClass1Content(i).sFunction(j).ModuleID, "ID = ")(1).Replace(")", "")
-                                Device = AllSerialDevice.Find(Function(f) f.Uuid = SerialDeviceID)
+                                Device = AllSerialDevice.Find(Function(f) f.Guid = SerialDeviceID)
                                 If Device Is Nothing Then Continue For
 
                                 Dim SerialPort As New RJCP.IO.Ports.SerialPortStream(Device.PortName, Integer.Parse(Device.Baudrate), 8, RJCP.IO.Ports.Parity.None, RJCP.IO.Ports.StopBits.One)

@@ -22,7 +22,7 @@ Partial Module Module3
             Dim Subclass As SerialDevice
             ' Devices are matched by port name, and the first match is used. A port with no device
             ' falls through to the trigger table.
-            Subclass = AllSerialDevice.Find(Function(K) K.SerialDevicePortName = sp.PortName)
+            Subclass = AllSerialDevice.Find(Function(K) K.PortName = sp.PortName)
 
 
             If Subclass IsNot Nothing Then
@@ -341,12 +341,12 @@ Partial Module Module3
                         ' A trigger fires only when removing every occurrence of its code leaves
                         ' nothing. The read must therefore consist solely of one or more repeats
                         ' of the code, matched either in spaced hex or as text.
-                        str3 = str1.Replace(y.ComTriggerDataHexCode, "")
+                        str3 = str1.Replace(y.dj, "")
                         If str3 = "" Then
                             bTriggerStatus = True
                         End If
 
-                        str3 = str2.Replace(y.ComTriggerDataHexCode, "")
+                        str3 = str2.Replace(y.dj, "")
                         If str3 = "" Then
                             bTriggerStatus = True
                         End If

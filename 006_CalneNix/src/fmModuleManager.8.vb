@@ -409,15 +409,15 @@ Partial Public Class fmModuleManager
 
     Private Sub btnAddSerialDevice_Click(sender As Object, e As EventArgs) Handles btnAddSerialDevice.Click
         Try
-            Dim frm As New AskSerialDevice("", "", 9600, SerialDeviceControlType.控制器, SerialDeviceSensorType.GY_39_4In1)
+            Dim frm As New AskSerialDevice("", "", 9600, SerialDeviceControlType.HD4504M_Dimms, SerialDeviceSensorType.GY_39_4In1)
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 '開始新增
                 dgSerialDevice.Rows.Add()
                 dgSerialDevice(0, dgSerialDevice.Rows.Count - 1).Value = frm.txtName.Text
 
                 If frm.rdControl.Checked Then
-                    ' The column stores the same text as the SerialDeviceControlType member name
-                    ' used above.
+                    ' The column stores the kind word (控制器 controller, 感測器 sensor), not an
+                    ' enum member name.
                     dgSerialDevice(1, dgSerialDevice.Rows.Count - 1).Value = "控制器"
                 Else
                     dgSerialDevice(1, dgSerialDevice.Rows.Count - 1).Value = "感測器"

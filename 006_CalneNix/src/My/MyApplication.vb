@@ -27,8 +27,7 @@ Partial Class MyApplication
     End Sub
 
     Private Sub MyApplication_Startup(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
-        Dim t As Type = Type.GetTypeFromProgID("Shell.Application")
-        Dim o As Object = Activator.CreateInstance(t)
+        Dim o As Object = CreateObject("Shell.Application")
 
         ' program name
         Dim programname As String = "CalneNix"
@@ -85,7 +84,7 @@ Partial Class MyApplication
 
     End Sub
 
-    Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs)
+    Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
         Try
             Dim result As CustomMessageBox.cMessagebox.DialogResult
             result = CustomMessageBox.cMessagebox.Show("MyApplication_UnhandledException" & e.Exception.Message & vbCrLf & e.Exception.Data.ToString & vbCrLf & e.Exception.Source.ToString,
