@@ -73,10 +73,6 @@ Public Class KEYSN
         Catch ex As Exception
             debugAP(ex)
         End Try
-        Try
-            Kill(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\" & VendorName & "\*.*")
-        Catch ex As Exception
-        End Try
         If Copyrighted = True Then
             txtPW.Enabled = False
             TextBox1.Enabled = False

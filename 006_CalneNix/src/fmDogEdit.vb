@@ -58,7 +58,7 @@ Public Class fmDogEdit
 
 
     Private Sub EditSaveButton_Click(sender As Object, e As EventArgs) Handles EditSaveButton.Click
-        SaveGlobalSetting2Dog(ckEnableDog.Checked.ToString, UdSec.Value.ToString)
+        SaveGlobalSetting2Dog(ckDogAutoAlarm.Checked.ToString, UdSec.Value.ToString)
         DialogResult = DialogResult.OK
     End Sub
 

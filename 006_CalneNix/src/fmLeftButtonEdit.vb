@@ -390,77 +390,7 @@ Public Class fmLeftButtonEdit
                     For lop As Integer = 0 To IncContent.Length - 1
                         If IncContent(lop).cName = LeftlblAfterEdit.Name Then
 
-                            ' The Tag has the form "SN|name", with both parts trimmed.
-                            LeftlblBeforeEdit.Tag = IncContent(lop).SN.ToString.Trim & "|" & IncContent(lop).cName.Trim
-                            LeftlblBeforeEdit.BackgroundImageLayout = ImageLayout.Stretch
-                            LeftlblBeforeEdit.TextAlign = ContentAlignment.BottomCenter
-                            LeftlblBeforeEdit.ForeColor = Color.FromKnownColor(MyMainUI.LeftButtonColor)
-                            LeftlblBeforeEdit.BackColor = Color.Transparent
-                            LeftlblBeforeEdit.Font = remoteFont
-                            LeftlblBeforeEdit.BorderStyle = BorderStyle.None
-
-                            LeftlblAfterEditText.Tag = IncContent(lop).SN.ToString.Trim & "|" & IncContent(lop).cName.Trim
-                            LeftlblAfterEditText.TextAlign = ContentAlignment.TopCenter
-                            LeftlblAfterEditText.ForeColor = Color.FromKnownColor(MyMainUI.LeftButtonColor)
-                            LeftlblAfterEditText.BackColor = Color.Transparent
-                            LeftlblAfterEditText.Font = NewTextFont
-                            LeftlblAfterEditText.BorderStyle = BorderStyle.None
-
-
-                            ' IncContent keeps unscaled values, and multiplying by frmRatio gives
-                            ' screen pixels. With frmRatio 1.5, a cLeft of 20 gives a Left of 30.
-                            With LeftlblBeforeEdit
-                                .Left = IncContent(lop).cLeft * frmRatio
-                                .Top = IncContent(lop).cTop * frmRatio
-                                .Width = IncContent(lop).cWidth * frmRatio
-                                .Height = IncContent(lop).cHeight * frmRatio
-                                .Name = IncContent(lop).cName.Trim
-                                .Text = ""
-                                ' Buttons narrower than 100 pixels get SchFont instead of
-                                ' remoteFont.
-                                If .Width < 100 Then
-                                    .Font = SchFont
-                                End If
-                                .ForeColor = Color.FromKnownColor(MyMainUI.LeftButtonColor)
-                                ' The old image is disposed before a new one is assigned.
-                                If Not IsNothing(.BackgroundImage) Then
-                                    .BackgroundImage.Dispose()
-                                    .BackgroundImage = Nothing
-                                End If
-                                ' The background falls back from the entry's image to
-                                ' MyMainUI.NewDefualtImage and then to an embedded image. Both
-                                ' file paths are relative to BasePath.
-                                If System.IO.File.Exists(BasePath & IncContent(lop).bkImage.Trim) Then
-                                    .BackgroundImage = Image.FromStream(System.IO.File.OpenRead(BasePath & IncContent(lop).bkImage))
-                                ElseIf System.IO.File.Exists(BasePath & MyMainUI.NewDefualtImage) Then
-                                    .BackgroundImage = Image.FromStream(System.IO.File.OpenRead(BasePath & MyMainUI.NewDefualtImage))
-                                Else
-                                    .BackgroundImage = Base64ToImage("iVBORw0KGgoAAAANSUhEUgAAAGYAAAAwCAYAAADjCA+IAAAABGdBTUEAANcNO+1PKAAAACBjSFJNAACHDQAAjB8AAO8qAACJeQAAhWwAAN7rAAA+mAAAKhLUAjFeAAAK7mlDQ1BJQ0MgUHJvZmlsZQAASMetlnk4lF8bx88YW/a9TJYZQjF2EiXLYJB9X8Y2DMY6zYzJrixZS8QQQiRZKypbRFqkRVJSYUpCREmbxPwe+b3X73r/eN/3n/d7Xee6Ps993c997vuc5zznBoB73I9ECmMBAIRHUMkOWGOkm7sHkuMF4AZcgAfAgI6fP4VkZGdnBf6jvo9CfpBGlDdjFaMbLjTqBfyOaBTbvsHTEwH+u3jJ0IQAwJAQiwRtsdYm47fYfJOPUElUiHGb7B/sFwAxCWI02ckBA3EZxHxBW9y4yfgtvrHJNP+gzXcfAsAuFBFAhPLheAMAnC+AQPEHgOsz5HPan0SGfLhTIVYOD4+E4nNfhXj35lpspRmyCIA+DYqB/ccW0A3ARTsAxGf/sSmgAUA4AdDy4x/bisOf9YGJDVECNTX+mGA8xgCwTTKZK/JQPvkArOcxmWtVTOZ6NZTbOAC9Yf5RZNrfawSDDQPwv5636vxbcGhCaFNZklgXOHi2KXJL8SzzNQl4Cq4KZ4owxQjbB8TFEL47KySGpODSUkgMyk6GKBuyiyoXIR+hgN/tsgerqKokqbSOfqfcp1KuGq9mr66kztR4qlmnFaVttld07xud5n0xuhg9Ab0X+6sOhOtr6zMP3jZIMTQx/GyUZ6xlPILBY1ZM0kyFTUvMZM2asTrYG+YY8wcWThYTlsGWXw+lWIlZNVobW7+xSbaVsx2wC7Xns291cHFYdSx3Mnaacc52UXcZdY13k3W7707y2OHR60nECeN6vIjeot63fEi+0r5DfkfxmvgZ/7IARwI34W5gSpBh0EZwDzExZH/Ir9COMFq4VvhKxOXISJIyaeFwHTmIIkeZplZF+dKkaZNHzkZ7xUjEjMeWxeHiJeMZCZWJ/klySXNHG4+RkrWT11L6UjPS7I6LH3+X3pwRk2mWJZL1Lrs1J+2E+0nlXNbc8VPX8/Lyw0+bF8gW/C58Rm8qSin2OKNWwl4yUdpSlnHWu1yrgrtiqrLzXH5VWDX2vGwNqGFc6K2tupheF1Hv2mDaqNWk2Iy6hLyMuoJu0Wt1ukq5Vn19rH13R1rnzxvk7o83A3snb7n0P75jerd7YO/9Sw/2PDz/GDVUOYx6WvNM+XnbC7OxV6+o4yITHQziW5mp99NXZ/Lnjs2nfTy/9H7ZcYX5A/aricmE9p8FPshWweG2DcZVxSPLe45fUiBFcEHYUaRMdH47ekeQ+HnEEwm4pIyUubQ3MhqVKkOXLdlVI1cpX61QsrtwT7pijBIR7aRsrCKvyq/6RW1UvUODrknTstdW3su1d0qne1+Bbpie6X7E/i8HBvTLD9IMDA35DF8Y0Y3dMSKYByappjqmM2ZFWFPsonmxhbHFjGX2IY1DI1ZUazHrNhtnm6+2hXaqdoP2gfZMhwJHJcdbTs5Os86xLvwu5a6qrn1ujm5T7hQPNg+6p4JnB84Kx/CieHN6l/to+zz2DfaD+1XhjfBT/pkBGgHjhBOBRoHfgxqD/YkI4nBIRqhB6I+w5vDACKmI0chcEpbEPNxBJlOUKDPUyigPmijtyZGcaPMY1pi+2KQ4/bi1+M6EmETdxF9JXUcTjhkmsyYPpJxIdUxDpE0db0iPyjDM5Ml8mVWbfSTH/MTOE0snb+eWniLnYfOl8pdP3y4oLgym6xZxFb0qbjgTW2JZiiidL+s8m12Oq1CtZKkcPddYlVLteV67RrDm04Xh2taLpXVp9dSGoEavJlyz16XQy/FXylvuXIVds77e1K7UcblL+0Z7z/6b3X0Hb928bXSn/57ZwP1BmwfPHnk9nnsS9ZR9pPS51ujTsahXUq+HJtIZVm8RU9+n385MzH1ekF4kf1r50vptcrVnc/9BH4sd/ABrAJs1uw8HltN0mzqXNDc/9wrPLO9tvmb+XIFwQUchtLCA8ILIXdELYrHbXXYoi8PFGYjLO9MlcJIqUuxSz6VrkXEocxmEzAfZ9l1Zcs7ysvJfFLp35+xxVUQpLim1oY8pW6uIqDBU69Qo6gYafBpvNK9pZWnj9+rpCOks7uvTLdIL3b/vAOeBx/p5B10NuA16DaONJI36jUMw7JgSEzWTe6Y2ps/McGbvsQHYt+Y+5gwLT4sRSyvLu4eMDrVbqVrVWqOsS2yEbHJs2W2TbZl2CXbr9gkOLA5ZjiLQ30LN6YFzoAvcpd2V5LbHbc79ogfRU9FzAdfkRfLW9P7h0+mb5GeC34Z/4k8P8CLIExYDrwcdDbYgihAZIQ2h0WEm4ULhbyIuRSaSbA5LH14m36IUUolR+jQh2uyR7uiCmLBYkzjJuB/xwwmNiRlJhKPGx5DHNpInU7pTy9Lijjunq2VwZjAyr2dlZXvnaJxgPfHiZF1u7CmrPKm8z/n9p+kFIYUGdFH6x6I7xRVn4ks8Sw+Uoc5ynP1aPlXxonL43HDVy+oPNawXlGp9LzbWczTkN+k3/7zc2hJ6FXVttC2rQ7/z842qHudezr4b/Yfv7L47NVA+iHso/WhmqGU4dQT3XP+F3Evx1+ITCgzTt9Hv+mfQc30LWUslXxS/V2/u/9Z99+dCYAfgzBkA3KFhvwBAHjQUuADY/gkAO14AnHQBTK8QwDTVAYzbHsBB9Ob9AQ0OIAikgBowBwSQAVrBDEwWRoR1sYizpLEw4ZmssqyP2XLYcRyGnDrbjLh8uE/xjPDJ82cK8goticpsL0SoS7yUDkMxdvnL/9pThXZXlVL/qNWvU6EXr+9qiMawmX4y/3Bo2ZbDQckZ51bkOemjjE8jTBPNwy6RdlCSafOx1gkNx1hSA9MZ2cEnmflVdKsza2frzzmf/3kxt1H4UlLL0LW19o2uJz2hvYP9qDsJ9xiDJg+bh8SHj498HfUbe/Rae6KEsTplP105M/MBuWC9GPopZpmy4vFtz/c3P+NXf625/6avN29UMAl/zgsc6nkQQBVYgjBAB/dgAIaBnYLNsliwtME14F2sDqw/2ZrYKRwWnGrbFLjUuC14yLwNfF8EsIKdwo6iQmI/xGE7VSQTpRdlkuXMdmsqYVQi1Ju0vu07sJ928LTRSZNT2ErLbutZe0knb9d6D6Y3zq+PgA4uC+OPTCOv0Ugx7xIcjnalaqT3ZuNzhfOH6cUlAeWq577VXKnzbvx6ObL13vWvHZ9vtNxU74vu773LO+A72PZIcCh8+MEzxdGMsenXBycKGNNTKtOHZ+rnxuZXF3k/CSyzfHn7tf6754+V1chfj35zrcttIDZmmVl/6uUEKKjWFPAIpgDLY+FlKYZrwd+ylrOFsVty6HLqbrPgCuEu5ZnkU+cvEGQVogp/EA0W+7njPIImkSg1iIrcFa3wSilZ1UPTXEdZ7/1BrJGmCa/ZssW41RPbhw6PncfcZj3XfcTxugSf4MzQtoh5MjLKI7oobixJIjkkbSTTJWfp1JkCx2Kx0smKmuqgWon6nmbslaar823fOm9329zM6EvrP34n517x/doHXY+eDn18yvFs16jRmPermPHTk3VvuqbuTz+ZGZq7N3/1I30p7LP28tIK/Rv6e9NPxGrEr7q1+78frl/aOMwUYGYyX27Wu9Xz/ZGwwZaQGL8wIp7sRyUE/Kt5EvYhJpPDWwJpxZExei7BAAkwwA/6IIgAD8gQUaGjEAD+X6ISov/0bZhIUgyZGBRMRRpBXTQBiYkMJ0VRCWQ00iLCXwWN1FBT09z02+pPN8UuAEAZapPa4+hH/z0qAH8BAzuo8UcNcQ8AAALoSURBVHhe7dzLS1RhGMfxQ5sW0T5q42W0dtlFKVdSyHgbjWk0U8fGK8OYaaM23UibWokoFII4zTjabSO06A9RaiMS/QEtLRC8PZ3vLII3Du067yyeH3xBzjmzeT84zCDosPn51TOZTP5l5s3a92zurWj+x9ljgEUBZXF28dRK/r1sbn6VnZ2forMzzh4DLDBxlpfzzzc2vsjBwaGsrHyUyclpGR9/ovkYZ87ZY4AFJk42u/pjd3dX1tc/y+jYI81iGGCBicP7G5uZnpWRkZRmMQwYJn9gHj5+IfH4pGYxDJgBk0qlZWgoqVkMA2bATE3NyMDAmGYxDJgBMzHxTGKxUc1iGDADZsz9PN3VHdcshgEzYPgc3dk5pFkMA2bAjIymJNLer1kMA2bAJBIPJByOaRbDgBkwfMFpu9GrWQwDZsAMDycl1NqjWQwDZsAMDo5LU1OnZjEMmAHT737zDDZ0aBbDgBkwff33pL4+olkMA2bA3IndlWvXw5rFMGAGTLQ3IXV1bZrFMGAGTHdPXKou1MnZc1ekorJG8zHOnLPHgBkwNyN9ni/S/AsDZsC0up+jAxU1msUwYAZMKNTt+bDmXxgwhSmy/gFTrVnME6alpcvzYc2/MGAKU2R5woSau6QiUK1ZDANm/sa4FwPuTc1eGDADprn5tpQHLmsWw4ApTJHlCcMfarwe1vwLA/YXzC0JlF/SLIYBM2Aa3Ytl7k3NXhgwA6ahsUNKyy5qFsOAGTDBhnYpKa3SLIYBM2GCESkpOa9ZDAOmMEWWwhRpnjDhcNTzYc2/MGAFmEx27dfe3r7kcu88H9b8CwMsMHGWljK5ra3tgtTc3GuprQ16vkj7f3HmnD3DAhMnnU5fza9+kO3tb3J0dFS4qfN/nD0GWGDCv5M5nkwmmxYWXn1azuQPeX/T/I+zxwALTIA55nbC7bRbwK1SsxJnjwEWmBTGDyhx8aRmJc4eA9fCcX4DDZLZTJa8daEAAAAASUVORK5CYII=")
-                                End If
-
-                                .BringToFront()
-                                .Visible = True
-                            End With
-                            With LeftlblAfterEditText
-                                ' The caption sits 1 * frmRatio pixels below the button.
-                                .Top = LeftlblBeforeEdit.Top + LeftlblBeforeEdit.Height + 1 * frmRatio
-                                .Width = IncContent(lop).cWidth * frmRatio
-                                .Height = NewTextFont.Height
-                                .Name = IncContent(lop).cName.Trim
-                                .Text = IncContent(lop).cName.Trim
-                                If .Width < 100 Then
-                                    .Font = SchFont
-                                End If
-                                .ForeColor = Color.FromKnownColor(MyMainUI.LeftButtonColor)
-                                .SendToBack()
-                                .Visible = True
-                                ' AutoSize is set before centring so that .Width is the text
-                                ' width. For example, a button with Left 10 and Width 80 and a
-                                ' caption of Width 40 gives a caption Left of 10 + 20 = 30.
-                                .AutoSize = True
-                                .BringToFront()
-                                .Left = LeftlblBeforeEdit.Left + (LeftlblBeforeEdit.Width - .Width) / 2
-                            End With
+                            ShowLeftButton(lop, LeftlblBeforeEdit, LeftlblAfterEditText)
 
                             TitleLabel.Text = LeftlblAfterEditText.Text
                             IncTitleEdit.Tag = TitleLabel.Text
@@ -483,6 +413,84 @@ Public Class fmLeftButtonEdit
 
         DialogResult = DialogResult.OK
         Hide()
+    End Sub
+
+    ''' <summary>
+    ''' Draws page lop of IncContent as a side-menu button and its caption: Cancel restores the
+    ''' edited button with it, and fmMain builds every side-menu button with it.
+    ''' </summary>
+    Public Shared Sub ShowLeftButton(ByVal lop As Integer, ByVal LeftlblBeforeEdit As Label, ByVal LeftlblAfterEditText As Label)
+        ' The Tag has the form "SN|name", with both parts trimmed.
+        LeftlblBeforeEdit.Tag = IncContent(lop).SN.ToString.Trim & "|" & IncContent(lop).cName.Trim
+        LeftlblBeforeEdit.BackgroundImageLayout = ImageLayout.Stretch
+        LeftlblBeforeEdit.TextAlign = ContentAlignment.BottomCenter
+        LeftlblBeforeEdit.ForeColor = Color.FromKnownColor(MyMainUI.LeftButtonColor)
+        LeftlblBeforeEdit.BackColor = Color.Transparent
+        LeftlblBeforeEdit.Font = remoteFont
+        LeftlblBeforeEdit.BorderStyle = BorderStyle.None
+
+        LeftlblAfterEditText.Tag = IncContent(lop).SN.ToString.Trim & "|" & IncContent(lop).cName.Trim
+        LeftlblAfterEditText.TextAlign = ContentAlignment.TopCenter
+        LeftlblAfterEditText.ForeColor = Color.FromKnownColor(MyMainUI.LeftButtonColor)
+        LeftlblAfterEditText.BackColor = Color.Transparent
+        LeftlblAfterEditText.Font = NewTextFont
+        LeftlblAfterEditText.BorderStyle = BorderStyle.None
+
+
+        ' IncContent keeps unscaled values, and multiplying by frmRatio gives
+        ' screen pixels. With frmRatio 1.5, a cLeft of 20 gives a Left of 30.
+        With LeftlblBeforeEdit
+            .Left = IncContent(lop).cLeft * frmRatio
+            .Top = IncContent(lop).cTop * frmRatio
+            .Width = IncContent(lop).cWidth * frmRatio
+            .Height = IncContent(lop).cHeight * frmRatio
+            .Name = IncContent(lop).cName.Trim
+            .Text = ""
+            ' Buttons narrower than 100 pixels get SchFont instead of
+            ' remoteFont.
+            If .Width < 100 Then
+                .Font = SchFont
+            End If
+            .ForeColor = Color.FromKnownColor(MyMainUI.LeftButtonColor)
+            ' The old image is disposed before a new one is assigned.
+            If Not IsNothing(.BackgroundImage) Then
+                .BackgroundImage.Dispose()
+                .BackgroundImage = Nothing
+            End If
+            ' The background falls back from the entry's image to
+            ' MyMainUI.NewDefualtImage and then to an embedded image. Both
+            ' file paths are relative to BasePath.
+            If System.IO.File.Exists(BasePath & IncContent(lop).bkImage.Trim) Then
+                .BackgroundImage = Image.FromStream(System.IO.File.OpenRead(BasePath & IncContent(lop).bkImage))
+            ElseIf System.IO.File.Exists(BasePath & MyMainUI.NewDefualtImage) Then
+                .BackgroundImage = Image.FromStream(System.IO.File.OpenRead(BasePath & MyMainUI.NewDefualtImage))
+            Else
+                .BackgroundImage = Base64ToImage("iVBORw0KGgoAAAANSUhEUgAAAGYAAAAwCAYAAADjCA+IAAAABGdBTUEAANcNO+1PKAAAACBjSFJNAACHDQAAjB8AAO8qAACJeQAAhWwAAN7rAAA+mAAAKhLUAjFeAAAK7mlDQ1BJQ0MgUHJvZmlsZQAASMetlnk4lF8bx88YW/a9TJYZQjF2EiXLYJB9X8Y2DMY6zYzJrixZS8QQQiRZKypbRFqkRVJSYUpCREmbxPwe+b3X73r/eN/3n/d7Xee6Ps993c997vuc5zznBoB73I9ECmMBAIRHUMkOWGOkm7sHkuMF4AZcgAfAgI6fP4VkZGdnBf6jvo9CfpBGlDdjFaMbLjTqBfyOaBTbvsHTEwH+u3jJ0IQAwJAQiwRtsdYm47fYfJOPUElUiHGb7B/sFwAxCWI02ckBA3EZxHxBW9y4yfgtvrHJNP+gzXcfAsAuFBFAhPLheAMAnC+AQPEHgOsz5HPan0SGfLhTIVYOD4+E4nNfhXj35lpspRmyCIA+DYqB/ccW0A3ARTsAxGf/sSmgAUA4AdDy4x/bisOf9YGJDVECNTX+mGA8xgCwTTKZK/JQPvkArOcxmWtVTOZ6NZTbOAC9Yf5RZNrfawSDDQPwv5636vxbcGhCaFNZklgXOHi2KXJL8SzzNQl4Cq4KZ4owxQjbB8TFEL47KySGpODSUkgMyk6GKBuyiyoXIR+hgN/tsgerqKokqbSOfqfcp1KuGq9mr66kztR4qlmnFaVttld07xud5n0xuhg9Ab0X+6sOhOtr6zMP3jZIMTQx/GyUZ6xlPILBY1ZM0kyFTUvMZM2asTrYG+YY8wcWThYTlsGWXw+lWIlZNVobW7+xSbaVsx2wC7Xns291cHFYdSx3Mnaacc52UXcZdY13k3W7707y2OHR60nECeN6vIjeot63fEi+0r5DfkfxmvgZ/7IARwI34W5gSpBh0EZwDzExZH/Ir9COMFq4VvhKxOXISJIyaeFwHTmIIkeZplZF+dKkaZNHzkZ7xUjEjMeWxeHiJeMZCZWJ/klySXNHG4+RkrWT11L6UjPS7I6LH3+X3pwRk2mWJZL1Lrs1J+2E+0nlXNbc8VPX8/Lyw0+bF8gW/C58Rm8qSin2OKNWwl4yUdpSlnHWu1yrgrtiqrLzXH5VWDX2vGwNqGFc6K2tupheF1Hv2mDaqNWk2Iy6hLyMuoJu0Wt1ukq5Vn19rH13R1rnzxvk7o83A3snb7n0P75jerd7YO/9Sw/2PDz/GDVUOYx6WvNM+XnbC7OxV6+o4yITHQziW5mp99NXZ/Lnjs2nfTy/9H7ZcYX5A/aricmE9p8FPshWweG2DcZVxSPLe45fUiBFcEHYUaRMdH47ekeQ+HnEEwm4pIyUubQ3MhqVKkOXLdlVI1cpX61QsrtwT7pijBIR7aRsrCKvyq/6RW1UvUODrknTstdW3su1d0qne1+Bbpie6X7E/i8HBvTLD9IMDA35DF8Y0Y3dMSKYByappjqmM2ZFWFPsonmxhbHFjGX2IY1DI1ZUazHrNhtnm6+2hXaqdoP2gfZMhwJHJcdbTs5Os86xLvwu5a6qrn1ujm5T7hQPNg+6p4JnB84Kx/CieHN6l/to+zz2DfaD+1XhjfBT/pkBGgHjhBOBRoHfgxqD/YkI4nBIRqhB6I+w5vDACKmI0chcEpbEPNxBJlOUKDPUyigPmijtyZGcaPMY1pi+2KQ4/bi1+M6EmETdxF9JXUcTjhkmsyYPpJxIdUxDpE0db0iPyjDM5Ml8mVWbfSTH/MTOE0snb+eWniLnYfOl8pdP3y4oLgym6xZxFb0qbjgTW2JZiiidL+s8m12Oq1CtZKkcPddYlVLteV67RrDm04Xh2taLpXVp9dSGoEavJlyz16XQy/FXylvuXIVds77e1K7UcblL+0Z7z/6b3X0Hb928bXSn/57ZwP1BmwfPHnk9nnsS9ZR9pPS51ujTsahXUq+HJtIZVm8RU9+n385MzH1ekF4kf1r50vptcrVnc/9BH4sd/ABrAJs1uw8HltN0mzqXNDc/9wrPLO9tvmb+XIFwQUchtLCA8ILIXdELYrHbXXYoi8PFGYjLO9MlcJIqUuxSz6VrkXEocxmEzAfZ9l1Zcs7ysvJfFLp35+xxVUQpLim1oY8pW6uIqDBU69Qo6gYafBpvNK9pZWnj9+rpCOks7uvTLdIL3b/vAOeBx/p5B10NuA16DaONJI36jUMw7JgSEzWTe6Y2ps/McGbvsQHYt+Y+5gwLT4sRSyvLu4eMDrVbqVrVWqOsS2yEbHJs2W2TbZl2CXbr9gkOLA5ZjiLQ30LN6YFzoAvcpd2V5LbHbc79ogfRU9FzAdfkRfLW9P7h0+mb5GeC34Z/4k8P8CLIExYDrwcdDbYgihAZIQ2h0WEm4ULhbyIuRSaSbA5LH14m36IUUolR+jQh2uyR7uiCmLBYkzjJuB/xwwmNiRlJhKPGx5DHNpInU7pTy9Lijjunq2VwZjAyr2dlZXvnaJxgPfHiZF1u7CmrPKm8z/n9p+kFIYUGdFH6x6I7xRVn4ks8Sw+Uoc5ynP1aPlXxonL43HDVy+oPNawXlGp9LzbWczTkN+k3/7zc2hJ6FXVttC2rQ7/z842qHudezr4b/Yfv7L47NVA+iHso/WhmqGU4dQT3XP+F3Evx1+ITCgzTt9Hv+mfQc30LWUslXxS/V2/u/9Z99+dCYAfgzBkA3KFhvwBAHjQUuADY/gkAO14AnHQBTK8QwDTVAYzbHsBB9Ob9AQ0OIAikgBowBwSQAVrBDEwWRoR1sYizpLEw4ZmssqyP2XLYcRyGnDrbjLh8uE/xjPDJ82cK8goticpsL0SoS7yUDkMxdvnL/9pThXZXlVL/qNWvU6EXr+9qiMawmX4y/3Bo2ZbDQckZ51bkOemjjE8jTBPNwy6RdlCSafOx1gkNx1hSA9MZ2cEnmflVdKsza2frzzmf/3kxt1H4UlLL0LW19o2uJz2hvYP9qDsJ9xiDJg+bh8SHj498HfUbe/Rae6KEsTplP105M/MBuWC9GPopZpmy4vFtz/c3P+NXf625/6avN29UMAl/zgsc6nkQQBVYgjBAB/dgAIaBnYLNsliwtME14F2sDqw/2ZrYKRwWnGrbFLjUuC14yLwNfF8EsIKdwo6iQmI/xGE7VSQTpRdlkuXMdmsqYVQi1Ju0vu07sJ928LTRSZNT2ErLbutZe0knb9d6D6Y3zq+PgA4uC+OPTCOv0Ugx7xIcjnalaqT3ZuNzhfOH6cUlAeWq577VXKnzbvx6ObL13vWvHZ9vtNxU74vu773LO+A72PZIcCh8+MEzxdGMsenXBycKGNNTKtOHZ+rnxuZXF3k/CSyzfHn7tf6754+V1chfj35zrcttIDZmmVl/6uUEKKjWFPAIpgDLY+FlKYZrwd+ylrOFsVty6HLqbrPgCuEu5ZnkU+cvEGQVogp/EA0W+7njPIImkSg1iIrcFa3wSilZ1UPTXEdZ7/1BrJGmCa/ZssW41RPbhw6PncfcZj3XfcTxugSf4MzQtoh5MjLKI7oobixJIjkkbSTTJWfp1JkCx2Kx0smKmuqgWon6nmbslaar823fOm9329zM6EvrP34n517x/doHXY+eDn18yvFs16jRmPermPHTk3VvuqbuTz+ZGZq7N3/1I30p7LP28tIK/Rv6e9NPxGrEr7q1+78frl/aOMwUYGYyX27Wu9Xz/ZGwwZaQGL8wIp7sRyUE/Kt5EvYhJpPDWwJpxZExei7BAAkwwA/6IIgAD8gQUaGjEAD+X6ISov/0bZhIUgyZGBRMRRpBXTQBiYkMJ0VRCWQ00iLCXwWN1FBT09z02+pPN8UuAEAZapPa4+hH/z0qAH8BAzuo8UcNcQ8AAALoSURBVHhe7dzLS1RhGMfxQ5sW0T5q42W0dtlFKVdSyHgbjWk0U8fGK8OYaaM23UibWokoFII4zTjabSO06A9RaiMS/QEtLRC8PZ3vLII3Du067yyeH3xBzjmzeT84zCDosPn51TOZTP5l5s3a92zurWj+x9ljgEUBZXF28dRK/r1sbn6VnZ2forMzzh4DLDBxlpfzzzc2vsjBwaGsrHyUyclpGR9/ovkYZ87ZY4AFJk42u/pjd3dX1tc/y+jYI81iGGCBicP7G5uZnpWRkZRmMQwYJn9gHj5+IfH4pGYxDJgBk0qlZWgoqVkMA2bATE3NyMDAmGYxDJgBMzHxTGKxUc1iGDADZsz9PN3VHdcshgEzYPgc3dk5pFkMA2bAjIymJNLer1kMA2bAJBIPJByOaRbDgBkwfMFpu9GrWQwDZsAMDycl1NqjWQwDZsAMDo5LU1OnZjEMmAHT737zDDZ0aBbDgBkwff33pL4+olkMA2bA3IndlWvXw5rFMGAGTLQ3IXV1bZrFMGAGTHdPXKou1MnZc1ekorJG8zHOnLPHgBkwNyN9ni/S/AsDZsC0up+jAxU1msUwYAZMKNTt+bDmXxgwhSmy/gFTrVnME6alpcvzYc2/MGAKU2R5woSau6QiUK1ZDANm/sa4FwPuTc1eGDADprn5tpQHLmsWw4ApTJHlCcMfarwe1vwLA/YXzC0JlF/SLIYBM2Aa3Ytl7k3NXhgwA6ahsUNKyy5qFsOAGTDBhnYpKa3SLIYBM2GCESkpOa9ZDAOmMEWWwhRpnjDhcNTzYc2/MGAFmEx27dfe3r7kcu88H9b8CwMsMHGWljK5ra3tgtTc3GuprQ16vkj7f3HmnD3DAhMnnU5fza9+kO3tb3J0dFS4qfN/nD0GWGDCv5M5nkwmmxYWXn1azuQPeX/T/I+zxwALTIA55nbC7bRbwK1SsxJnjwEWmBTGDyhx8aRmJc4eA9fCcX4DDZLZTJa8daEAAAAASUVORK5CYII=")
+            End If
+
+            .BringToFront()
+            .Visible = True
+        End With
+        With LeftlblAfterEditText
+            ' The caption sits 1 * frmRatio pixels below the button.
+            .Top = LeftlblBeforeEdit.Top + LeftlblBeforeEdit.Height + 1 * frmRatio
+            .Width = IncContent(lop).cWidth * frmRatio
+            .Height = NewTextFont.Height
+            .Name = IncContent(lop).cName.Trim
+            .Text = IncContent(lop).cName.Trim
+            If .Width < 100 Then
+                .Font = SchFont
+            End If
+            .ForeColor = Color.FromKnownColor(MyMainUI.LeftButtonColor)
+            .SendToBack()
+            .Visible = True
+            ' AutoSize is set before centring so that .Width is the text
+            ' width. For example, a button with Left 10 and Width 80 and a
+            ' caption of Width 40 gives a caption Left of 10 + 20 = 30.
+            .AutoSize = True
+            .BringToFront()
+            .Left = LeftlblBeforeEdit.Left + (LeftlblBeforeEdit.Width - .Width) / 2
+        End With
     End Sub
 
     Private Sub EditShowModuleID_MouseDoubleClick(sender As Object, e As MouseEventArgs)

@@ -65,9 +65,15 @@ Partial Class fmMain
         Me.ListBox1 = New System.Windows.Forms.ListBox()
         Me.FuncDesc = New System.Windows.Forms.Label()
         Me.TimerPBar = New System.Windows.Forms.Timer(Me.components)
+        Me.TimerTrail = New System.Windows.Forms.Timer(Me.components)
+        Me.pnlOption = New System.Windows.Forms.Panel()
+        Me.PBar = New System.Windows.Forms.ProgressBar()
+        Me.picUserLogo = New System.Windows.Forms.PictureBox()
         CType(Me.btnSaverRecord2, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.tgHotkey, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picUserLogo, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.MenuStrip1.SuspendLayout()
+        Me.pnlOption.SuspendLayout()
         Me.SuspendLayout()
         '
         'MenuStrip1
@@ -143,6 +149,7 @@ Partial Class fmMain
         Me.BtnSchedule.Location = New System.Drawing.Point(434, 32)
         Me.BtnSchedule.Size = New System.Drawing.Size(100, 34)
         Me.BtnSchedule.Text = "SCHEDULE"
+        Me.BtnSchedule.Tag = "SCHEDULE"
         Me.BtnSchedule.BackColor = System.Drawing.Color.DimGray
         Me.BtnSchedule.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.BtnSchedule.ForeColor = System.Drawing.Color.White
@@ -221,7 +228,7 @@ Partial Class fmMain
         '
         'lblLanguage
         '
-        Me.lblLanguage.Location = New System.Drawing.Point(1146, 90)
+        Me.lblLanguage.Location = New System.Drawing.Point(10, 10)
         Me.lblLanguage.Size = New System.Drawing.Size(210, 30)
         Me.lblLanguage.Text = "LANGUAGE"
         Me.lblLanguage.ForeColor = System.Drawing.Color.White
@@ -231,7 +238,7 @@ Partial Class fmMain
         '
         'rdCHT
         '
-        Me.rdCHT.Location = New System.Drawing.Point(1146, 122)
+        Me.rdCHT.Location = New System.Drawing.Point(10, 42)
         Me.rdCHT.Size = New System.Drawing.Size(68, 26)
         Me.rdCHT.Text = "繁體"
         Me.rdCHT.ForeColor = System.Drawing.Color.White
@@ -241,7 +248,7 @@ Partial Class fmMain
         '
         'rdCHS
         '
-        Me.rdCHS.Location = New System.Drawing.Point(1216, 122)
+        Me.rdCHS.Location = New System.Drawing.Point(80, 42)
         Me.rdCHS.Size = New System.Drawing.Size(68, 26)
         Me.rdCHS.Text = "简体"
         Me.rdCHS.ForeColor = System.Drawing.Color.White
@@ -251,7 +258,7 @@ Partial Class fmMain
         '
         'rdEn
         '
-        Me.rdEn.Location = New System.Drawing.Point(1286, 122)
+        Me.rdEn.Location = New System.Drawing.Point(150, 42)
         Me.rdEn.Size = New System.Drawing.Size(68, 26)
         Me.rdEn.Text = "English"
         Me.rdEn.ForeColor = System.Drawing.Color.White
@@ -261,7 +268,7 @@ Partial Class fmMain
         '
         'lblShortcut
         '
-        Me.lblShortcut.Location = New System.Drawing.Point(1146, 158)
+        Me.lblShortcut.Location = New System.Drawing.Point(10, 78)
         Me.lblShortcut.Size = New System.Drawing.Size(210, 30)
         Me.lblShortcut.Text = "LINK"
         Me.lblShortcut.ForeColor = System.Drawing.Color.White
@@ -271,7 +278,7 @@ Partial Class fmMain
         '
         'btnShortcut
         '
-        Me.btnShortcut.Location = New System.Drawing.Point(1146, 190)
+        Me.btnShortcut.Location = New System.Drawing.Point(10, 110)
         Me.btnShortcut.Size = New System.Drawing.Size(102, 30)
         Me.btnShortcut.Text = "LINK"
         Me.btnShortcut.BackColor = System.Drawing.Color.DimGray
@@ -283,7 +290,7 @@ Partial Class fmMain
         '
         'btnAddShortcut
         '
-        Me.btnAddShortcut.Location = New System.Drawing.Point(1254, 190)
+        Me.btnAddShortcut.Location = New System.Drawing.Point(118, 110)
         Me.btnAddShortcut.Size = New System.Drawing.Size(102, 30)
         Me.btnAddShortcut.Text = "ADD"
         Me.btnAddShortcut.BackColor = System.Drawing.Color.DimGray
@@ -295,7 +302,7 @@ Partial Class fmMain
         '
         'btnDelShortcut
         '
-        Me.btnDelShortcut.Location = New System.Drawing.Point(1146, 224)
+        Me.btnDelShortcut.Location = New System.Drawing.Point(10, 144)
         Me.btnDelShortcut.Size = New System.Drawing.Size(102, 30)
         Me.btnDelShortcut.Text = "DELETE"
         Me.btnDelShortcut.BackColor = System.Drawing.Color.DimGray
@@ -307,7 +314,7 @@ Partial Class fmMain
         '
         'btnRunShortcut
         '
-        Me.btnRunShortcut.Location = New System.Drawing.Point(1254, 224)
+        Me.btnRunShortcut.Location = New System.Drawing.Point(118, 144)
         Me.btnRunShortcut.Size = New System.Drawing.Size(102, 30)
         Me.btnRunShortcut.Text = "RUN"
         Me.btnRunShortcut.BackColor = System.Drawing.Color.DimGray
@@ -319,7 +326,7 @@ Partial Class fmMain
         '
         'btnExitShortcut
         '
-        Me.btnExitShortcut.Location = New System.Drawing.Point(1146, 258)
+        Me.btnExitShortcut.Location = New System.Drawing.Point(10, 178)
         Me.btnExitShortcut.Size = New System.Drawing.Size(210, 30)
         Me.btnExitShortcut.Text = "CLOSE"
         Me.btnExitShortcut.BackColor = System.Drawing.Color.DimGray
@@ -331,7 +338,7 @@ Partial Class fmMain
         '
         'btnShutdown
         '
-        Me.btnShutdown.Location = New System.Drawing.Point(1146, 302)
+        Me.btnShutdown.Location = New System.Drawing.Point(10, 222)
         Me.btnShutdown.Size = New System.Drawing.Size(210, 30)
         Me.btnShutdown.Text = "SHUTDOWN"
         Me.btnShutdown.BackColor = System.Drawing.Color.DimGray
@@ -344,7 +351,7 @@ Partial Class fmMain
         '
         'btnRestart
         '
-        Me.btnRestart.Location = New System.Drawing.Point(1146, 336)
+        Me.btnRestart.Location = New System.Drawing.Point(10, 256)
         Me.btnRestart.Size = New System.Drawing.Size(210, 30)
         Me.btnRestart.Text = "RESTART"
         Me.btnRestart.BackColor = System.Drawing.Color.DimGray
@@ -357,7 +364,7 @@ Partial Class fmMain
         '
         'btnLogOff
         '
-        Me.btnLogOff.Location = New System.Drawing.Point(1146, 370)
+        Me.btnLogOff.Location = New System.Drawing.Point(10, 290)
         Me.btnLogOff.Size = New System.Drawing.Size(210, 30)
         Me.btnLogOff.Text = "LOG OFF"
         Me.btnLogOff.BackColor = System.Drawing.Color.DimGray
@@ -370,7 +377,7 @@ Partial Class fmMain
         '
         'btnAddLeftButton2
         '
-        Me.btnAddLeftButton2.Location = New System.Drawing.Point(1146, 414)
+        Me.btnAddLeftButton2.Location = New System.Drawing.Point(10, 334)
         Me.btnAddLeftButton2.Size = New System.Drawing.Size(210, 30)
         Me.btnAddLeftButton2.Text = "INSERT CATEGORY BUTTON"
         Me.btnAddLeftButton2.BackColor = System.Drawing.Color.DimGray
@@ -382,7 +389,7 @@ Partial Class fmMain
         '
         'btnAddRightButton2
         '
-        Me.btnAddRightButton2.Location = New System.Drawing.Point(1146, 448)
+        Me.btnAddRightButton2.Location = New System.Drawing.Point(10, 368)
         Me.btnAddRightButton2.Size = New System.Drawing.Size(210, 30)
         Me.btnAddRightButton2.Text = "INSERT FUNCTION BUTTON"
         Me.btnAddRightButton2.BackColor = System.Drawing.Color.DimGray
@@ -394,7 +401,7 @@ Partial Class fmMain
         '
         'btnSpeechRecognition
         '
-        Me.btnSpeechRecognition.Location = New System.Drawing.Point(1146, 492)
+        Me.btnSpeechRecognition.Location = New System.Drawing.Point(10, 412)
         Me.btnSpeechRecognition.Size = New System.Drawing.Size(210, 30)
         Me.btnSpeechRecognition.Text = "SPEECH RECOGNITION"
         Me.btnSpeechRecognition.BackColor = System.Drawing.Color.DimGray
@@ -406,7 +413,7 @@ Partial Class fmMain
         '
         'btnEnableSR
         '
-        Me.btnEnableSR.Location = New System.Drawing.Point(1146, 526)
+        Me.btnEnableSR.Location = New System.Drawing.Point(10, 446)
         Me.btnEnableSR.Size = New System.Drawing.Size(210, 30)
         Me.btnEnableSR.Text = "ENABLE"
         Me.btnEnableSR.Appearance = System.Windows.Forms.Appearance.Button
@@ -418,7 +425,7 @@ Partial Class fmMain
         '
         'lblPushNotification2
         '
-        Me.lblPushNotification2.Location = New System.Drawing.Point(1146, 570)
+        Me.lblPushNotification2.Location = New System.Drawing.Point(10, 490)
         Me.lblPushNotification2.Size = New System.Drawing.Size(210, 30)
         Me.lblPushNotification2.Text = "PUSH NOTIFICATION"
         Me.lblPushNotification2.ForeColor = System.Drawing.Color.White
@@ -428,7 +435,7 @@ Partial Class fmMain
         '
         'lblHotKeyTitle
         '
-        Me.lblHotKeyTitle.Location = New System.Drawing.Point(1146, 610)
+        Me.lblHotKeyTitle.Location = New System.Drawing.Point(10, 530)
         Me.lblHotKeyTitle.Size = New System.Drawing.Size(150, 30)
         Me.lblHotKeyTitle.Text = "HOTKEY"
         Me.lblHotKeyTitle.ForeColor = System.Drawing.Color.White
@@ -438,7 +445,7 @@ Partial Class fmMain
         '
         'tgHotkey
         '
-        Me.tgHotkey.Location = New System.Drawing.Point(1306, 607)
+        Me.tgHotkey.Location = New System.Drawing.Point(170, 527)
         Me.tgHotkey.Size = New System.Drawing.Size(36, 36)
         Me.tgHotkey.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.tgHotkey.Name = "tgHotkey"
@@ -446,7 +453,7 @@ Partial Class fmMain
         '
         'lblOut
         '
-        Me.lblOut.Location = New System.Drawing.Point(1146, 654)
+        Me.lblOut.Location = New System.Drawing.Point(10, 574)
         Me.lblOut.Size = New System.Drawing.Size(68, 30)
         Me.lblOut.Text = "OUT"
         Me.lblOut.ForeColor = System.Drawing.Color.White
@@ -457,7 +464,7 @@ Partial Class fmMain
         '
         'lblSLEEP
         '
-        Me.lblSLEEP.Location = New System.Drawing.Point(1218, 654)
+        Me.lblSLEEP.Location = New System.Drawing.Point(82, 574)
         Me.lblSLEEP.Size = New System.Drawing.Size(68, 30)
         Me.lblSLEEP.Text = "SLEEP"
         Me.lblSLEEP.ForeColor = System.Drawing.Color.White
@@ -468,7 +475,7 @@ Partial Class fmMain
         '
         'lblLEISURE
         '
-        Me.lblLEISURE.Location = New System.Drawing.Point(1290, 654)
+        Me.lblLEISURE.Location = New System.Drawing.Point(154, 574)
         Me.lblLEISURE.Size = New System.Drawing.Size(68, 30)
         Me.lblLEISURE.Text = "LEISURE"
         Me.lblLEISURE.ForeColor = System.Drawing.Color.White
@@ -479,8 +486,8 @@ Partial Class fmMain
         '
         'ListBox1
         '
-        Me.ListBox1.Location = New System.Drawing.Point(10, 628)
-        Me.ListBox1.Size = New System.Drawing.Size(400, 100)
+        Me.ListBox1.Location = New System.Drawing.Point(10, 636)
+        Me.ListBox1.Size = New System.Drawing.Size(280, 90)
         Me.ListBox1.BackColor = System.Drawing.Color.Black
         Me.ListBox1.ForeColor = System.Drawing.Color.White
         Me.ListBox1.Name = "ListBox1"
@@ -501,6 +508,60 @@ Partial Class fmMain
         '
         Me.TimerPBar.Interval = 200
         '
+        'TimerTrail
+        '
+        Me.TimerTrail.Interval = 60000
+        '
+        'pnlOption
+        '
+        Me.pnlOption.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.pnlOption.BackColor = System.Drawing.Color.Black
+        Me.pnlOption.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.pnlOption.Controls.Add(Me.lblLEISURE)
+        Me.pnlOption.Controls.Add(Me.lblSLEEP)
+        Me.pnlOption.Controls.Add(Me.lblOut)
+        Me.pnlOption.Controls.Add(Me.tgHotkey)
+        Me.pnlOption.Controls.Add(Me.lblHotKeyTitle)
+        Me.pnlOption.Controls.Add(Me.lblPushNotification2)
+        Me.pnlOption.Controls.Add(Me.btnEnableSR)
+        Me.pnlOption.Controls.Add(Me.btnSpeechRecognition)
+        Me.pnlOption.Controls.Add(Me.btnAddRightButton2)
+        Me.pnlOption.Controls.Add(Me.btnAddLeftButton2)
+        Me.pnlOption.Controls.Add(Me.btnLogOff)
+        Me.pnlOption.Controls.Add(Me.btnRestart)
+        Me.pnlOption.Controls.Add(Me.btnShutdown)
+        Me.pnlOption.Controls.Add(Me.btnExitShortcut)
+        Me.pnlOption.Controls.Add(Me.btnRunShortcut)
+        Me.pnlOption.Controls.Add(Me.btnDelShortcut)
+        Me.pnlOption.Controls.Add(Me.btnAddShortcut)
+        Me.pnlOption.Controls.Add(Me.btnShortcut)
+        Me.pnlOption.Controls.Add(Me.lblShortcut)
+        Me.pnlOption.Controls.Add(Me.rdEn)
+        Me.pnlOption.Controls.Add(Me.rdCHS)
+        Me.pnlOption.Controls.Add(Me.rdCHT)
+        Me.pnlOption.Controls.Add(Me.lblLanguage)
+        Me.pnlOption.Location = New System.Drawing.Point(1136, 80)
+        Me.pnlOption.Size = New System.Drawing.Size(230, 620)
+        Me.pnlOption.Visible = False
+        Me.pnlOption.Name = "pnlOption"
+        Me.pnlOption.TabIndex = 38
+        '
+        'PBar
+        '
+        Me.PBar.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.PBar.Location = New System.Drawing.Point(0, 732)
+        Me.PBar.Size = New System.Drawing.Size(1366, 6)
+        Me.PBar.Name = "PBar"
+        Me.PBar.TabIndex = 39
+        '
+        'picUserLogo
+        '
+        Me.picUserLogo.BackColor = System.Drawing.Color.Transparent
+        Me.picUserLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.picUserLogo.Visible = False
+        Me.picUserLogo.Name = "picUserLogo"
+        Me.picUserLogo.TabStop = False
+        '
         'fmMain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
@@ -512,31 +573,11 @@ Partial Class fmMain
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "CalneNix"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.Controls.Add(Me.pnlOption)
+        Me.Controls.Add(Me.PBar)
         Me.Controls.Add(Me.FuncDesc)
+        Me.Controls.Add(Me.picUserLogo)
         Me.Controls.Add(Me.ListBox1)
-        Me.Controls.Add(Me.lblLEISURE)
-        Me.Controls.Add(Me.lblSLEEP)
-        Me.Controls.Add(Me.lblOut)
-        Me.Controls.Add(Me.tgHotkey)
-        Me.Controls.Add(Me.lblHotKeyTitle)
-        Me.Controls.Add(Me.lblPushNotification2)
-        Me.Controls.Add(Me.btnEnableSR)
-        Me.Controls.Add(Me.btnSpeechRecognition)
-        Me.Controls.Add(Me.btnAddRightButton2)
-        Me.Controls.Add(Me.btnAddLeftButton2)
-        Me.Controls.Add(Me.btnLogOff)
-        Me.Controls.Add(Me.btnRestart)
-        Me.Controls.Add(Me.btnShutdown)
-        Me.Controls.Add(Me.btnExitShortcut)
-        Me.Controls.Add(Me.btnRunShortcut)
-        Me.Controls.Add(Me.btnDelShortcut)
-        Me.Controls.Add(Me.btnAddShortcut)
-        Me.Controls.Add(Me.btnShortcut)
-        Me.Controls.Add(Me.lblShortcut)
-        Me.Controls.Add(Me.rdEn)
-        Me.Controls.Add(Me.rdCHS)
-        Me.Controls.Add(Me.rdCHT)
-        Me.Controls.Add(Me.lblLanguage)
         Me.Controls.Add(Me.lblClose)
         Me.Controls.Add(Me.lblKeySN2)
         Me.Controls.Add(Me.lblChangePW)
@@ -554,6 +595,8 @@ Partial Class fmMain
         Me.Name = "fmMain"
         CType(Me.btnSaverRecord2, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.tgHotkey, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picUserLogo, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.pnlOption.ResumeLayout(False)
         Me.MenuStrip1.ResumeLayout(False)
         Me.MenuStrip1.PerformLayout()
         Me.ResumeLayout(False)
@@ -603,4 +646,8 @@ Partial Class fmMain
     Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
     Friend WithEvents FuncDesc As System.Windows.Forms.Label
     Friend WithEvents TimerPBar As System.Windows.Forms.Timer
+    Friend WithEvents TimerTrail As System.Windows.Forms.Timer
+    Friend WithEvents pnlOption As System.Windows.Forms.Panel
+    Friend WithEvents PBar As System.Windows.Forms.ProgressBar
+    Friend WithEvents picUserLogo As System.Windows.Forms.PictureBox
 End Class
