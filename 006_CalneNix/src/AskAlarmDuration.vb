@@ -95,6 +95,12 @@ Public Class AskAlarmDuration
     End Sub
 
     Private Sub MaterialFlatButton1_Click(sender As Object, e As EventArgs) Handles btnOK.Click
+        weekday = ""
+        For Each c As CheckBox In flowWeekdays.Controls
+            weekday &= If(c.Checked, "1", "0")
+        Next
+        dur_startTime = DateTimePicker1.Value.ToString("HH:mm:ss")
+        dur_endTime = DateTimePicker2.Value.ToString("HH:mm:ss")
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

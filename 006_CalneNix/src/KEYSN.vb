@@ -272,7 +272,6 @@ Public Class KEYSN
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Try
-            Button3.Enabled = False
             If txtSNMane.Text.Trim = "" Then
                 Dim rs = CustomMessageBox.cMessagebox.Show("Please type your name!! ", My.Application.Info.Title.ToString, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", "")
                 Exit Sub
@@ -281,6 +280,7 @@ Public Class KEYSN
                 Dim rs = CustomMessageBox.cMessagebox.Show("Please type your Email!", My.Application.Info.Title.ToString, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", "")
                 Exit Sub
             End If
+            Button3.Enabled = False
             Winsock1.Close()
             Winsock1.Connect("registration-server.example", 2511)
             For k = 1 To 10

@@ -251,7 +251,7 @@ Partial Module Module1
         Public DogRun As Boolean
 
         Public IsAutoAlarm As Boolean
-        Public AutoAlarmDelayTime As Integer
+        Public AutoAlarmDelayTime As Decimal
         Public Password As String
         Public IsUseRokid As Boolean
         Public IsUseAITek As Boolean

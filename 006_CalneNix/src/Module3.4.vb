@@ -253,7 +253,7 @@ Partial Module Module3
                             If DogTabData(1) = SubClass1Content(jj).SN Then
                                 SubClass1Content(jj).DogRun = Boolean.Parse(DogTabData(2))
                                 SubClass1Content(jj).IsAutoAlarm = Boolean.Parse(DogTabData(3))
-                                SubClass1Content(jj).AutoAlarmDelayTime = Integer.Parse(DogTabData(4))
+                                SubClass1Content(jj).AutoAlarmDelayTime = Decimal.Parse(DogTabData(4))
                                 ' Only the first entry with a matching SN is updated.
                                 Exit For
                             End If

@@ -132,7 +132,7 @@ Public Class fmCCTV
 
     WithEvents ComboFocus As ComboBox
 
-    Private Sub ComboUrl_LostFocus(sender As Object, e As EventArgs) Handles ComboFocus.GotFocus
+    Private Sub ComboUrl_LostFocus(sender As Object, e As EventArgs) Handles ComboFocus.LostFocus
         On Error Resume Next
         If isHotKeyEnable = True Then
             Call fmMain1.KeyboardHook.InstallHook()
@@ -158,13 +158,8 @@ Public Class fmCCTV
 
     Sub DelUrlBtn_Click()
         On Error Resume Next
-        Dim allUrl As String = System.IO.File.ReadAllText(UrlPath, System.Text.Encoding.UTF8)
         Dim allUrlList() As String
-        allUrl = AllDelStr(allUrl, "http://")
-        ComboUrl.Text = AllDelStr(ComboUrl.Text, "http://")
-        If Microsoft.VisualBasic.Right(ComboUrl.Text, 1) = "/" Then ComboUrl.Text = ComboUrl.Text.Remove(ComboUrl.Text.Length - 1, 1)
-        allUrl = AllDelStr(allUrl, ComboUrl.Text)
-        System.IO.File.WriteAllText(UrlPath, allUrl, System.Text.Encoding.UTF8)
+        System.IO.File.WriteAllLines(UrlPath, OtherUrls(ComboUrl.Text), System.Text.Encoding.UTF8)
         allUrlList = System.IO.File.ReadAllLines(UrlPath, System.Text.Encoding.UTF8)
 
         Dim ComboAdd As Integer
@@ -183,9 +178,8 @@ Public Class fmCCTV
 
     Sub SaveUrlBtn_Click()
         On Error Resume Next
-        Dim allUrl As String = IO.File.ReadAllText(UrlPath, System.Text.Encoding.UTF8)
+        Dim allUrl As String = String.Join(vbNewLine, OtherUrls(ComboUrl.Text))
         Dim allUrlList() As String
-        allUrl = AllDelStr(allUrl, ComboUrl.Text)
         ' Each save appends a line break before the address; the blank lines this leaves are
         ' skipped when the list is rebuilt.
         allUrl = allUrl & vbNewLine & ComboUrl.Text
@@ -204,6 +198,15 @@ Public Class fmCCTV
             End If
         Next
     End Sub
+    ''' <summary>
+    ''' The lines of url.tab other than the given address, which matches with or without http:// and
+    ''' a closing "/".
+    ''' </summary>
+    Private Function OtherUrls(address As String) As String()
+        Dim chosen As String = address.Replace("http://", "").TrimEnd("/"c)
+        Return Array.FindAll(IO.File.ReadAllLines(UrlPath, Encoding.UTF8), Function(u) u.Replace("http://", "").TrimEnd("/"c) <> chosen)
+    End Function
+
     Sub Navigate1(sender As Object, e As EventArgs)
         On Error Resume Next
         Navigate(ComboUrl.Text)

@@ -59,6 +59,14 @@ Public Class fmDogEdit
 
     Private Sub EditSaveButton_Click(sender As Object, e As EventArgs) Handles EditSaveButton.Click
         SaveGlobalSetting2Dog(ckDogAutoAlarm.Checked.ToString, UdSec.Value.ToString)
+        ' RUN starts the @Dog program at GlobalSetting\@DogPath.
+        If ckEnableDog.Checked Then
+            If System.IO.File.Exists(DogApPath) Then
+                Process.Start(DogApPath)
+            Else
+                cMessagebox.Show(Lan_rStr59, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", ClickSound)
+            End If
+        End If
         DialogResult = DialogResult.OK
     End Sub
 

@@ -513,7 +513,23 @@ Public Class fmLogin
     End Sub
 
     Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
+        ClickSound = If(CheckBox1.Checked, "1", "0")
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\" & VendorName & "\Setting", "ClickSound", ClickSound)
+        Me.lbl3.Visible = CheckBox1.Checked
+    End Sub
 
+    ''' <summary>
+    ''' The first showing comes after the automatic login in Load and undoes its Hide: hidden here,
+    ''' the form comes back full screen when the main screen switches user.
+    ''' </summary>
+    Private Sub fmLogin_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        If fmMain1 IsNot Nothing Then Me.Hide()
+        Me.WindowState = FormWindowState.Normal
+        Me.Bounds = Screen.PrimaryScreen.Bounds
+    End Sub
+
+    Private Sub fmLogin_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Me.Visible Then CheckBox1.Checked = (ClickSound <> "0")
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
