@@ -576,12 +576,12 @@ Partial Module Module1
     End Class
 #Region "Directory"
     ''' <summary>
-    ''' Windows paths ignore case, so Dir_IRC and IRCBasePath, and Dir_Modules and the modules\
-    ''' paths, name the same folders.
+    ''' Dir_IRC and IRCBasePath, and Dir_Modules and the modules\ paths, name the same folders in
+    ''' the same case, also where paths do not ignore case.
     ''' </summary>
     Public Dir_FixPic As String = BasePath & "\FixPic"
-    Public Dir_IRC As String = BasePath & "\IRC"
-    Public Dir_Modules As String = BasePath & "\Modules"
+    Public Dir_IRC As String = BasePath & "\irc"
+    Public Dir_Modules As String = BasePath & "\modules"
     Public Dir_Nodes As String = BasePath & "\Nodes"
     Public Dir_Pic As String = BasePath & "\Pic"
     Public Dir_wave As String = BasePath & "\wave"
@@ -631,7 +631,7 @@ Partial Module Module1
     Public MultiTabPath As String
     Public SchTabPath As String   
     Public SerialDevicePath = BasePath & "\SerialDevice.tab"
-    Public SubClass1TabPath As String
+    Public SubClass1TabPath As String = SubClass1Path
     Public DogDataPath As String = BasePath & "\@dog.tab"
     Public DogApPath As String = "" '请看 frmLogin End of Source
     Public ZTriggerPath As String = BasePath & "\ZTrigger.tab"

@@ -653,7 +653,7 @@ Partial Module Module3
 
                             Try
                                 Counter += 1
-                                ReDim Preserve HomeIDsName(Counter)
+                                ReDim Preserve HomeIDsName(Counter - 1)
 
                                 HomeIDsName(Counter - 1).HomeID = Trim(FLines(1))
                                 HomeIDsName(Counter - 1).Name = Trim(FLines(2))
@@ -663,7 +663,6 @@ Partial Module Module3
 
                             End Try
                         Finally
-                            Counter += 1
                         End Try
 
                     End If

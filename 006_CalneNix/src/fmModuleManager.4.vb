@@ -202,7 +202,7 @@ Partial Public Class fmModuleManager
                                 gridZ2.Rows(gridZ2.RowCount - 1).Cells(5).Value = "BraraNix"
 
                                 gridZ2.Rows(gridZ2.RowCount - 1).Cells(4).Value = "-"
-                                gridZ2.Rows(gridZ2.RowCount - 1).Cells(6).Value = Image.FromFile(Application.StartupPath & "\\Z-WaveController.png")
+                                gridZ2.Rows(gridZ2.RowCount - 1).Cells(6).Value = Image.FromStream(File.OpenRead(Application.StartupPath & "\\Z-WaveController.png"))
 
                             Else
 
@@ -226,7 +226,7 @@ Partial Public Class fmModuleManager
                                                 ' under the startup folder. Otherwise the cell stays
                                                 ' empty.
                                                 If File.Exists(Application.StartupPath & "\\" & g.ImagePath) Then
-                                                    gridZ2.Rows(gridZ2.RowCount - 1).Cells(6).Value = Image.FromFile(Application.StartupPath & "\\" & g.ImagePath)
+                                                    gridZ2.Rows(gridZ2.RowCount - 1).Cells(6).Value = Image.FromStream(File.OpenRead(Application.StartupPath & "\\" & g.ImagePath))
                                                 End If
                                                 Exit For
                                             End If

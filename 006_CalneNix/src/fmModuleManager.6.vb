@@ -39,11 +39,11 @@ Partial Public Class fmModuleManager
                 For j = res.Length - 1 To 0 Step -1
                     If res(j).Contains("NodeID:" & id.PadLeft(3, "0")) And res(j).Contains("COMMAND_CLASS_SENSOR_MULTILEVEL.SENSOR_MULTILEVEL_REPORT, Value=01 42") Then
                         Dim r = Split(res(j), "Value=01 42 ")
-                        ' The value below is taken from the first token after the prefix and
-                        ' divided by 100 into a Single, so decimals are kept.
+                        ' The first two tokens after the prefix are the high and low byte; the
+                        ' value is divided by 100 into a Single, so decimals are kept.
                         Dim rr = Split(r(1), " ")
                         'TEMPERATURE_DEGREES_CELSIUS
-                        Dim bytedata As Single = CInt(Int32.Parse(rr(0), System.Globalization.NumberStyles.HexNumber) * 256 + Int32.Parse(rr(0), System.Globalization.NumberStyles.HexNumber)) / 100
+                        Dim bytedata As Single = CInt(Int32.Parse(rr(0), System.Globalization.NumberStyles.HexNumber) * 256 + Int32.Parse(rr(1), System.Globalization.NumberStyles.HexNumber)) / 100
                         ' Each sensor loop rescans the whole log on its own. Parts are appended in
                         ' the order P, T, H, L and joined with commas.
                         If nodeStatus <> "" Then
@@ -61,7 +61,7 @@ Partial Public Class fmModuleManager
                         ' percent, e.g. 25.7 becomes 26.
                         Dim rr = Split(r(1), " ")
                         'PERCENTAGE_VALUE Humidity
-                        Dim bytedata As Integer = (Int32.Parse(rr(0), System.Globalization.NumberStyles.HexNumber) * 256 + Int32.Parse(rr(0), System.Globalization.NumberStyles.HexNumber)) / 100
+                        Dim bytedata As Integer = (Int32.Parse(rr(0), System.Globalization.NumberStyles.HexNumber) * 256 + Int32.Parse(rr(1), System.Globalization.NumberStyles.HexNumber)) / 100
                         If nodeStatus <> "" Then
                             nodeStatus = nodeStatus & ",H" & bytedata.ToString & "%"
                         Else
@@ -75,7 +75,7 @@ Partial Public Class fmModuleManager
                         Dim r = Split(res(j), "Value=03 42 ")
                         Dim rr = Split(r(1), " ")
                         'PERCENTAGE_VALUE Light
-                        Dim bytedata As Integer = (Int32.Parse(rr(0), System.Globalization.NumberStyles.HexNumber) * 256 + Int32.Parse(rr(0), System.Globalization.NumberStyles.HexNumber)) / 100
+                        Dim bytedata As Integer = (Int32.Parse(rr(0), System.Globalization.NumberStyles.HexNumber) * 256 + Int32.Parse(rr(1), System.Globalization.NumberStyles.HexNumber)) / 100
                         If nodeStatus <> "" Then
                             nodeStatus = nodeStatus & ",L" & bytedata.ToString & "%"
                         Else

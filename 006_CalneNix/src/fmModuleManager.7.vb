@@ -319,9 +319,10 @@ Partial Public Class fmModuleManager
         For i = 0 To subClass1All2.Length - 1
             Dim d() As String = Split(subClass1All2(i), ",")
             Dim dd() As String = Split(subClass1All2(i), ",")
-            ' Only data lines are edited: more than 15 comma fields, not commented with "//",
-            ' first field "S" and last field "E". All other lines are written back unchanged.
-            If dd.Length > 15 And subClass1All2(i).StartsWith("//") = False Then
+            ' Only data lines are edited: at least 11 comma fields (as the reader takes them), not
+            ' commented with "//", first field "S" and last field "E". All other lines are written
+            ' back unchanged.
+            If dd.Length > 10 And subClass1All2(i).StartsWith("//") = False Then
                 If dd(0).ToUpper = "S" And dd(dd.Length - 1).ToUpper = "E" Then
 
                     If subClass1All2(i).Contains(zwaveName) Then
@@ -530,7 +531,7 @@ Partial Public Class fmModuleManager
         For i = 0 To subClass1All22.Length - 1
             Dim d() As String = Split(subClass1All22(i), ",")
             Dim dd() As String = Split(subClass1All22(i), ",")
-            If dd.Length > 15 And subClass1All22(i).StartsWith("//") = False Then
+            If dd.Length > 10 And subClass1All22(i).StartsWith("//") = False Then
 
                 If dd(0).ToUpper = "S" And dd(dd.Length - 1).ToUpper = "E" Then
                     ' The match needs the full "ID = n )( UZB = name" marker, so lines for the
@@ -598,13 +599,11 @@ Partial Public Class fmModuleManager
 
 
         For Each d As IDeviceInfo In Zwave.DocumentModel.Devices
-            ' For SN "ZE-SE8120" the id test is skipped, so the first device in the list decides
-            ' the IsListening check.
-            If d.Id.ToString = NumericUpDown1.Value.ToString Or tempZwaveDevice.SN = "ZE-SE8120" Then
+            If d.Id.ToString = NumericUpDown1.Value.ToString Then
 
-                ' Devices that are not listening, and SN "ZSS-1003", get a message instead of a
-                ' command.
-                If d.IsListening And tempZwaveDevice.SN <> "ZSS-1003" Then
+                ' Devices that are not listening (except SN "ZE-SE8120"), and SN "ZSS-1003", get a
+                ' message instead of a command.
+                If (d.IsListening Or tempZwaveDevice.SN = "ZE-SE8120") And tempZwaveDevice.SN <> "ZSS-1003" Then
 
                     If tempZwaveDevice.SN = "ZE-SE8120" Then
                         ' CByte raises OverflowException if the selected value is above 255.
@@ -651,10 +650,10 @@ Partial Public Class fmModuleManager
 
 
         For Each d As IDeviceInfo In Zwave.DocumentModel.Devices
-            If d.Id.ToString = NumericUpDown1.Value.ToString Or tempZwaveDevice.SN = "ZE-SE8120" Then
+            If d.Id.ToString = NumericUpDown1.Value.ToString Then
 
-                ' Here only IsListening is checked, and no SN is turned away.
-                If d.IsListening Then
+                ' Here only IsListening (or SN "ZE-SE8120") is checked, and no SN is turned away.
+                If d.IsListening Or tempZwaveDevice.SN = "ZE-SE8120" Then
 
                     If tempZwaveDevice.SN = "ZE-SE8120" Then
                         Zwave.MainForm.CalneNixSetNodeOnOff(False, CByte(NumericUpDown1.Value))

@@ -389,7 +389,7 @@ Partial Public Class fmModuleManager
             ' The array only grows when no existing line contains this home ID, so renaming a
             ' known controller keeps the line count. Every line that contains the ID is rewritten
             ' as "S,<homeID>,<name>,E".
-            ReDim Preserve myAllLine(myAllLine.Length + 1)
+            ReDim Preserve myAllLine(myAllLine.Length)
             myAllLine(myAllLine.Length - 1) = "S," & homeID & "," & homeName & ",E"
         End If
 
@@ -446,6 +446,7 @@ Partial Public Class fmModuleManager
 
     Private Sub btnSerialDeviceSave_Click(sender As Object, e As EventArgs) Handles btnSerialDeviceSave.Click
         SaveSerialDeviceGridDataInFile(SerialDevicePath)
+        ReadSerialDevice()
     End Sub
 
 

@@ -952,7 +952,7 @@ Partial Class fmModuleManager
         DataGridViewCellStyle4.SelectionBackColor = System.Drawing.Color.Bisque
         DataGridViewCellStyle4.SelectionForeColor = System.Drawing.Color.DimGray
         Me.gridZ2.RowsDefaultCellStyle = DataGridViewCellStyle4
-        Me.gridZ2.RowTemplate.Height = 24
+        Me.gridZ2.RowTemplate.Height = 30
         Me.gridZ2.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.gridZ2.Size = New System.Drawing.Size(1099, 277)
         Me.gridZ2.TabIndex = 50

@@ -24,6 +24,7 @@ Partial Class fmZWaveSetPIR_TEMP
     Private Sub InitializeComponent()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Button4 = New System.Windows.Forms.Button()
+        Me.Button1 = New System.Windows.Forms.Button()
         Me.NumericUpDown1 = New System.Windows.Forms.NumericUpDown()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
@@ -61,12 +62,24 @@ Partial Class fmZWaveSetPIR_TEMP
         Me.Button4.BackColor = System.Drawing.Color.DarkGray
         Me.Button4.Font = New System.Drawing.Font("微軟正黑體", 14.25!)
         Me.Button4.ForeColor = System.Drawing.Color.Black
-        Me.Button4.Location = New System.Drawing.Point(13, 181)
+        Me.Button4.Location = New System.Drawing.Point(245, 181)
         Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(456, 35)
+        Me.Button4.Size = New System.Drawing.Size(224, 35)
         Me.Button4.TabIndex = 38
         Me.Button4.Text = "OK"
         Me.Button4.UseVisualStyleBackColor = False
+        '
+        'Button1
+        '
+        Me.Button1.BackColor = System.Drawing.Color.DarkGray
+        Me.Button1.Font = New System.Drawing.Font("微軟正黑體", 14.25!)
+        Me.Button1.ForeColor = System.Drawing.Color.Black
+        Me.Button1.Location = New System.Drawing.Point(13, 181)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(224, 35)
+        Me.Button1.TabIndex = 37
+        Me.Button1.Text = "CANCEL"
+        Me.Button1.UseVisualStyleBackColor = False
         '
         'NumericUpDown1
         '
@@ -241,6 +254,7 @@ Partial Class fmZWaveSetPIR_TEMP
         Me.Controls.Add(Me.NumericUpDown1)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Button4)
+        Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.BraraNixCheckbox2)
         Me.Controls.Add(Me.BraraNixCheckbox1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
@@ -259,6 +273,7 @@ Partial Class fmZWaveSetPIR_TEMP
 
     Friend WithEvents Label1 As Label
     Friend WithEvents Button4 As Button
+    Friend WithEvents Button1 As Button
     Friend WithEvents NumericUpDown1 As NumericUpDown
     Friend WithEvents Label2 As Label
     Friend WithEvents Label3 As Label

@@ -25,7 +25,7 @@ Public Class fmZWaveSetPIR_TEMP
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         DialogResult = Windows.Forms.DialogResult.OK
     End Sub
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
