@@ -4,4 +4,11 @@
 ''' </summary>
 Public Class fmButtonEdit
 
+    ''' <summary>
+    ''' Opens the editor for the clicked function button (or its caption) of the main screen.
+    ''' </summary>
+    Public Sub EditButton(ByVal lbl As Object)
+    End Sub
+
+
 End Class

@@ -95,6 +95,9 @@ Public Class fmMain
         pnlOption.BringToFront()
         ' The trial counter counts minutes of use; DBModule1 keeps TrailCopyrighted from it.
         TimerTrail.Enabled = True
+        StartAutomation()
+        StartRemoteControl()
+        StartVoice()
     End Sub
 
     ''' <summary>
@@ -299,19 +302,6 @@ Public Class fmMain
     Public Function StrCheckChr(ByVal text As String) As Integer
         Return text.IndexOfAny("()@#$|;/\,=:".ToCharArray) + 1
     End Function
-
-    Public Sub GenShoot(ByVal shootObject As String, ByVal key As String)
-    End Sub
-
-    ''' <summary>
-    ''' Click of a function button or its caption: while the schedule editor waits for a button
-    ''' (SchEdit), the button's key "SN|name" goes to it.
-    ''' </summary>
-    Public Sub ShowGen(ByVal sender As Object, ByVal e As EventArgs)
-        If SchEdit Then
-            frmSch.lblClickRightButton.Text = sender.Tag
-        End If
-    End Sub
 
     ''' <summary>
     ''' Appends a page row to IncSubClass.tab below the last side-menu button, in the format
