@@ -32,7 +32,7 @@ namespace Winsock_Orcas
         readonly ConcurrentQueue<string> arrived = new ConcurrentQueue<string>();
         TcpListener listener;
         Socket socket;
-        SynchronizationContext ui;
+        Control ui;
 
         public int BufferSize { get; set; } = 8192;
         public bool LegacySupport { get; set; }
@@ -49,7 +49,7 @@ namespace Winsock_Orcas
         public void Listen(int port)
         {
             Close();
-            ui = SynchronizationContext.Current as WindowsFormsSynchronizationContext;
+            CaptureUiThread();
             LocalPort = port;
             var l = new TcpListener(IPAddress.Any, port);
             l.Server.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, true);
@@ -73,7 +73,7 @@ namespace Winsock_Orcas
         public void Accept(Socket client)
         {
             Close();
-            ui = SynchronizationContext.Current as WindowsFormsSynchronizationContext;
+            CaptureUiThread();
             lock (gate) { socket = client; }
             Attach(client);
         }
@@ -81,7 +81,7 @@ namespace Winsock_Orcas
         public void Connect(string host, int port)
         {
             Close();
-            ui = SynchronizationContext.Current as WindowsFormsSynchronizationContext;
+            CaptureUiThread();
             RemoteHost = host;
             RemotePort = port;
             var s = new Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp);
@@ -157,10 +157,22 @@ namespace Winsock_Orcas
             });
         }
 
+        // Events go to the WinForms thread that called Listen/Connect/Accept, through a handle made
+        // on that thread (Mono posts a WindowsFormsSynchronizationContext to the first UI thread only).
+        void CaptureUiThread()
+        {
+            ui = null;
+            if (SynchronizationContext.Current is WindowsFormsSynchronizationContext)
+            {
+                ui = new Control();
+                IntPtr handle = ui.Handle;
+            }
+        }
+
         void Raise(Action raise)
         {
-            SynchronizationContext context = ui;
-            if (context != null) context.Post(_ => raise(), null);
+            Control c = ui;
+            if (c != null) c.BeginInvoke(raise);
             else raise();
         }
 
