@@ -104,6 +104,7 @@ Partial Module Module3
                                                        lblSubClass1(y).CustomNameAndValue = Temp & "," & Humi
 
                                                    End Sub)
+                            fmMain1.SerialSensorValues(item, "Temp", Temp, "Humid", Humi, "Lux", Lum, "Pa", Atm)
 
 
                         Next
@@ -191,6 +192,7 @@ Partial Module Module3
                         y = item.SN
 
                         lblSubClass1(y).Invoke(Sub() lblSubClass1(y).CustomNameAndValue = CoValue)
+                        fmMain1.SerialSensorValues(item, "CO", CoValue)
                     Next
                     Debug.WriteLine(Temp)
                     Debug.WriteLine(Lum)
@@ -234,6 +236,7 @@ Partial Module Module3
 
                                 If lblSubClass1 IsNot Nothing Then
                                     lblSubClass1(y).Invoke(Sub() lblSubClass1(y).CustomNameAndValue = HumanStatus)
+                                    fmMain1.SerialSensorValues(item, "Human", HumanStatus)
                                 End If
 
                             Next
@@ -366,11 +369,11 @@ Partial Module Module3
                                 ' A "1" is prepended to the label's current value text.
                                 lblSubClass1(y.SubClassSn).Invoke(Sub() lblSubClass1(y.SubClassSn).CustomNameAndValue = lblSubClass1(y.SubClassSn).CustomNameAndValue.ToString.Insert(0, "1"))
                                 Application.DoEvents()
-                                ' Only the server type runs the scene; other types just update the
-                                ' label.
-                                If UserType = cControllerOrServerORAdvance.ServerType Then
+                                ' Only the server type runs the scene, while the button's triggers are
+                                ' armed (security mode); otherwise just the label changes.
+                                If UserType = cControllerOrServerORAdvance.ServerType AndAlso fmMain1.IsArmed(y.SubClassSn) Then
 
-                                    ShootBySubclassSn(y.SubClassSn)
+                                    fmMain1.Invoke(Sub() ShootBySubclassSn(y.SubClassSn))
                                 End If
 
                             End If
