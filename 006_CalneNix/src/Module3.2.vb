@@ -60,7 +60,7 @@ Partial Module Module3
                     ' The resource name must equal the project's root namespace plus the embedded
                     ' file name. GetManifestResourceStream returns Nothing for an unknown name,
                     ' and the failure is then caught below.
-                    Dim s1 As Stream = fmMain.GetType.Assembly.GetManifestResourceStream(resourcename)
+                    Dim s1 As Stream = currentAssembly.GetManifestResourceStream(resourcename)
                     Dim bytesRead As Integer
                     Dim fs As New FileStream(BasePath & "\centerdb.sdf", FileMode.OpenOrCreate)
                     ' The copy runs one byte per iteration, s1.Length times in all. OpenOrCreate

@@ -78,7 +78,9 @@ Partial Module Module3
                                     SubClass1Content(i).sFunction(j1).ModuleID = buf1(0)
                                     ' Worked case: entry "M$F1$F2@a@b@c@d@e@N" gives ModuleID "M",
                                     ' FunctionID ("F1", "F2") from the part before the first "@",
-                                    ' and name "N" from the seventh "@" part.
+                                    ' DelayID from the second "@" part split on "$" ("a": the
+                                    ' milliseconds to wait after F1) and name "N" from the seventh
+                                    ' "@" part.
                                     Dim buf11 = Split(Trim(tab3(j1)), "@")
                                     Dim buf111 = Split(Trim(buf11(0)), "$")
                                     ReDim SubClass1Content(i).sFunction(j1).FunctionID(buf111.Length - 2)
@@ -89,6 +91,7 @@ Partial Module Module3
                                         SubClass1Content(i).sFunction(j1).FunctionID(j2 - 1) = buf111(j2)
 
                                     Next
+                                    SubClass1Content(i).sFunction(j1).DelayID = Split(buf11(1), "$")
                                 End If
                             Next
                         End If
