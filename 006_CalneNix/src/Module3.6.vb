@@ -261,7 +261,7 @@ Partial Module Module3
                 End If
 
                 If SubClass1Content(i).SerialDevice_IsEnable = True Then
-                    ' If no serial device has this Uuid, the device is skipped with no log entry.
+                    ' If no serial device has this Guid, the device is skipped with no log entry.
                     Dim Device As SerialDevice = AllSerialDevice.Find(Function(f) f.Guid = SubClass1Content(i).SerialDevice_Guid)
                     If Device IsNot Nothing Then
                         Dim SerialPort As New RJCP.IO.Ports.SerialPortStream(Device.PortName, Integer.Parse(Device.Baudrate), 8, RJCP.IO.Ports.Parity.None, RJCP.IO.Ports.StopBits.One)

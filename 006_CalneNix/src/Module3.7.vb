@@ -104,10 +104,11 @@ Partial Module Module3
                                                        lblSubClass1(y).CustomNameAndValue = Temp & "," & Humi
 
                                                    End Sub)
-                            fmMain1.SerialSensorValues(item, "Temp", Temp, "Humid", Humi, "Lux", Lum, "Pa", Atm)
+                            fmMain1.SerialSensorValues(item, "T", Temp, "H", Humi, "L", Lum, "P", Atm)
 
 
                         Next
+                        fmMain1.BeginInvoke(Sub() ShowSensorStatus(Subclass, Temp & "," & Humi & "," & Lum & "," & Atm))
 
                     End If
 
@@ -168,6 +169,7 @@ Partial Module Module3
                         ' decimal values from bytes 12 to 15, then the five 16-bit values.
                         lblSubClass1(y).Invoke(Sub() lblSubClass1(y).CustomNameAndValue = String.Join(",", SensorValues))
                     Next
+                    fmMain1.BeginInvoke(Sub() ShowSensorStatus(Subclass, String.Join(",", SensorValues)))
                     Debug.WriteLine(Temp)
                     Debug.WriteLine(Lum)
                     Debug.WriteLine(Humi)
@@ -194,6 +196,7 @@ Partial Module Module3
                         lblSubClass1(y).Invoke(Sub() lblSubClass1(y).CustomNameAndValue = CoValue)
                         fmMain1.SerialSensorValues(item, "CO", CoValue)
                     Next
+                    fmMain1.BeginInvoke(Sub() ShowSensorStatus(Subclass, CoValue))
                     Debug.WriteLine(Temp)
                     Debug.WriteLine(Lum)
                     Debug.WriteLine(Humi)
@@ -236,10 +239,11 @@ Partial Module Module3
 
                                 If lblSubClass1 IsNot Nothing Then
                                     lblSubClass1(y).Invoke(Sub() lblSubClass1(y).CustomNameAndValue = HumanStatus)
-                                    fmMain1.SerialSensorValues(item, "Human", HumanStatus)
+                                    fmMain1.SerialSensorValues(item, "HUMAN", HumanStatus)
                                 End If
 
                             Next
+                            fmMain1.BeginInvoke(Sub() ShowSensorStatus(Subclass, HumanStatus))
                         End If
 
                     End If
@@ -331,6 +335,7 @@ Partial Module Module3
                             End If
 
                         Next
+                        fmMain1.BeginInvoke(Sub() ShowSensorStatus(Subclass, String.Join(",", DimmerLevels)))
 
                     End If
                 End If
@@ -373,7 +378,7 @@ Partial Module Module3
                                 ' armed (security mode); otherwise just the label changes.
                                 If UserType = cControllerOrServerORAdvance.ServerType AndAlso fmMain1.IsArmed(y.SubClassSn) Then
 
-                                    fmMain1.Invoke(Sub() ShootBySubclassSn(y.SubClassSn))
+                                    fmMain1.BeginInvoke(Sub() ShootBySubclassSn(y.SubClassSn))
                                 End If
 
                             End If

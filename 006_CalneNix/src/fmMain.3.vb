@@ -153,10 +153,9 @@ Partial Class fmMain
     End Sub
 
     ''' <summary>
-    ''' Runs an automatic shot of a button when its triggers are armed (on the screen's thread).
+    ''' Runs an automatic shot of a button when its triggers are armed.
     ''' </summary>
     Private Function ArmedShoot(ByVal g As sGenContent) As Boolean
-        If InvokeRequired Then Return Invoke(Function() ArmedShoot(g))
         If Not IsArmed(g.SN) Then Return False
         GenShoot("", g.SN & "|" & g.cName)
         Return True
@@ -274,7 +273,8 @@ Partial Class fmMain
     ''' <summary>
     ''' A sensor condition (ButtonSerialDeviceSensorPath.tab field 4, from the fmSerialSet* dialogs):
     ''' items "name op number" joined by "&amp;", all of which must hold; op is &gt;, &lt; or =;
-    ''' names Temp, Humid, Lux, Pa (GY-39), CO (CJ-200B), Human (DL-S24G: 0 someone, 1 nobody).
+    ''' names T, H, L, P (GY-39 temperature, humidity, lux, pressure), CO (CJ-200B), HUMAN (DL-S24G:
+    ''' 0 someone there, 1 nobody, as HandleComPortRecData decodes it).
     ''' nameValue holds the decoded values as name, value, name, value ...; "" never holds.
     ''' </summary>
     Public Shared Function SensorConditionMet(ByVal condition As String, ByVal ParamArray nameValue() As Object) As Boolean
@@ -290,10 +290,15 @@ Partial Class fmMain
     End Function
 
     ''' <summary>
-    ''' Called by HandleComPortRecData for each button bound to a sensor, with the decoded values:
-    ''' the button fires when its condition starts to hold.
+    ''' Called by HandleComPortRecData (on the port's thread) for each button bound to a sensor,
+    ''' with the decoded values: on the screen's thread, the button fires when its condition starts
+    ''' to hold.
     ''' </summary>
     Public Sub SerialSensorValues(ByVal g As sGenContent, ByVal ParamArray nameValue() As Object)
+        If InvokeRequired Then
+            BeginInvoke(Sub() SerialSensorValues(g, nameValue))
+            Exit Sub
+        End If
         If Not IsOn(g.SerialDevice_IsEnable) Then Exit Sub
         Dim met As Boolean = SensorConditionMet(g.SerialDevice_TriggerCondition, nameValue)
         If met AndAlso Not g.SerialDevice_Type_IsActivate AndAlso ArmedShoot(g) Then g.SerialDevice_Type_IsActivateDateTime = Now

@@ -175,7 +175,7 @@ Public Class AutomationTests
         Try
             File.WriteAllText(ZTriggerPath, "S,8,,x,x,,False,x,COM7,HELLO,9600,x,True,x,HELLO,door,30,,,0,,,0,,,0,False,E")
             File.WriteAllText(SerialDevicePath, "gy,sensor,GY_39_4In1,COM8,9600,desc,01,guid-gy")
-            File.WriteAllText(ButtonSerialDeviceSensorPath, "S,5,True,guid-gy,Temp>25&Humid<60,E")
+            File.WriteAllText(ButtonSerialDeviceSensorPath, "S,5,True,guid-gy,T>25&H<60,E")
             ReadSerialDevice()
             ReadSubClass12SubClass1Content(SubClass1Path)
             InitAllComport()
@@ -211,14 +211,14 @@ Public Class AutomationTests
     End Sub
 
     <Theory>
-    <InlineData("Temp>25&Humid<60", 26.0, 55.0, True)>
-    <InlineData("Temp>25&Humid<60", 26.0, 65.0, False)>
-    <InlineData("Temp<25", 26.0, 55.0, False)>
-    <InlineData("Humid=55", 26.0, 55.0, True)>
+    <InlineData("T>25&H<60", 26.0, 55.0, True)>
+    <InlineData("T>25&H<60", 26.0, 65.0, False)>
+    <InlineData("T<25", 26.0, 55.0, False)>
+    <InlineData("H=55", 26.0, 55.0, True)>
     <InlineData("CO>50", 26.0, 55.0, False)>
     <InlineData("", 26.0, 55.0, False)>
     Public Sub SensorConditionsHoldWhenAllTheirItemsDo(condition As String, temp As Double, humid As Double, met As Boolean)
-        Assert.Equal(met, fmMain.SensorConditionMet(condition, "Temp", temp, "Humid", humid))
+        Assert.Equal(met, fmMain.SensorConditionMet(condition, "T", temp, "H", humid))
     End Sub
 
     <Fact>
