@@ -35,9 +35,7 @@ Public Class fmLeftButtonEdit
             End If
         Catch ex As Exception
             debugAP(ex)
-            ' Any failure in the lookup, such as a Tag of Nothing, resets FirstPage to empty and
-            ' unchecks Home.
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\" & VendorName & "\Setting", "FirstPage", "")
+            ' Any failure in the lookup, such as a Tag of Nothing, unchecks Home; FirstPage stays.
             ckIsHome.Checked = False
         End Try
         ' EditLeftTxt_TextChanged chooses the property by finding Left, Top, Width or Height in
@@ -807,7 +805,7 @@ Public Class fmLeftButtonEdit
         NowINCSubClass = TitleLabel.Text
         fmMain1.FuncDesc.Text = "Saved"
 
-        fmButtonEdit.EditLabel.Text = ""
+        EditLabel.Text = ""
 
         fmMain1.TimerPBar.Enabled = False
         fmMain1.Enabled = True

@@ -449,8 +449,7 @@ Public Class fmMain
     End Sub
 
     Private Sub btnAddRightButton2_Click(sender As Object, e As EventArgs) Handles btnAddRightButton2.Click
-        m_fmButtonEdit.Show()
-        m_fmButtonEdit.BringToFront()
+        m_fmButtonEdit.AddButton()
     End Sub
 
     Private Sub btnPower_Click(sender As Object, e As EventArgs) Handles btnShutdown.Click, btnRestart.Click, btnLogOff.Click
