@@ -183,15 +183,30 @@ Partial Class fmMain
     End Function
 
     ''' <summary>
-    ''' True when a condition reached its value just now (its status changed to it; the first
-    ''' status read after loading, "-1" before, is no change) and the conditions hold together:
-    ''' both for AND, either for OR.
+    ''' Whether a node status meets a trigger value: the same text, or, for the composite statuses
+    ''' of sensor nodes ("P255,T26.5°C,H55%"), the terms of fmZWaveSetPIR_TEMP ("P255", "T&gt;25",
+    ''' joined by "&amp;") read as SensorConditionMet reads them.
+    ''' </summary>
+    Public Shared Function ZValueMet(ByVal status As String, ByVal value As String) As Boolean
+        If status = "" OrElse status = "-1" Then Return False
+        If status = value Then Return True
+        Dim nameValue As New List(Of Object)
+        For Each m As Match In Regex.Matches(status, "([A-Z]+)(-?[\d.]+)")
+            nameValue.AddRange({m.Groups(1).Value, Val(m.Groups(2).Value)})
+        Next
+        Return SensorConditionMet(Regex.Replace(value & "", "(^|&)\s*([A-Z]+)(?=-?[\d.])", "$1$2="), nameValue.ToArray)
+    End Function
+
+    ''' <summary>
+    ''' True when a condition is met now and was not with the status read before it (the first
+    ''' read after loading, "-1" before, is no change), and the conditions hold together: both for
+    ''' AND, either for OR.
     ''' </summary>
     Public Shared Function ZTriggerFires(ByVal previous() As String, ByVal status() As String, ByVal value() As String, ByVal operation As String) As Boolean
         Dim edge As Boolean, met(status.Length - 1) As Boolean
         For k As Integer = 0 To status.Length - 1
-            met(k) = status(k) <> "" AndAlso status(k) = value(k)
-            edge = edge Or (met(k) And previous(k) <> status(k) And previous(k) <> "-1")
+            met(k) = ZValueMet(status(k), value(k))
+            edge = edge Or (met(k) AndAlso previous(k) <> "-1" AndAlso Not ZValueMet(previous(k), value(k)))
         Next
         Return edge AndAlso If(operation = "OR", met.Contains(True), Not met.Contains(False))
     End Function

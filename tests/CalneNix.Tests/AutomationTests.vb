@@ -113,16 +113,19 @@ Public Class AutomationTests
     End Sub
 
     <Theory>
-    <InlineData("-1,-1", "255,0", "255,0", "AND", False)>
-    <InlineData("0,0", "255,0", "255,0", "AND", True)>
-    <InlineData("0,0", "255,255", "255,0", "AND", False)>
-    <InlineData("255,0", "255,0", "255,0", "AND", False)>
-    <InlineData("255,0", "255,255", "255,255", "AND", True)>
-    <InlineData("0,0", "255,255", "255,0", "OR", True)>
-    <InlineData("255,0", "255,255", "255,255", "OR", True)>
-    <InlineData("255,0", "255,0", "255,255", "OR", False)>
+    <InlineData("-1|-1", "255|0", "255|0", "AND", False)>
+    <InlineData("0|0", "255|0", "255|0", "AND", True)>
+    <InlineData("0|0", "255|255", "255|0", "AND", False)>
+    <InlineData("255|0", "255|0", "255|0", "AND", False)>
+    <InlineData("255|0", "255|255", "255|255", "AND", True)>
+    <InlineData("0|0", "255|255", "255|0", "OR", True)>
+    <InlineData("255|0", "255|255", "255|255", "OR", True)>
+    <InlineData("255|0", "255|0", "255|255", "OR", False)>
+    <InlineData("P0,T20°C", "P255,T26.5°C,H55%", "P255&T>25", "", True)>
+    <InlineData("P255,T24°C", "P255,T26°C", "T>25", "", True)>
+    <InlineData("P255,T26°C", "P255,T27°C", "T>25", "", False)>
     Public Sub ZTriggerFiresOnAnEdgeOfItsConditions(previous As String, status As String, value As String, operation As String, fires As Boolean)
-        Assert.Equal(fires, fmMain.ZTriggerFires(previous.Split(","c), status.Split(","c), value.Split(","c), operation))
+        Assert.Equal(fires, fmMain.ZTriggerFires(previous.Split("|"c), status.Split("|"c), value.Split("|"c), operation))
     End Sub
 
     <Fact>
