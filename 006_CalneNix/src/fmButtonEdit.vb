@@ -16,8 +16,8 @@ Imports CustomMessageBox
 ''' - trigger value of a PIR/temperature node (fmZWaveSetPIR_TEMP): "P&lt;n&gt;", "T&gt;&lt;n&gt;" or "T&lt;&lt;n&gt;",
 '''   joined by "&amp;" when both are set; other nodes: the status value as typed;
 ''' - serial-device condition (fmSerialSet* dialogs), terms joined by "&amp;": GY-39 "T&gt;25.5",
-'''   "H&lt;60", "L&gt;100", "P&gt;1000"; CJ-200B "CO&gt;50"; DL-S24G "HUMAN=1"; HD4504M dimmer the shown
-'''   channels "CH1", "CH3";
+'''   "H&lt;60", "L&gt;100", "P&gt;1000"; CJ-200B "CO&gt;50"; DL-S24G "HUMAN=0" (someone there, as
+'''   HandleComPortRecData decodes it); HD4504M dimmer the shown channels "CH1", "CH3";
 ''' - HotKey.tab: the key as KeysConverter writes it ("Ctrl+F5"), as fmFunctionKeySetting shows it.
 ''' </summary>
 Public Class fmButtonEdit
@@ -477,7 +477,7 @@ Public Class fmButtonEdit
                 Next
             End With
         Else
-            terms.Add("HUMAN=1")
+            terms.Add("HUMAN=0")
         End If
         Return String.Join("&", terms)
     End Function
