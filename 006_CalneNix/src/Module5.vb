@@ -52,11 +52,11 @@ Module Module5
         ' does the same on non-numeric text. The exception propagates, and initialTTsEngine
         ' catches it and skips the welcome.
         SR_IsConfirm = Boolean.Parse(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" & VendorName & "\Setting", "SR_IsConfirm", "True"))
-        If SR_Timeout < 1 And SR_Timeout > fmSpeechSetting.TrackBar1.Maximum Then
+        SR_Timeout = Integer.Parse(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" & VendorName & "\Setting", "SR_Timeout", "20"))
+        If SR_Timeout < 1 Or SR_Timeout > fmSpeechSetting.TrackBar1.Maximum Then
             SR_Timeout = 20
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\" & VendorName & "\Setting", "SR_Timeout", SR_Timeout.ToString, Microsoft.Win32.RegistryValueKind.String)
         End If
-        SR_Timeout = Integer.Parse(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" & VendorName & "\Setting", "SR_Timeout", "20"))
     End Sub
     Public Sub initialTTsEngine(ByVal language As String)
         Try
@@ -421,14 +421,14 @@ Module Module5
 
             End If
             Dim replycontent As String = ""
-            If e.Result.Text = SR_CancelCmd Then
+            If MyLangSetting <> "ENG" And e.Result.Text = SR_CancelCmd Then
                 replycontent = "已取消"
 
-            ElseIf e.Result.Text.ToUpper = SR_ConfirmCmd Then
+            ElseIf MyLangSetting <> "ENG" And e.Result.Text = SR_ConfirmCmd Then
                 replycontent = "已完成"
-            ElseIf e.Result.Text.ToUpper = SR_CancelCmd Then
+            ElseIf e.Result.Text.ToUpper = SR_CancelCmd.ToUpper Then
                 replycontent = "Cancelled"
-            ElseIf e.Result.Text.ToUpper = SR_ConfirmCmd Then
+            ElseIf e.Result.Text.ToUpper = SR_ConfirmCmd.ToUpper Then
                 replycontent = "Done"
             End If
             Speak(replycontent)

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Threading
 
 Module ModuleAITek
-    Public AITekWaveFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86) & "\BraraNix\" & VendorName & "\aitek"
+    Public AITekWaveFolder As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles & "\BraraNix\" & VendorName & "\aitek"
     Public AITekWaveExe As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonProgramFiles) & "\BraraNix\" & VendorName & "\aitek\awaken.exe"
 
     Public CmdWater As New System.IO.FileSystemWatcher
@@ -19,7 +19,7 @@ Module ModuleAITek
             CmdWater = Nothing
             CmdWater = New FileSystemWatcher
             With CmdWater
-                .Path = AITekWaveFolder
+                .Path = AITekWaveFolder.Replace("\", IO.Path.DirectorySeparatorChar)
                 .NotifyFilter = (NotifyFilters.LastWrite)
                 .Filter = "cmd.log"
                 .IncludeSubdirectories = False
@@ -39,7 +39,7 @@ Module ModuleAITek
             Dim newProcessStartInfo As New ProcessStartInfo()
             newProcessStartInfo.WorkingDirectory = AITekWaveFolder
 
-            newProcessStartInfo.FileName = "awaken.exe"
+            newProcessStartInfo.FileName = AITekWaveFolder & "\awaken.exe"
             ' This asks for elevation and depends on shell execution, which is the default on this
             ' framework.
             newProcessStartInfo.Verb = "runas"
@@ -52,6 +52,8 @@ Module ModuleAITek
 
     End Sub
 
+    ' One event at a time (Mono raises them on several threads at once), so repeats of a write are dropped below.
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)>
     Public Sub CmdWater_Changed(sender As Object, e As System.IO.FileSystemEventArgs)
         ' A write can raise several Changed events and may still hold the file; up to ten attempts
         ' 100 ms apart (about one second) retry after read errors.

@@ -54,8 +54,15 @@ Module ModuleNet
     Private Sub MqttClient_ConnectionClosed(ByVal sender As Object, ByVal e As EventArgs) Handles MqttClient.ConnectionClosed
 
         liveCenterLog.Info("MqttClient_ConnectionClosed")
-        Threading.Thread.Sleep(2000)
-        initMqttClient(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" + VendorName + "\Setting", "TMallToken", ""))
+        Do
+            Threading.Thread.Sleep(2000)
+            Try
+                initMqttClient(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" + VendorName + "\Setting", "TMallToken", ""))
+                Exit Do
+            Catch ex As Exception
+                liveCenterLog.Error(ex)
+            End Try
+        Loop
     End Sub
 
     Private Sub MqttClient_MqttMsgPublishReceived(ByVal sender As Object, ByVal e As MqttMsgPublishEventArgs) Handles MqttClient.MqttMsgPublishReceived
@@ -235,7 +242,7 @@ Module ModuleNet
 
         IO.File.WriteAllText(nodejsAppFile, Node.Default.app_js.Replace("CalneNixWebPort", webPort))
         Dim password As String = EverEncode.TurnUncode(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" + VendorName + "\PW", "AdvUser", ""))
-        IO.File.WriteAllText(nodejsConfigFile, Node.Default.config_js.Replace("CalneNixPassword", password).Replace("CalneNixAccount", "admin").Replace("CalneNixPort", listenPort))
+        IO.File.WriteAllText(nodejsConfigFile, Node.Default.config_js.Replace("CalneNixPassword", password).Replace("CalneNixAccount", "admin").Replace("HomeCenterPort", listenPort))
 
         Dim nodejsInfo As New ProcessStartInfo(nodejsFile)
         nodejsInfo.WorkingDirectory = IO.Path.GetDirectoryName(nodejsFile)
@@ -293,6 +300,7 @@ Module ModuleNet
         Dim server_install_file As String = "http://www.relay.example:25115/update_hc/CalneNix.msi"
         Dim local_install_file As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles + "\Common Files\" + VendorName + "\CalneNix.msi"
         AddHandler wc.DownloadFileCompleted, AddressOf wc_DownloadFileCompleted
+        wc.DownloadFileAsync(New Uri(server_install_file), local_install_file)
     End Sub
 
     Private Sub bw_RunWorkerCompleted(ByVal sender As Object,

@@ -363,6 +363,7 @@ Public Class fmMain
         End If
         MyLanguage()
         MyFormLanguage()
+        VoiceLanguageChanged()
     End Sub
 
     Private Sub lblSound2_Click(sender As Object, e As EventArgs) Handles lblSound2.Click

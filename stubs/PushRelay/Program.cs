@@ -3,7 +3,9 @@
 // It delivers nothing: each request is appended, decoded, as one line
 // "path<TAB>message<TAB>registration_ids" to the file named by the environment variable
 // PUSH_RELAY_LOG (default: push-relay.log in the temp folder), and answered 200 with the number
-// of phones it was addressed to; any other path gets 404.
+// of phones it was addressed to. It also stands in for the update server that updateMain
+// (ModuleNet) reaches at www.relay.example:25115: GET /update_hc/<name> is answered with the file
+// <name> (version.txt, CalneNix.msi, ...) of the folder named by UPDATE_FILES_DIR. Any other path gets 404.
 // Usage: mono PushRelay.exe [port]   (listens on 127.0.0.1, port 25115 by default)
 using System;
 using System.IO;
@@ -51,7 +53,17 @@ namespace PushRelay
                     var query = (q < 0 ? "" : target.Substring(q + 1)).Split('&').Select(p => p.Split(new[] { '=' }, 2))
                         .Where(p => p.Length == 2).ToDictionary(p => Uri.UnescapeDataString(p[0]), p => Uri.UnescapeDataString(p[1].Replace('+', ' ')));
                     string status, body;
-                    if (Paths.Contains(path))
+                    string updates = Environment.GetEnvironmentVariable("UPDATE_FILES_DIR") ?? "";
+                    string file = path.StartsWith("/update_hc/") ? Path.Combine(updates, Path.GetFileName(path)) : "";
+                    byte[] data = null;
+                    if (updates != "" && File.Exists(file))
+                    {
+                        status = "200 OK";
+                        body = "";
+                        data = File.ReadAllBytes(file);
+                        Console.WriteLine(path + " -> " + data.Length + " bytes");
+                    }
+                    else if (Paths.Contains(path))
                     {
                         string message, ids;
                         query.TryGetValue("message", out message);
@@ -69,7 +81,7 @@ namespace PushRelay
                         status = "404 Not Found";
                         body = "not found";
                     }
-                    byte[] data = Encoding.UTF8.GetBytes(body);
+                    data = data ?? Encoding.UTF8.GetBytes(body);
                     byte[] head = Encoding.ASCII.GetBytes("HTTP/1.1 " + status + "\r\nContent-Type: text/plain; charset=utf-8\r\nContent-Length: " + data.Length + "\r\nConnection: close\r\n\r\n");
                     stream.Write(head, 0, head.Length);
                     stream.Write(data, 0, data.Length);

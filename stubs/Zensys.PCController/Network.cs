@@ -27,8 +27,10 @@ namespace Zensys.PCController.Controllers
                 if (string.IsNullOrEmpty(path)) path = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "zwave-network.txt");
                 timer = new Timer { Interval = 1000 };
                 timer.Tick += (s, e) => Poll();
-                timer.Start();
             }
+            // The looks at the file run on the thread of the latest start (the program's UI thread).
+            timer.Stop();
+            timer.Start();
             Poll();
             Stick stick = Sticks.FirstOrDefault(s => s.Log == null);
             if (stick == null) return null;

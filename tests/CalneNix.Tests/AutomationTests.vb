@@ -10,7 +10,6 @@ Imports BraraNix.ZWave.DeviceDB
 ' sensors on socat pseudo-terminals, hotkeys, security modes. A shot is seen in ShootLog.txt.
 <Collection("MainScreen")>
 Public Class AutomationTests
-    Implements IClassFixture(Of MainScreen)
     Private ReadOnly f As fmMain
 
     Public Sub New(screen As MainScreen)
@@ -78,12 +77,12 @@ Public Class AutomationTests
         End If
         Dim level = Sub(hex As String) File.WriteAllText(net, "controller C0FFEE01" & vbLf & "controller 0BADCAFE" & vbLf & "controller 5EED0001" & vbLf & "node 5 BINARY_SWITCH SWITCH listening level=" & hex & vbLf)
         level("00")
-        Do While fmModuleManager1.GetZWaveControllerByHomeID("5EED0001") Is Nothing
+        Do
             Dim m As New Zensys.PCController.Controllers.ControllerManager
             m.Start(fmModuleManager1, fmMain1, Nothing)
-            Assert.NotNull(m.DocumentModel.Controller)
-            ZWaveAllControllerManagers.Add(m)
-        Loop
+            ' With every controller taken, the file's lines went to the ones started before (in order).
+            If m.DocumentModel.Controller Is Nothing Then Assert.NotNull(fmModuleManager1.GetZWaveControllerByHomeID("5EED0001")) Else ZWaveAllControllerManagers.Add(m)
+        Loop While fmModuleManager1.GetZWaveControllerByHomeID("5EED0001") Is Nothing
         Dim log As TextBox = fmModuleManager1.GetZWaveControllerByHomeID("5EED0001").LogForm.txtLog
         Directory.CreateDirectory(ZWaveDeviceDataPath)
         XMLHandle.SerializeToXml(ZWaveDeviceDataPath & "\id_5_type_BINARY_SWITCH_.xml_5EED0001.xml", New ZDevice With {.SN = "SWITCH"})

@@ -9,7 +9,7 @@ Imports CalneNix
 ' deleted.
 <Collection("MainScreen")>
 Public Class ButtonEditorTests
-    Implements IClassFixture(Of MainScreen), IDisposable
+    Implements IDisposable
     Private ReadOnly f As fmMain
     Private ReadOnly ed As fmButtonEdit
 

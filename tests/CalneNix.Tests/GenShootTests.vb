@@ -10,12 +10,13 @@ Imports CalneNix
 ' relay. Each test writes its button into SubClass1.tab and reads it back with the program's reader.
 <Collection("MainScreen")>
 Public Class GenShootTests
-    Implements IClassFixture(Of MainScreen), IDisposable
+    Implements IDisposable
     Private ReadOnly f As fmMain
     Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "calnenix-shoot-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly savedEnv As New Dictionary(Of String, String)
     Private ReadOnly savedShootLog As String = ShootLogPath
     Private ReadOnly started As New List(Of Process)
+    Private ReadOnly savedButtons As String = File.ReadAllText(SubClass1Path)
 
     Public Sub New(screen As MainScreen)
         f = screen.Form
@@ -42,6 +43,8 @@ Public Class GenShootTests
             Environment.SetEnvironmentVariable(v.Key, v.Value)
         Next
         ShootLogPath = savedShootLog
+        File.WriteAllText(SubClass1Path, savedButtons)
+        ReadSubClass12SubClass1Content(SubClass1Path)
         Directory.Delete(dir, True)
     End Sub
 
@@ -89,7 +92,7 @@ Public Class GenShootTests
     <Fact>
     Public Sub ZWaveOnSwitchesTheNode()
         ' The controller stand-in reads the network file named at its first start in this process.
-        Dim netFile As String = If(Environment.GetEnvironmentVariable("ZWAVE_NETWORK_FILE"), Path.Combine(dir, "zwave.txt"))
+        Dim netFile As String = If(Environment.GetEnvironmentVariable("ZWAVE_NETWORK_FILE"), Path.Combine(Path.GetTempPath(), "calnenix-zwave-" & Guid.NewGuid().ToString("N") & ".txt"))
         Environment.SetEnvironmentVariable("ZWAVE_NETWORK_FILE", netFile)
         ' Earlier starts in this process hold the first controllers: every one has node 5.
         File.WriteAllText(netFile, String.Concat(Enumerable.Range(1, 6).Select(Function(i) "controller 5EED000" & i & vbLf & "node 5 SWITCH_BINARY ZW-X listening level=00" & vbLf)))
@@ -104,7 +107,7 @@ Public Class GenShootTests
             Assert.StartsWith("node 5 ", lines(lines.IndexOf("controller " & home) + 1))
             Assert.Contains("level=FF", lines(lines.IndexOf("controller " & home) + 1))
         Finally
-            ZWaveAllControllerManagers.Remove(m)
+            ' The controller stays started, as in the program (its line is the third for the automation tests).
             If Not netFile.StartsWith(dir) Then File.WriteAllText(netFile, "")
         End Try
     End Sub
@@ -217,7 +220,7 @@ Public Class GenShootTests
         Dim shot As CoreData.CoreDataDetail = CoreData2.CoreDataDetails.Last
         Assert.Equal(3, shot.incbtnID)
         Assert.Equal("hotkey", shot.ShootObject)
-        Assert.Contains("""ShootObject"":""hotkey""", Query(db, "select button_jsondata from ActionLog2 where button_id = 3 and button_name = 'Lamp'"))
+        Assert.Contains("""ShootObject"":""hotkey""", Query(db, "select button_jsondata from ActionLog2 where button_id = 3 and button_name = 'Lamp' order by rowid desc"))
         Assert.Equal(3L, Query(BasePath & "\centerdb.sdf", "select f_buttonIndex from t_action where f_buttonName = 'Lamp'"))
     End Sub
 

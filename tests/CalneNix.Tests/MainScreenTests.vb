@@ -51,13 +51,14 @@ Public Class MainScreen
     End Sub
 End Class
 
+' The program makes its main screen once (fmLogin.CheckPW): one for all the classes that use it.
 <CollectionDefinition("MainScreen", DisableParallelization:=True)>
 Public Class MainScreenCollection
+    Implements ICollectionFixture(Of MainScreen)
 End Class
 
 <Collection("MainScreen")>
 Public Class MainScreenTests
-    Implements IClassFixture(Of MainScreen)
     Private ReadOnly f As fmMain
 
     Public Sub New(screen As MainScreen)

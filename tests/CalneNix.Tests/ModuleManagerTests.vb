@@ -4,6 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 Imports CalneNix
 Imports BraraNix.ZWave.DeviceDB
+<Assembly: TestCollectionOrderer("CalneNix.Tests.ModuleManagerFirst", "CalneNix.Tests")>
 
 ' The Module Manager as fmLogin.CheckPW leaves it: the Z-Wave controllers started as OpenZForm
 ' starts them, on the controller stand-in's network file (controllers C0FFEE01 and 0BADCAFE), and
@@ -61,6 +62,15 @@ End Class
 
 <CollectionDefinition("ModuleManager", DisableParallelization:=True)>
 Public Class ModuleManagerCollection
+End Class
+
+' The controller stand-in gives the n-th controller started in the process the n-th line of its
+' network file: these tests, which name their controllers' lines, start theirs first.
+Public Class ModuleManagerFirst
+    Implements ITestCollectionOrderer
+    Public Function OrderTestCollections(collections As IEnumerable(Of Abstractions.ITestCollection)) As IEnumerable(Of Abstractions.ITestCollection) Implements ITestCollectionOrderer.OrderTestCollections
+        Return collections.OrderBy(Function(c) c.DisplayName <> "ModuleManager")
+    End Function
 End Class
 
 <Collection("ModuleManager")>
