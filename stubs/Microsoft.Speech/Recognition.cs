@@ -6,7 +6,8 @@
 // RecognizeAsync starts are not heard). A line is recognized only when a loaded grammar holds it
 // (case and spacing aside); SpeechRecognized then reports the grammar's own wording in
 // Result.Text. The event comes on the synchronization context of the RecognizeAsync call (the UI
-// thread when called from it). An engine stops on RecognizeAsyncStop, or once no handler is left
+// thread when called from it, through a handle made there: Mono's WinForms context does not reach
+// every UI thread). An engine stops on RecognizeAsyncStop, or once no handler is left
 // on SpeechRecognized (the program drops engines by setting its WithEvents fields to Nothing).
 using System;
 using System.Collections.Generic;
@@ -15,6 +16,8 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Threading;
+using Control = System.Windows.Forms.Control;
+using WindowsFormsSynchronizationContext = System.Windows.Forms.WindowsFormsSynchronizationContext;
 
 namespace Microsoft.Speech.Recognition
 {
@@ -99,6 +102,7 @@ namespace Microsoft.Speech.Recognition
         private Timer poll;
         private long position;
         private SynchronizationContext context;
+        private Control ui;
 
         public SpeechRecognitionEngine(CultureInfo culture) { }
 
@@ -120,6 +124,12 @@ namespace Microsoft.Speech.Recognition
             if (poll != null) throw new InvalidOperationException("The recognizer is already recognizing.");
             position = File.Exists(input) ? new FileInfo(input).Length : 0;
             context = SynchronizationContext.Current;
+            ui = null;
+            if (context is WindowsFormsSynchronizationContext)
+            {
+                ui = new Control();
+                IntPtr handle = ui.Handle;
+            }
             poll = new Timer(Poll, null, 200, Timeout.Infinite);
         }
 
@@ -145,7 +155,8 @@ namespace Microsoft.Speech.Recognition
                 lock (grammars) text = grammars.Select(g => g.Match(line)).FirstOrDefault(t => t != null);
                 if (text == null) continue;
                 var args = new SpeechRecognizedEventArgs(new RecognitionResult(text));
-                if (context != null) context.Post(_ => Raise(args), null);
+                if (ui != null) ui.BeginInvoke((Action)(() => Raise(args)));
+                else if (context != null) context.Post(_ => Raise(args), null);
                 else Raise(args);
             }
             lock (grammars)
