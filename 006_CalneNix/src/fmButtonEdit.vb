@@ -185,7 +185,7 @@ Public Class fmButtonEdit
             cbo.Items.Add("")
             cbo.Items.AddRange(nodes.ToArray)
         Next
-        EditTriggerEnable.Checked = IsTrue(g.ZTriggerEnable)
+        EditTriggerEnable.Checked = fmMain.IsOn(g.ZTriggerEnable)
         SelectItem(cboTrigDevice1, g.ZTriggerDeviceID(0))
         txtTrigValue1.Text = g.ZTriggerValue(0)
         cboTrigOp.SelectedItem = g.ZTriggerOperation
@@ -193,21 +193,21 @@ Public Class fmButtonEdit
         cboTrigDevice_SelectedIndexChanged(cboTrigDevice1, Nothing)
         cboTrigDevice_SelectedIndexChanged(cboTrigDevice2, Nothing)
         txtTrigValue2.Text = g.ZTriggerValue(1)
-        ckTrigSerial.Checked = IsTrue(g.TriggerSendSignalEnable)
+        ckTrigSerial.Checked = fmMain.IsOn(g.TriggerSendSignalEnable)
         txtTrigCom.Text = g.TriggerSendSignalComPort
         cboTrigBaud.Text = If(g.TriggerSendSignalBaudrate = "", "9600", g.TriggerSendSignalBaudrate)
         ckTrigHex.Checked = g.TriggerSendSignalIsHex
         For k As Integer = 0 To 3
             gridTrigCmds.Rows(k).SetValues(g.TriggerSendSignalCmd(k), g.TriggerSendSignalCmdDesc(k), g.TriggerSendSignalNextTriggerPeriod(k))
         Next
-        ckSerialDevice.Checked = IsTrue(g.SerialDevice_IsEnable)
+        ckSerialDevice.Checked = fmMain.IsOn(g.SerialDevice_IsEnable)
         cboAllSerialDevice.Items.Clear()
         cboAllSerialDevice.Items.AddRange(AllSerialDevice.ToArray)
         cboAllSerialDevice.SelectedItem = AllSerialDevice.Find(Function(d) d.Guid = g.SerialDevice_Guid)
         lblSerialCondition.Text = g.SerialDevice_TriggerCondition
         lblSerialDeviceStatus.Text = ""
 
-        ckZDisplay.Checked = IsTrue(g.ZDisplayEnable)
+        ckZDisplay.Checked = fmMain.IsOn(g.ZDisplayEnable)
         SelectItem(cboZDisplayDevice, g.ZDisplayDeviceID)
         nudZDisplayCH.Value = Val(g.ZDisplayMultiSwitchCH)
         txtZValue1.Text = g.ZDisplaySetValue1 : txtZDesc1.Text = g.ZDisplayDescription1
@@ -257,10 +257,6 @@ Public Class fmButtonEdit
     ''' <summary>A name without the characters the data files use as separators.</summary>
     Private Shared Function Clean(ByVal name As String) As String
         Return String.Concat((name & "").Where(Function(c) Not ",;$@#=|()".Contains(c))).Trim
-    End Function
-
-    Private Shared Function IsTrue(ByVal s As String) As Boolean
-        Return LCase(s & "") = "true"
     End Function
 
     ''' <summary>Selects text in the list, adding it first when the list lacks it.</summary>
@@ -313,9 +309,7 @@ Public Class fmButtonEdit
             IO.File.Copy(file, PicPath & Path.GetFileName(file), True)
             file = PicPath & Path.GetFileName(file)
         End If
-        Using fs As FileStream = IO.File.OpenRead(file)
-            RightlblAfterEdit.BackgroundImage = New Bitmap(Image.FromStream(fs))
-        End Using
+        RightlblAfterEdit.BackgroundImage = fmMain.LoadImage(file)
         IconPath = file.Substring(BasePath.Length).Replace("/", "\")
     End Sub
 

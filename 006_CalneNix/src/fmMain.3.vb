@@ -33,7 +33,8 @@ Partial Class fmMain
         RunZWave()
     End Sub
 
-    Private Shared Function IsOn(ByVal flag As String) As Boolean
+    ''' <summary>A True/False flag of the data files, as the readers keep it.</summary>
+    Friend Shared Function IsOn(ByVal flag As String) As Boolean
         Return Trim(flag & "").ToUpper = "TRUE"
     End Function
 

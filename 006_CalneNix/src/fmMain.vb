@@ -103,7 +103,7 @@ Public Class fmMain
     ''' <summary>
     ''' An image file under BasePath, or Nothing when the file is missing.
     ''' </summary>
-    Private Function LoadImage(ByVal path As String) As Image
+    Friend Shared Function LoadImage(ByVal path As String) As Image
         If File.Exists(path) Then
             Using fs As FileStream = File.OpenRead(path)
                 Return New Bitmap(Image.FromStream(fs))

@@ -24,28 +24,11 @@ namespace HSnet
         public void irsUpLoadAndShoot(string ircPath, double a1, double a2, double a3, double a4, double a5, double a6, double a7, double a8)
         {
             if (port == null) throw new InvalidOperationException("IR ball port is not open");
-            string file = FindPath(ircPath + ".irc");
+            string file = WindowsPath.Find(ircPath + ".irc");
             File.ReadAllBytes(file);
             string address = string.Join(",", new[] { a1, a2, a3, a4, a5, a6, a7, a8 }.Select(a => a.ToString(CultureInfo.InvariantCulture)));
             string log = Environment.GetEnvironmentVariable("HSNET_SHOT_LOG") ?? Path.Combine(Path.GetTempPath(), "HSnet-shots.log");
             File.AppendAllText(log, port + "\t" + file + "\t" + address + "\n");
-        }
-
-        // The program hands over upper-cased Windows paths, which Windows finds in any case:
-        // '\' counts as a separator and each part is looked up ignoring case.
-        private static string FindPath(string path)
-        {
-            string[] parts = path.Replace('\\', '/').Split('/');
-            string found = parts[0] == "" ? "/" : parts[0];
-            for (int i = 1; i < parts.Length; i++)
-            {
-                if (parts[i] == "") continue;
-                string next = Path.Combine(found, parts[i]);
-                if (!File.Exists(next) && !Directory.Exists(next) && Directory.Exists(found))
-                    next = Directory.EnumerateFileSystemEntries(found).FirstOrDefault(e => string.Equals(Path.GetFileName(e), parts[i], StringComparison.OrdinalIgnoreCase)) ?? next;
-                found = next;
-            }
-            return found;
         }
     }
 }

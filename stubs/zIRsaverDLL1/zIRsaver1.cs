@@ -51,26 +51,9 @@ namespace zIRsaverDLL1
         public int irsDownLoad2pc(string path)
         {
             if (status != 2) return 0;
-            File.WriteAllBytes(FindPath(path + ".irc"), code);
+            File.WriteAllBytes(WindowsPath.Find(path + ".irc"), code);
             status = 0;
             return code.Length;
-        }
-
-        // The program hands over upper-cased Windows paths, which Windows finds in any case:
-        // '\' counts as a separator and each part is looked up ignoring case.
-        private static string FindPath(string path)
-        {
-            string[] parts = path.Replace('\\', '/').Split('/');
-            string found = parts[0] == "" ? "/" : parts[0];
-            for (int i = 1; i < parts.Length; i++)
-            {
-                if (parts[i] == "") continue;
-                string next = Path.Combine(found, parts[i]);
-                if (!File.Exists(next) && !Directory.Exists(next) && Directory.Exists(found))
-                    next = Directory.EnumerateFileSystemEntries(found).FirstOrDefault(e => string.Equals(Path.GetFileName(e), parts[i], StringComparison.OrdinalIgnoreCase)) ?? next;
-                found = next;
-            }
-            return found;
         }
     }
 }

@@ -101,19 +101,10 @@ Public Class ButtonEditorTests
     Public Sub TheTestShotRunsAnActionPickedInTheEditor()
         Dim dir As String = Path.Combine(Path.GetTempPath(), "calnenix-edit-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(dir, "com"))
-        File.WriteAllText(Path.Combine(dir, "com", "COM7"), "")
-        File.WriteAllText(Path.Combine(dir, "com", "COM7.description"), "IR-Ball")
         Environment.SetEnvironmentVariable("SERIAL_COM_DIR", Path.Combine(dir, "com"))
         Environment.SetEnvironmentVariable("HSNET_SHOT_LOG", Path.Combine(dir, "shots.log"))
         Try
-            ' The ball's own test code (CheckBallComPort shoots it first) and the button's code.
-            Directory.CreateDirectory(IRCBasePath & "!ZirSW_ir.lib\Ball-01-livingRoom")
-            File.WriteAllText(IRCBasePath & "!ZirSW_ir.lib\Ball-01-livingRoom\z000-000-off.irc", "off")
-            Directory.CreateDirectory(IRCBasePath & "tv")
-            File.WriteAllText(IRCBasePath & "tv\on.irc", "on")
-            Directory.CreateDirectory(Dir_Modules)
-            File.WriteAllText(RemoteTabPath, "[,000001,1-122-73-82-66-00-00-01,Ball,,,]")
-            ReadRemoteData2RemoteContent()
+            GenShootTests.IrBall(Path.Combine(dir, "com"))
             Add()
             ed.cboModule.SelectedItem = "Ball ( SN = 1 )"
             ed.cboFunction.SelectedItem = "tv\on.irc"

@@ -69,11 +69,13 @@ Public Class GenShootTests
         Return p
     End Function
 
-    <Fact>
-    Public Sub IrShotGoesToTheBallWithItsFileAndAddress()
-        File.WriteAllText(Path.Combine(dir, "com", "COM7"), "")
-        File.WriteAllText(Path.Combine(dir, "com", "COM7.description"), "IR-Ball")
-        ' The ball's test code that CheckBallComPort shoots, and the button's code.
+    ''' <summary>
+    ''' An IR ball on COM7 of the WMI stand-in's folder comDir, remote "Ball ( SN = 1 )" of
+    ''' Remote.tab, with the ball's test code that CheckBallComPort shoots and the code tv\on.irc.
+    ''' </summary>
+    Friend Shared Sub IrBall(comDir As String)
+        File.WriteAllText(Path.Combine(comDir, "COM7"), "")
+        File.WriteAllText(Path.Combine(comDir, "COM7.description"), "IR-Ball")
         Directory.CreateDirectory(IRCBasePath & "!ZirSW_ir.lib\Ball-01-livingRoom")
         File.WriteAllText(IRCBasePath & "!ZirSW_ir.lib\Ball-01-livingRoom\z000-000-off.irc", "off")
         Directory.CreateDirectory(IRCBasePath & "tv")
@@ -81,6 +83,11 @@ Public Class GenShootTests
         Directory.CreateDirectory(Dir_Modules)
         File.WriteAllText(RemoteTabPath, "[,000001,1-122-73-82-66-00-00-01,Ball,,,]")
         ReadRemoteData2RemoteContent()
+    End Sub
+
+    <Fact>
+    Public Sub IrShotGoesToTheBallWithItsFileAndAddress()
+        IrBall(Path.Combine(dir, "com"))
         Button(11, "TV", "Ball ( SN = 1 )$tv\on.irc@@@@@@TV on")
         f.GenShoot("", "11|TV")
         Dim shots() As String = File.ReadAllLines(Path.Combine(dir, "shots.log"))

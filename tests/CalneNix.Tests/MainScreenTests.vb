@@ -36,7 +36,7 @@ Public Class MainScreen
     End Sub
 
     ' Every data path of the program lies under BasePath; they move to the made folder and back.
-    Private Shared Sub MovePaths(fromBase As String, toBase As String)
+    Friend Shared Sub MovePaths(fromBase As String, toBase As String)
         For Each fi As FieldInfo In GetType(Module1).GetFields(BindingFlags.Public Or BindingFlags.Static)
             Dim v As String = TryCast(fi.GetValue(Nothing), String)
             If v IsNot Nothing AndAlso v.StartsWith(fromBase) Then fi.SetValue(Nothing, toBase & v.Substring(fromBase.Length))

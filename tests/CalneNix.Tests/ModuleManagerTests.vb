@@ -18,7 +18,7 @@ Public Class ModuleManagerSetup
     Private ReadOnly managers As New List(Of Zensys.PCController.Controllers.ControllerManager)
 
     Public Sub New()
-        MovePaths(realBase, dir)
+        MainScreen.MovePaths(realBase, dir)
         For Each d In {BasePath, Dir_Modules, Dir_Nodes}
             Directory.CreateDirectory(d)
         Next
@@ -43,18 +43,11 @@ Public Class ModuleManagerSetup
         fmModuleManager1.Hide()
     End Sub
 
-    Private Shared Sub MovePaths(fromBase As String, toBase As String)
-        For Each fi As FieldInfo In GetType(Module1).GetFields(BindingFlags.Public Or BindingFlags.Static)
-            Dim v As String = TryCast(fi.GetValue(Nothing), String)
-            If v IsNot Nothing AndAlso v.StartsWith(fromBase) Then fi.SetValue(Nothing, toBase & v.Substring(fromBase.Length))
-        Next
-    End Sub
-
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each m In managers
             ZWaveAllControllerManagers.Remove(m)
         Next
-        MovePaths(dir, realBase)
+        MainScreen.MovePaths(dir, realBase)
         Directory.Delete(dir, True)
         If ownNetFile Then File.Delete(NetFile)
     End Sub
