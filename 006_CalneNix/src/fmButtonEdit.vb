@@ -144,8 +144,8 @@ Public Class fmButtonEdit
         RightlblBeforeEdit = New Label With {.Bounds = RightlblAfterEdit.Bounds, .BackgroundImage = RightlblAfterEdit.BackgroundImage}
         RightlblBeforeEditText = New Label With {.Text = RightlblAfterEditText.Text}
         For i As Integer = 0 To IncContent.Length - 1
-            Dim item() As String = Split(Split(IncContent(i).IncFunction & "", "$").FirstOrDefault(Function(k) Split(k, "=")(0).Trim = sn.ToString) & "", "=")
-            If item(0) = "" Then Continue For
+            Dim item() As String = fmMain.PageItem(IncContent(i), sn.ToString)
+            If IsNothing(item) Then Continue For
             PageIndex = i
             IconPath = If(item.Length > 1, item(1), "")
         Next

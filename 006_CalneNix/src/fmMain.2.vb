@@ -58,7 +58,7 @@ Partial Class fmMain
 
         If IsPushEnable = "1" And g.pushMessage <> "" Then
             ' The page (side-menu button) whose IncFunction lists this button.
-            Dim page As sIncSubclassContent = Array.Find(IncContent, Function(p) ("$" & p.IncFunction).Contains("$" & g.SN & "="))
+            Dim page As sIncSubclassContent = Array.Find(IncContent, Function(p) PageItem(p, g.SN.ToString) IsNot Nothing)
             webDB.SendPush(page.SN, page.cName, g.SN, g.cName, DateTime.UtcNow, g.pushMessage)
         End If
         If g.speechMessage <> "" Then Speak(g.speechMessage)

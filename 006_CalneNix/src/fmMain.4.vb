@@ -74,12 +74,7 @@ Partial Class fmMain
             result.statusCode = 2
             result.message = "unknown act"
         Else
-            Dim onPage As Boolean = False
-            For Each inc As sIncSubclassContent In IncContent
-                If inc.SN.ToString = cmd.gpID AndAlso Not IsNothing(inc.IncFunction) Then
-                    onPage = Split(inc.IncFunction, "$").Any(Function(item) Split(item, "=")(0).Trim = cmd.imID)
-                End If
-            Next
+            Dim onPage As Boolean = IncContent.Any(Function(inc) inc.SN.ToString = cmd.gpID AndAlso PageItem(inc, cmd.imID) IsNot Nothing)
             Dim g As sGenContent = If(onPage, Array.Find(SubClass1Content, Function(k) k.SN.ToString = cmd.imID), Nothing)
             If IsNothing(g) Then
                 result.statusCode = 1

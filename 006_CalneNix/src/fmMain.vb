@@ -141,6 +141,15 @@ Public Class fmMain
     End Sub
 
     ''' <summary>
+    ''' The fields of button sn's item in a page's IncFunction (SN=icon=left=top=width=height);
+    ''' Nothing when the page does not hold the button.
+    ''' </summary>
+    Friend Shared Function PageItem(ByVal page As sIncSubclassContent, ByVal sn As String) As String()
+        Dim item As String = Split(page.IncFunction & "", "$").FirstOrDefault(Function(k) Split(k, "=")(0).Trim = sn)
+        Return If(IsNothing(item), Nothing, Split(item, "="))
+    End Function
+
+    ''' <summary>
     ''' Builds PagePanel(), one panel per page over SubClassContentPanel, holding the function
     ''' buttons of the page's IncFunction items (SN=icon=left=top=width=height). lblSubClass1(),
     ''' lblSubClassText() and lblSubClassStatusValue() are indexed by button SN.
