@@ -121,11 +121,19 @@ namespace BraraNix.Tests
             Field<TextBox>("txtName1").Text = name;
             Field<TextBox>("txtName12").Text = "Porch";
             Field<TextBox>("txtWebServer").Text = gateway;
+            object settings = typeof(fmMain).Assembly.GetType("BraraNix.CQIControl.Properties.Settings").GetProperty("Default").GetValue(null);
+            // A first start: no saved settings, so each setting holds its default.
+            foreach (string saved in Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories))
+                if (saved.Contains("BraraNix.Tests")) File.Delete(saved);
+            settings.GetType().GetMethod("Reload").Invoke(settings, null);
             Call("button1_Click_1", null, EventArgs.Empty);
+            settings.GetType().GetMethod("Reload").Invoke(settings, null);
+            using (var first = new fmMain())
+                Assert.Equal(new[] { "127.0.0.1:8080", "192.0.2.10" }, new[] {
+                    Field<TextBox>("txtWebServer", first).Text, Field<TextBox>("txtCQIController", first).Text });
+
             Call("button4_Click", null, EventArgs.Empty);
             Call("button5_Click", null, EventArgs.Empty);
-
-            object settings = typeof(fmMain).Assembly.GetType("BraraNix.CQIControl.Properties.Settings").GetProperty("Default").GetValue(null);
             settings.GetType().GetMethod("Reload").Invoke(settings, null);
             using (var again = new fmMain())
                 Assert.Equal(new[] { name, "Porch", gateway, Controller }, new[] {

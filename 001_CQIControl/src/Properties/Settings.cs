@@ -2,11 +2,12 @@ namespace BraraNix.CQIControl.Properties
 {
     internal sealed partial class Settings
     {
-        // Mono writes an empty <value /> for a collection still holding its default and changed in
-        // place (CirNames[i] = ...); assigning it back marks it for serializing before the save.
+        // Mono writes an empty <value /> for a setting still holding its default (and for a collection
+        // changed in place, CirNames[i] = ...); assigning each back marks it for serializing before the save.
         public override void Save()
         {
-            this["CirNames"] = this["CirNames"];
+            foreach (global::System.Configuration.SettingsProperty setting in Properties)
+                this[setting.Name] = this[setting.Name];
             base.Save();
         }
     }
