@@ -324,12 +324,13 @@ Module ModuleNet
                 Dim productSerial As String = "Your product sn : " + EverEncode.TurnUncode(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" + VendorName + "\SN", "VendorSN", ""))
                 IO.File.WriteAllText(productSerialPath, productSerial)
 
-                System.Diagnostics.Process.Start(productSerialPath)
+                ' Mono opens no document and runs no batch (Win32Exception): the files stay, the program still ends.
+                Try : System.Diagnostics.Process.Start(productSerialPath) : Catch : End Try
                 IO.File.WriteAllText(uninstallBatch, "timeout /t 4" + Chr(13) + Chr(10) + "Msiexec /uninstall {3E115067-08DC-4DC0-8896-A8FD3761290C}" + Chr(13) + Chr(10) + "Msiexec /i """ + (local_install_file + """"))
 
                 Dim p As Process = New Process
                 p.StartInfo.FileName = uninstallBatch
-                p.Start()
+                Try : p.Start() : Catch : End Try
                 Environment.Exit(1)
             End If
 

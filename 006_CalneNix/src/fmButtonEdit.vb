@@ -305,12 +305,12 @@ Public Class fmButtonEdit
     ''' the page keeps the path relative to BasePath.
     ''' </summary>
     Public Sub SetPicture(ByVal file As String)
-        If Not file.StartsWith(BasePath) Then
+        If fmMain.BaseRelative(file) = file Then
             IO.File.Copy(file, PicPath & Path.GetFileName(file), True)
             file = PicPath & Path.GetFileName(file)
         End If
         RightlblAfterEdit.BackgroundImage = fmMain.LoadImage(file)
-        IconPath = file.Substring(BasePath.Length).Replace("/", "\")
+        IconPath = fmMain.BaseRelative(file)
     End Sub
 
     Private Sub Geometry_ValueChanged(sender As Object, e As EventArgs) Handles nudLeft.ValueChanged, nudTop.ValueChanged, nudWidth.ValueChanged, nudHeight.ValueChanged

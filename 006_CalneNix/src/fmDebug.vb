@@ -12,5 +12,12 @@ Public Class fmDebug
         TextBox1.Text = sourceText.Text
     End Sub
 
+    ''' <summary>fmLivingDebug lives as long as the program and keeps being filled: the user's close only hides it.</summary>
+    Private Sub fmDebug_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason <> CloseReason.UserClosing Then Exit Sub
+        e.Cancel = True
+        Hide()
+    End Sub
+
 
 End Class

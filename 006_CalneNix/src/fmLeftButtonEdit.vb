@@ -199,7 +199,7 @@ Public Class fmLeftButtonEdit
 
             ' BasePath is stripped so that the stored path is relative. Save and Cancel put
             ' BasePath in front again.
-            lblImagePath.Text = dlg.FileName.Replace(BasePath, "")
+            lblImagePath.Text = fmMain.BaseRelative(dlg.FileName)
 
         End If
 

@@ -108,6 +108,8 @@ Public Class fmLogin
         DBModule1.ConnectDB2()
         DefaultLoginUI.LOGINBG_PIC = BasePath & "\FixPic\loginBG.PNG"
         ReadMainUIData2Mem()
+        ReadLoginUIData2Mem()
+        Me.BackgroundImage = fmMain.LoadImage(If(MyLoginUI.LOGINBG_PIC, DefaultLoginUI.LOGINBG_PIC))
         Me.Panel1.BackColor = Color.Transparent
         Me.CheckBox1.BackColor = Color.Transparent
         Me.RdoGen.BackColor = Color.Transparent

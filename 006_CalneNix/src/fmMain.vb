@@ -113,6 +113,15 @@ Public Class fmMain
     End Function
 
     ''' <summary>
+    ''' A file's path relative to BasePath (e.g. \Pic\porch.png), comparing \ and / alike (Mono's
+    ''' dialogs give / where BasePath holds \); a file outside BasePath comes back whole.
+    ''' </summary>
+    Friend Shared Function BaseRelative(ByVal file As String) As String
+        If Not file.Replace("/", "\").StartsWith(BasePath.Replace("/", "\")) Then Return file
+        Return file.Substring(BasePath.Length).Replace("/", "\")
+    End Function
+
+    ''' <summary>
     ''' Builds IncSubClassBtn() and IncSubClassText(), one button and caption per page of
     ''' IncContent, drawn as the page editor draws them.
     ''' </summary>

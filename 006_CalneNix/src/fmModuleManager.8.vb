@@ -158,6 +158,7 @@ Partial Public Class fmModuleManager
         pnlSeialDevice.Visible = False
         cboController.Visible = False
         Button1.Visible = False
+        btnLog.Visible = False
         lblControllerName.Visible = False
         ' All three panels share this position, and only the one for the chosen module type is
         ' visible.
@@ -175,6 +176,7 @@ Partial Public Class fmModuleManager
         pnlSeialDevice.Location = New Point(12, 91)
         cboController.Visible = False
         Button1.Visible = False
+        btnLog.Visible = False
         lblControllerName.Visible = False
     End Sub
 
@@ -188,6 +190,7 @@ Partial Public Class fmModuleManager
         Panel3.Location = New Point(12, 91)
         cboController.Visible = True
         Button1.Visible = True
+        btnLog.Visible = True
         lblControllerName.Visible = True
     End Sub
 
@@ -325,6 +328,12 @@ Partial Public Class fmModuleManager
         ' The whole log text of the controller is copied into the debug window each time.
         fmLivingDebug.TextBox1.Text = ControllerManager.LogForm.txtLog.Text
         fmLivingDebug.TextBox1.ScrollToCaret()
+    End Sub
+
+    ''' <summary>Shows the controller log window that txtTextChanged keeps filled, above this form.</summary>
+    Private Sub btnLog_Click(sender As Object, e As EventArgs) Handles btnLog.Click
+        fmLivingDebug.Owner = Me
+        fmLivingDebug.Show()
     End Sub
 
     Private Sub fmModuleManager_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged

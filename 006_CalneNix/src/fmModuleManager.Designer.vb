@@ -106,6 +106,7 @@ Partial Class fmModuleManager
         Me.ColIcon = New System.Windows.Forms.DataGridViewImageColumn()
         Me.lblControllerName = New System.Windows.Forms.Label()
         Me.Button1 = New System.Windows.Forms.Button()
+        Me.btnLog = New System.Windows.Forms.Button()
         Me.cboController = New System.Windows.Forms.ComboBox()
         Me.btnSelSerialDevice = New System.Windows.Forms.Button()
         Me.pnlSeialDevice = New System.Windows.Forms.Panel()
@@ -1040,6 +1041,15 @@ Partial Class fmModuleManager
         Me.Button1.Size = New System.Drawing.Size(36, 23)
         Me.Button1.TabIndex = 57
         '
+        'btnLog
+        '
+        Me.btnLog.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnLog.ForeColor = System.Drawing.Color.DimGray
+        Me.btnLog.Location = New System.Drawing.Point(689, 63)
+        Me.btnLog.Name = "btnLog"
+        Me.btnLog.Size = New System.Drawing.Size(40, 23)
+        Me.btnLog.Text = "LOG"
+        '
         'cboController
         '
         Me.cboController.FormattingEnabled = True
@@ -1184,6 +1194,7 @@ Partial Class fmModuleManager
         Me.Controls.Add(Me.btnSelSerialDevice)
         Me.Controls.Add(Me.lblControllerName)
         Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.btnLog)
         Me.Controls.Add(Me.cboController)
         Me.Controls.Add(Me.btnSelIR)
         Me.Controls.Add(Me.Label2)

@@ -31,6 +31,7 @@ Partial Public Class fmModuleManager
     Friend WithEvents NumericUpDown1 As NumericUpDown
     Friend WithEvents cboController As ComboBox
     Friend WithEvents lblControllerName As Label
+    Friend WithEvents btnLog As Button
     Friend WithEvents btnSelSerialDevice As Button
     Friend WithEvents pnlSeialDevice As Panel
     Friend WithEvents btnExportSerialDevice As Button

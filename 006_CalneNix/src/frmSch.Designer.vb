@@ -175,7 +175,7 @@ Partial Class frmSch
         Me.grid1.MultiSelect = False
         Me.grid1.Name = "grid1"
         Me.grid1.RowTemplate.DefaultCellStyle.Font = New System.Drawing.Font("MS Reference Sans Serif", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.grid1.RowTemplate.Height = 24
+        Me.grid1.RowTemplate.Height = 28
         Me.grid1.Size = New System.Drawing.Size(649, 207)
         Me.grid1.TabIndex = 10
         '

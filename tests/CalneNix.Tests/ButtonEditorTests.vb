@@ -66,6 +66,10 @@ Public Class ButtonEditorTests
                 .ckAITek.Checked = True : .txtAITekCmd.Text = "open" : .txtAITekData.Text = "lamp" : .txtAITekArea.Text = "study"
                 .ckSerialDevice.Checked = True : .cboAllSerialDevice.SelectedItem = climate : .lblSerialCondition.Text = "T>28.5&H<30"
             End With
+            ' A picture already in Pic, named as the file dialog names it (with /), is used where it is.
+            Directory.CreateDirectory(PicPath)
+            File.Copy(BasePath & "\btn.png", PicPath & "porch.png", True)
+            ed.SetPicture(PicPath.Replace("\", "/") & "porch.png")
             Assert.True(ed.SaveButton())
 
             Dim g As sGenContent = Array.Find(SubClass1Content, Function(k) k.SN = sn)
@@ -88,7 +92,7 @@ Public Class ButtonEditorTests
             Assert.Equal({"True", "9f2c-01", "T>28.5&H<30"}, {g.SerialDevice_IsEnable, g.SerialDevice_Guid, g.SerialDevice_TriggerCondition})
             ' The page lists the button with its place, and the screen shows it there at once.
             Dim item As String = Split(IncContent(0).IncFunction, "$").Single(Function(k) k.StartsWith(sn & "="))
-            Assert.Equal({100, 60, 50, 40}.Select(Function(v) CStr(CInt(v / frmRatio))), Split(item, "=").Skip(2))
+            Assert.Equal({"\Pic\porch.png"}.Concat({100, 60, 50, 40}.Select(Function(v) CStr(CInt(v / frmRatio)))), Split(item, "=").Skip(1))
             Assert.Equal(New Rectangle(100, 60, 50, 40), lblSubClass1(sn).Bounds)
             Assert.Same(PagePanel(0), lblSubClass1(sn).Parent)
             Assert.Equal("Porch light", lblSubClassText(sn).Text)

@@ -12,10 +12,12 @@ Public Class MainScreen
     Private ReadOnly realBase As String = Module1.BasePath
     Private ReadOnly savedMain As fmMain = Module5.fmMain1
     Private ReadOnly dataDir As String = Path.Combine(Path.GetTempPath(), "calnenix-main-" & Guid.NewGuid().ToString("N"))
+    ' BasePath joins its last folder with \ as the program's own does ("/opt\Common Files\...").
+    Private ReadOnly base As String = Path.GetDirectoryName(dataDir) & "\" & Path.GetFileName(dataDir)
 
     Public Sub New()
         Directory.CreateDirectory(dataDir)
-        MovePaths(realBase, dataDir)
+        MovePaths(realBase, base)
         ' The button picture an installation ships (the embedded fallback image does not decode under Mono).
         Using bmp As New System.Drawing.Bitmap(8, 8)
             bmp.Save(Path.Combine(dataDir, "btn.png"), System.Drawing.Imaging.ImageFormat.Png)
@@ -46,7 +48,7 @@ Public Class MainScreen
     Public Sub Dispose() Implements IDisposable.Dispose
         Module5.fmMain1 = savedMain
         Form.Dispose()
-        MovePaths(dataDir, realBase)
+        MovePaths(base, realBase)
         Directory.Delete(dataDir, True)
     End Sub
 End Class
