@@ -45,7 +45,7 @@ Public Class frmSch
             ' Entries without a type are not shown, and they are left out of the file on the next
             ' save.
             If Not (dbitem.SchType Is Nothing) Then
-                Dim row = New String() {dbitem.IsActive.ToString(), dbitem.SchType, Nothing, dbitem.SchTime, dbitem.RButton, Nothing}
+                Dim row = New Object() {dbitem.IsActive, dbitem.SchType, Nothing, dbitem.SchTime, dbitem.RButton, Nothing}
 
                 If dbitem.SchType = "every week" Then
                     row(2) = dbitem.SchSubType
@@ -147,7 +147,7 @@ Public Class frmSch
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btnAddItem.Click
 
-        Dim row = New String() {Format(grid1.RowCount, "000"), Nothing, Nothing, Nothing, Nothing, Nothing}
+        Dim row = New Object() {Format(grid1.RowCount, "000"), Nothing, Nothing, Nothing, Nothing, Nothing}
 
         If rdEveryWeek.Checked = True Then
             row(1) = "every week"
@@ -174,7 +174,7 @@ Public Class frmSch
             row(3) = Format(Tpicker.Value, "mm:ss")
         End If
 
-        row(0) = "True"
+        row(0) = True
         row(4) = lblClickRightButton.Text
         grid1.Rows.Add(row)
         ' Adding saves the whole grid at once; deleting a row only changes the file after SAVE.
