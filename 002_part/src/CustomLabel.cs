@@ -22,6 +22,7 @@ public class CustomLabel : Label
             Brush brush = Brushes.Orange;
 
             e.Graphics.DrawString(Text, Font, brush, targetHeader, format);
+            format.Dispose();
         }
         else
         {

@@ -1,5 +1,6 @@
 using System;
 using System.IO;
+using System.Linq;
 using System.Threading;
 using ZWave2.Communication;
 using ZWave2.Logging;
@@ -9,7 +10,8 @@ namespace BraraNix.Tests
 {
     /// <summary>
     /// ZWaveLogging writes log.txt in the working directory, and only the first instance made
-    /// writes the file: both are set up once, in a fresh directory, before the tests run.
+    /// archives a log left from before: both are set up once, in a fresh directory holding such a
+    /// log, before the tests run.
     /// </summary>
     public class ZWaveLogDirectory : IDisposable
     {
@@ -19,6 +21,7 @@ namespace BraraNix.Tests
         public ZWaveLogDirectory()
         {
             Environment.CurrentDirectory = Dir;
+            File.WriteAllText("log.txt", "previous run");
             Log = ZWaveLogging.GetInstance("SessionLayer");
         }
 
@@ -34,8 +37,9 @@ namespace BraraNix.Tests
 
         static string ReadWhenContains(string path, string text)
         {
-            for (int i = 0; i < 50; i++, Thread.Sleep(100))
+            for (int i = 0; i < 50; i++)
             {
+                Thread.Sleep(100); // after the write, which a read at the same time makes fail
                 try { string all = File.ReadAllText(path); if (all.Contains(text)) return all; }
                 catch (IOException) { }
             }
@@ -60,6 +64,44 @@ namespace BraraNix.Tests
             string backup = Path.Combine(Dir, "backup");
             Log.Backup(backup);
             Assert.Contains(line, File.ReadAllText(Path.Combine(backup, "log.txt")));
+        }
+
+        [Fact]
+        public void TheLogLeftFromBeforeIsArchivedBesideItUnderANameWithTheYear()
+        {
+            string archive = Directory.GetFiles(Dir, "*-" + DateTime.Now.Year + "-*.txt").Single();
+            Assert.Equal("previous run", File.ReadAllText(archive));
+        }
+
+        [Fact]
+        public void ModulesMadeLaterWriteTheLogFileToo()
+        {
+            string line = "frame " + Guid.NewGuid();
+            ZWaveLogging.GetInstance("ApplicationLayer").Write(line);
+            Assert.Contains(line, ReadWhenContains(Path.Combine(Dir, "log.txt"), line));
+        }
+
+        [Fact]
+        public void EachRolloverReplacesTheEarlierBackup()
+        {
+            ZWaveLogging log = ZWaveLogging.GetInstance("Rollover");
+            log.LogMaxSize = 1;
+            foreach (string line in new[] { "one", "two", "three" }) log.Write(line);
+            Assert.EndsWith("three" + Environment.NewLine, ReadWhenContains(Path.Combine(Dir, "log.txt"), "three"));
+            Assert.EndsWith("two" + Environment.NewLine, File.ReadAllText(Path.Combine(Dir, "log_.txt")));
+        }
+
+        [Fact]
+        public void LinesWrittenFromSeveralThreadsAllReachTheLogFile()
+        {
+            string tag = Guid.NewGuid().ToString();
+            Thread[] threads = Enumerable.Range(0, 8).Select(t => new Thread(() => { for (int i = 0; i < 300; i++) Log.Write(tag); })).ToArray();
+            foreach (Thread t in threads) t.Start();
+            foreach (Thread t in threads) t.Join();
+            // The file is read once it stops growing: a read during a write makes the write fail.
+            long size = -1;
+            for (int i = 0; i < 50 && size != (size = new FileInfo(Path.Combine(Dir, "log.txt")).Length); i++) Thread.Sleep(300);
+            Assert.Equal(2400, File.ReadAllLines(Path.Combine(Dir, "log.txt")).Count(l => l.EndsWith(tag)));
         }
 
         [Fact]

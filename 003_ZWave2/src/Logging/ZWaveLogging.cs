@@ -10,7 +10,7 @@ namespace ZWave2.Logging
 {
 	/// <summary>
 	/// One instance per module name, shared through GetInstance; all instances write to the same
-	/// file, but only the first one created by name subscribes the file writer.
+	/// file, and only the first one created by name archives an existing log.
 	/// </summary>
 	public class ZWaveLogging: IDisposable
 	{
@@ -21,7 +21,7 @@ namespace ZWave2.Logging
 		private FileInfo logFile;
 		/// <summary>
 		/// Static and unsynchronised, so only the first constructed instance archives an existing
-		/// log and subscribes LogFileWrite; later modules raise LogEvent with no file handler.
+		/// log.
 		/// </summary>
 		private static bool FileCreated = false;
 		private bool disposed = false;
@@ -45,9 +45,8 @@ namespace ZWave2.Logging
 		{
 			get
 			{
-				// Empty, so archive copies go to "\" plus the file name, which is relative to the
-				// current drive's root, not the working directory.
-				return "";
+				// The working directory, where the log file is.
+				return Directory.GetCurrentDirectory();
 			}
 		}
 
@@ -71,7 +70,10 @@ namespace ZWave2.Logging
 
         public event LogEventHandler LogEvent;
 		private Mutex mutexLog = new Mutex();
-		private Mutex mutexFileLog = new Mutex();
+		/// <summary>
+		/// Shared, as every instance writes the same file.
+		/// </summary>
+		private static Mutex mutexFileLog = new Mutex();
 		/// <summary>
 		/// Keys are lower-cased with the current culture, so "FrameLayer" and "framelayer" share
 		/// one instance.
@@ -132,23 +134,21 @@ namespace ZWave2.Logging
 			this.enable = enable;
 
 			// Make the log file creation atomic.
+			logFile = new FileInfo(logFilePath);
 			if (!FileCreated)
 			{
-				logFile = new FileInfo(logFilePath);
 				if (logFile.Exists)
 				{
 					DateTime dt = DateTime.Now;
-					// The year is not part of the name, e.g. 5 March 14:07:09 gives
-					// "05-03-14_07_09.txt", so the same moment a year later collides and CopyTo
-					// throws.
-					string newFilename = String.Format(CultureInfo.InvariantCulture, "{0:00}-{1:00}-{2:00}_{3:00}_{4:00}.txt", 
-						dt.Day, dt.Month, dt.Hour, dt.Minute, dt.Second); 
+					// e.g. 5 March 2024 14:07:09 gives "05-03-2024-14_07_09.txt".
+					string newFilename = String.Format(CultureInfo.InvariantCulture, "{0:00}-{1:00}-{5:0000}-{2:00}_{3:00}_{4:00}.txt", 
+						dt.Day, dt.Month, dt.Hour, dt.Minute, dt.Second, dt.Year); 
 					logFile.CopyTo(current_path + @"\" + newFilename);
 					logFile.Delete();
 				}
-				this.LogEvent += new LogEventHandler(LogFileWrite);
 				FileCreated = true;
 			}
+			this.LogEvent += new LogEventHandler(LogFileWrite);
 		}
 
 		/// <summary>
@@ -222,8 +222,9 @@ namespace ZWave2.Logging
 		{
 			LogEventHandler handler = (LogEventHandler)ar.AsyncState;
 			handler.EndInvoke(ar);
-			// Runs on a thread-pool thread without mutexLog, so queue access and writeCompleted
-			// can race with Write.
+			// Runs on a thread-pool thread, so queue access and writeCompleted take mutexLog as
+			// Write does.
+			mutexLog.WaitOne();
 			if (writeQueue.Count > 0)
 			{
 				writeElement item = (writeElement)writeQueue.Dequeue();
@@ -233,6 +234,7 @@ namespace ZWave2.Logging
 			{
 				writeCompleted = true;
 			}
+			mutexLog.ReleaseMutex();
 		}
 
 		private void LogFileWrite(string logString)
@@ -254,8 +256,7 @@ namespace ZWave2.Logging
   
 						String dtFile;
 						int i = logFilePath.LastIndexOf('.');
-						// With "log.txt" this gives "log_.txt"; a second rollover fails because
-						// that name already exists.
+						// With "log.txt" this gives "log_.txt", which a later rollover replaces.
 						if (i > 0)
 						{
 							int extProp = logFilePath.Length - i;
@@ -270,6 +271,7 @@ namespace ZWave2.Logging
 						}
 						// If the move fails, the current log is deleted and the exception is still
 						// thrown, so the line that triggered it is lost.
+						File.Delete(dtFile);
 						File.Move(logFilePath, dtFile);
 					}
 					catch
@@ -282,10 +284,11 @@ namespace ZWave2.Logging
 				// The file is opened and closed for every line, which lets Backup and the rollover
 				// reach it between writes.
 				FileStream fs = new FileStream(logFilePath, FileMode.Append, FileAccess.Write);
-				StreamWriter sw = new StreamWriter(fs);
-				sw.WriteLine(logString);
-				sw.Flush();
-				sw.Close();
+				using (StreamWriter sw = new StreamWriter(fs))
+				{
+					sw.WriteLine(logString);
+					sw.Flush();
+				}
 			}
 			finally
 			{
@@ -327,7 +330,7 @@ namespace ZWave2.Logging
 		{
 			if (! disposed)
 			{
-				// Only mutexLog is closed; mutexFileLog stays open until finalized.
+				// Only mutexLog is closed; mutexFileLog is shared by every instance.
 				disposed = true;
 				if (disposing)
 				{
