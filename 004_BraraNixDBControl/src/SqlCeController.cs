@@ -109,7 +109,8 @@ namespace BraraNix.DBControl
         /// <summary>
         /// Stores the path and password even when the file is missing. In that case it returns
         /// false without touching the connection or IsOpened, so the database is never created
-        /// here.
+        /// here. A file that cannot be opened (a wrong password or a damaged file) also returns
+        /// false.
         /// </summary>
         public bool OpenDB(string Path, string Password)
         {
@@ -128,24 +129,31 @@ namespace BraraNix.DBControl
 
             // The first call creates the connection. Later calls reuse it and pick up the path and
             // password stored when it was created, not the new ones.
-            if (null == _Connection)
+            try
             {
-                _Connection = new SqlCeConnection(connectionString);
-                _Connection.Open();
-                IsOpened = true;
+                if (null == _Connection)
+                {
+                    _Connection = new SqlCeConnection(connectionString);
+                    _Connection.Open();
+                    IsOpened = true;
 
-                return true;
+                    return true;
+                }
+                else if (_Connection.State == System.Data.ConnectionState.Open)
+                {
+                    IsOpened = true;
+                    return true;
+                }
+                else
+                {
+                    _Connection.Open();
+                    IsOpened = true;
+                    return true;
+                }
             }
-            else if (_Connection.State == System.Data.ConnectionState.Open)
+            catch (Exception ex)
             {
-                IsOpened = true;
-                return true;
-            }
-            else
-            {
-                _Connection.Open();
-                IsOpened = true;
-                return true;
+                return false;
             }
 
         }

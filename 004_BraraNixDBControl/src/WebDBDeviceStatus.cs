@@ -131,7 +131,7 @@ namespace BraraNix.DBControl
         {
             try
             {
-                sqlite_cmd = sqlite_connect.CreateCommand();
+                SQLiteCommand sqlite_cmd = sqlite_connect.CreateCommand();
                 sqlite_cmd.CommandText = "INSERT INTO `ActionLog2`(`button_id`,`button_name`,`button_jsondata`,`utc_time`) VALUES ("
                 + button_id.ToString() + ",@button_name,@button_jsondata,@utc_time);";
                 sqlite_cmd.Parameters.AddWithValue("@button_name", button_name ?? string.Empty);
@@ -155,7 +155,7 @@ namespace BraraNix.DBControl
         {
             try
             {
-                sqlite_cmd = sqlite_connect.CreateCommand();
+                SQLiteCommand sqlite_cmd = sqlite_connect.CreateCommand();
                 sqlite_cmd.CommandText = "DELETE FROM `DeviceStatus` Where id = " + id.ToString();
                 sqlite_cmd.ExecuteNonQuery();
 
@@ -184,7 +184,7 @@ namespace BraraNix.DBControl
         {
             try
             {
-                sqlite_cmd = sqlite_connect.CreateCommand();
+                SQLiteCommand sqlite_cmd = sqlite_connect.CreateCommand();
                 sqlite_cmd.CommandText = "DELETE FROM `DeviceListeningStatus` Where id = " + id.ToString();
                 sqlite_cmd.ExecuteNonQuery();
                 
@@ -211,7 +211,7 @@ namespace BraraNix.DBControl
         {
             try
             {
-                sqlite_cmd = sqlite_connect.CreateCommand();
+                SQLiteCommand sqlite_cmd = sqlite_connect.CreateCommand();
                 sqlite_cmd.CommandText = "INSERT INTO `PushLog`(`class_button_id`,`class_button_name`,`button_id`,`button_name`,`utc_time`,`description`,`pushed`) VALUES ("
                 + class_button_id.ToString() + ",@class_button_name," + button_id.ToString() + ",@button_name,@utc_time,@description," + pushed.ToString() + ");";
                 sqlite_cmd.Parameters.AddWithValue("@class_button_name", class_button_name ?? string.Empty);
@@ -231,7 +231,7 @@ namespace BraraNix.DBControl
         {
             try
             {
-                sqlite_cmd = sqlite_connect.CreateCommand();
+                SQLiteCommand sqlite_cmd = sqlite_connect.CreateCommand();
                 sqlite_cmd.CommandText = "DELETE FROM `DeviceStatus` ;";
                 sqlite_cmd.ExecuteNonQuery();
 
@@ -246,7 +246,7 @@ namespace BraraNix.DBControl
         {
             try
             {
-                sqlite_cmd = sqlite_connect.CreateCommand();
+                SQLiteCommand sqlite_cmd = sqlite_connect.CreateCommand();
                 sqlite_cmd.CommandText = "DELETE FROM `DeviceListeningStatus` ;";
                 sqlite_cmd.ExecuteNonQuery();
 
@@ -272,7 +272,7 @@ namespace BraraNix.DBControl
         {
             try
             {
-                sqlite_cmd = sqlite_connect.CreateCommand();
+                SQLiteCommand sqlite_cmd = sqlite_connect.CreateCommand();
                 sqlite_cmd.CommandText = "DELETE FROM `PushUser` ;";
                 sqlite_cmd.ExecuteNonQuery();
 
@@ -287,7 +287,7 @@ namespace BraraNix.DBControl
         {
             try
             {
-                sqlite_cmd = sqlite_connect.CreateCommand();
+                SQLiteCommand sqlite_cmd = sqlite_connect.CreateCommand();
                 sqlite_cmd.CommandText = "DELETE FROM `PushLog` ;";
                 sqlite_cmd.ExecuteNonQuery();
 
@@ -335,7 +335,7 @@ namespace BraraNix.DBControl
             return sqlConn;
         }
         /// <summary>
-        /// Only the first result table is returned. The connection is not closed if Fill throws.
+        /// Only the first result table is returned. The connection is closed even if Fill throws.
         /// </summary>
         public DataTable GetDataTable(string Database, string SQLiteString)
         {
@@ -349,12 +349,18 @@ namespace BraraNix.DBControl
 
             ds.Clear();
 
-             da.Fill(ds);
+            try
+            {
+                da.Fill(ds);
 
-            dt = ds.Tables[0];
-
-            if (sqlConn.State == ConnectionState.Open)
-                sqlConn.Close();
+                dt = ds.Tables[0];
+            }
+            finally
+            {
+                da.Dispose();
+                if (sqlConn.State == ConnectionState.Open)
+                    sqlConn.Close();
+            }
 
             return dt;
         }
@@ -395,22 +401,21 @@ namespace BraraNix.DBControl
                         if (row["deviceType"].ToString().ToLower() == "android")
                         {
                             strPhpFile = "http://push-relay.example:25115/push/Android.php";
-                            pValues = strPhpFile + string.Format("?message={0}&registration_ids={1}", p.pushMessage, row["pushKey"].ToString());
+                            pValues = strPhpFile + string.Format("?message={0}&registration_ids={1}", Uri.EscapeDataString(p.pushMessage), Uri.EscapeDataString(row["pushKey"].ToString()));
                         }
                         else if (row["deviceType"].ToString().ToLower().Contains("ios") || row["deviceType"].ToString().ToLower().Contains("iphone"))
                         {
                             strPhpFile = "http://push-relay.example:25115/push/ios.php";
-                            pValues = strPhpFile + string.Format("?message={0}&registration_ids={1}", p.pushMessage, row["pushKey"].ToString());
+                            pValues = strPhpFile + string.Format("?message={0}&registration_ids={1}", Uri.EscapeDataString(p.pushMessage), Uri.EscapeDataString(row["pushKey"].ToString()));
                         }
                         else if (row["deviceType"].ToString().ToLower().Contains("android2"))
                         {
                             strPhpFile = "http://push-relay.example:25115/jpush/main/push.php";
-                            pValues = strPhpFile + string.Format("?message={0}&registration_ids={1}", p.pushMessage, row["pushKey"].ToString());
+                            pValues = strPhpFile + string.Format("?message={0}&registration_ids={1}", Uri.EscapeDataString(p.pushMessage), Uri.EscapeDataString(row["pushKey"].ToString()));
                         }
 
-                        // The message and key are inserted raw, and UrlEncode escapes them
-                        // afterwards. A '&' or '=' inside the message splits the query at the
-                        // wrong place.
+                        // The message and key are escaped before they go into the query, so a
+                        // '&', '=' or '#' inside the message stays part of it.
                         System.Net.HttpWebRequest webRequest = (System.Net.HttpWebRequest)System.Net.WebRequest.Create(UrlEncode(pValues));
 
                         // Each phone waits at most 10 seconds, and users are contacted one after
@@ -470,8 +475,9 @@ namespace BraraNix.DBControl
         }
 
         /// <summary>
-        /// Rebuilds the query by escaping each key and value. For example, "?message=a
-        /// b&amp;registration_ids=k" becomes "message=a%20b&amp;registration_ids=k". Removing the
+        /// Rebuilds the query by escaping each key and value once, so one already escaped stays
+        /// as it is. For example, "?message=a b&amp;registration_ids=k" and "?message=a%20b&amp;
+        /// registration_ids=k" both become "message=a%20b&amp;registration_ids=k". Removing the
         /// trailing '&amp;' assumes at least one pair, so an input with no query makes Remove
         /// throw.
         /// </summary>
@@ -482,7 +488,7 @@ namespace BraraNix.DBControl
             StringBuilder query = new StringBuilder();
             foreach (KeyValuePair<string, string> pair in pairs)
             {
-                query.AppendFormat("{0}={1}&", Uri.EscapeDataString(pair.Key), Uri.EscapeDataString(pair.Value));
+                query.AppendFormat("{0}={1}&", Uri.EscapeDataString(Uri.UnescapeDataString(pair.Key)), Uri.EscapeDataString(Uri.UnescapeDataString(pair.Value)));
             }
             query.Remove(query.Length - 1, 1);
             string url = string.Format("{0}?{1}", Uri.EscapeUriString(uri.GetLeftPart(UriPartial.Path)), query.ToString());

@@ -3,6 +3,7 @@ using System.Data;
 using System.Data.SQLite;
 using System.IO;
 using System.Linq;
+using System.Reflection;
 using System.Threading;
 using BraraNix.DBControl;
 using Xunit;
@@ -55,8 +56,20 @@ namespace BraraNix.Tests
             Assert.Empty(db.GetPushLog7Days().Rows);
         }
 
+        [Fact]
+        public void PushLogWhileStatusIsWrittenOnAnotherThreadLosesNothing()
+        {
+            int failed = 0;
+            var push = new Thread(() => { for (int i = 0; i < 200; i++) if (!db.InsertPushLog(1, "Alarm", 2, "Door", "2000-01-01 00:00:00", "m", 1)) failed++; });
+            push.Start();
+            for (int i = 0; i < 200; i++) if (!db.InsertDeviceStatus(i % 3, i, "on", "lamp", "sn", "tip", 0)) failed++;
+            push.Join();
+            Assert.Equal(0, failed);
+            Assert.Equal(200, Rows("select * from PushLog where description = 'm'").Rows.Count);
+        }
+
         [SandboxFact]
-        public void SendPushToUnreachableRelayLogsFailureAndCompletion()
+        public void SendPushLogsFailureWhileRelayIsDownThenRelayGetsTheWholeMessage()
         {
             using (var conn = new SQLiteConnection("Data Source=" + file))
             {
@@ -69,6 +82,15 @@ namespace BraraNix.Tests
             for (int i = 0; i < 300 && Rows("select * from PushLog").Rows.Count < 2; i++) Thread.Sleep(100);
 
             Assert.Equal(new[] { 0L, 1L }, Rows("select pushed from PushLog order by id").Rows.Cast<DataRow>().Select(r => (long)r["pushed"]));
+
+            string relayLog = file + ".relay";
+            Environment.SetEnvironmentVariable("PUSH_RELAY_LOG", relayLog);
+            new Thread(() => Assembly.Load("PushRelay").EntryPoint.Invoke(null, new object[] { new string[0] })) { IsBackground = true }.Start();
+            Thread.Sleep(1000);
+            db.SendPush(1, "Alarm", 2, "Door", DateTime.UtcNow, "Door & hall = open #2");
+            for (int i = 0; i < 100 && !File.Exists(relayLog); i++) Thread.Sleep(100);
+            Assert.Equal("/push/Android.php\tDoor & hall = open #2\tkey1\n", File.ReadAllText(relayLog));
+            File.Delete(relayLog);
             Assert.True(db.ClearAllPushUsers());
             Assert.Empty(db.GetPushUsers().Rows);
         }
@@ -100,6 +122,7 @@ namespace BraraNix.Tests
                     "create table t_monitor (f_deviceType nvarchar(100), f_deviceZWaveNodeId int, f_deviceName nvarchar(100), f_deviceValue nvarchar(100), f_time datetime, f_location nvarchar(100))", conn).ExecuteNonQuery();
             }
             IDBController log = new SqlCeFactory().DBController();
+            Assert.False(new SqlCeFactory().DBController().OpenDB(file, "it's"));
             Assert.True(log.OpenDB(file, "pw"));
             DateTime now = DateTime.Now;
             Assert.True(log.InsertAction("old", 1, now.AddDays(-10)) && log.InsertAction("new", 2, now));
