@@ -61,6 +61,7 @@ namespace CQIControl
         public string RouterSet(string userName, string password, string url)
         {
             string result = "";
+            HttpWebResponse response = null;
 
             try
             {
@@ -80,7 +81,7 @@ namespace CQIControl
                 // pass, so one pass can block its thread for up to about 15 s.
                 request.Timeout = 5000;
 
-                HttpWebResponse response = (HttpWebResponse)request.GetResponse();
+                response = (HttpWebResponse)request.GetResponse();
                 Stream myResponseStream = response.GetResponseStream();
                 Encoding encode = System.Text.Encoding.GetEncoding("utf-8");
                 StreamReader myStreamReader = new StreamReader(myResponseStream, encode);
@@ -100,6 +101,8 @@ namespace CQIControl
             }
             catch (Exception ex)
             {
+                if (response != null)
+                    response.Close();
                 result = ex.Message;
             }
 
@@ -144,9 +147,10 @@ namespace CQIControl
             // 0, 2, 4 and 6.
             string[] words = System.Text.RegularExpressions.Regex.Split(status, ",");
             
-            // Six or more fields count as a valid reply. Anything shorter, including an error
-            // message from RouterSet, is shown after the error prefix instead.
-            if(words.Length > 5 )
+            // Seven or more fields count as a valid reply, since field 6 is read. Anything
+            // shorter, including an error message from RouterSet, is shown after the error prefix
+            // instead.
+            if(words.Length > 6 )
             {
                 lblLoop1Status.Text = "Connected";
            
@@ -186,7 +190,7 @@ namespace CQIControl
         {
             string[] words = System.Text.RegularExpressions.Regex.Split(status, ",");
 
-            if (words.Length > 5)
+            if (words.Length > 6)
             {
                 lblLoop2Status.Text = "Connected";
 
@@ -223,7 +227,7 @@ namespace CQIControl
           {
               string[] words = System.Text.RegularExpressions.Regex.Split(status, ",");
 
-              if (words.Length > 5)
+              if (words.Length > 6)
               {
                   lblLoop3Status.Text = "Connected";
 
