@@ -687,116 +687,124 @@ Public Class fmLeftButtonEdit
         fmMain1.TimerPBar.Enabled = True
 
 
-        ' Only a checked box writes FirstPage, so unchecking leaves an existing value as it is.
-        ' The stored value is the title, which initComponent2 compares with NowINCSubClass.
-        If ckIsHome.Checked = True Then
-            Debug.Print("IncFirstEdit")
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\" & VendorName & "\Setting", "FirstPage", TitleLabel.Text)
-            fmMain1.FirstPageName = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" & VendorName & "\Setting", "FirstPage", "")
-            fmMain1.FuncDesc.Text = Lan_rStr28
-        End If
+        Try
+            ' Only a checked box writes FirstPage, so unchecking leaves an existing value as it is.
+            ' The stored value is the title, which initComponent2 compares with NowINCSubClass.
+            If ckIsHome.Checked = True Then
+                Debug.Print("IncFirstEdit")
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\" & VendorName & "\Setting", "FirstPage", TitleLabel.Text)
+                fmMain1.FirstPageName = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" & VendorName & "\Setting", "FirstPage", "")
+                fmMain1.FuncDesc.Text = Lan_rStr28
+            End If
 
-        Dim myString As String = ""
-        Dim slines As String() = System.IO.File.ReadAllLines(IncSubClassPath, System.Text.Encoding.UTF8)
-        Dim curIndex As Integer = -1
-        Dim i As Integer = -1
-        Dim idx As Integer = -1
-        Dim curStr As String = ""
-        Dim outLine As String = ""
+            Dim myString As String = ""
+            Dim slines As String() = System.IO.File.ReadAllLines(IncSubClassPath, System.Text.Encoding.UTF8)
+            Dim curIndex As Integer = -1
+            Dim i As Integer = -1
+            Dim idx As Integer = -1
+            Dim curStr As String = ""
+            Dim outLine As String = ""
 
 
-        For i = 0 To slines.Length - 1
-            Dim arString() As String = Split(slines(i), ",")
-            If arString.Length > 5 Then
-                ' Matching uses the old page name. NowINCSubClass becomes the new title only after
-                ' the loop.
-                If NowINCSubClass = arString(2).Trim Then
-                    curIndex = i
+            For i = 0 To slines.Length - 1
+                Dim arString() As String = Split(slines(i), ",")
+                If arString.Length > 5 Then
+                    ' Matching uses the old page name. NowINCSubClass becomes the new title only after
+                    ' the loop.
+                    If NowINCSubClass = arString(2).Trim Then
+                        curIndex = i
 
-                    arString(2) = TitleLabel.Text.Trim
+                        arString(2) = TitleLabel.Text.Trim
 
-                    ' The boxes hold screen pixels, while the file stores them divided by frmRatio
-                    ' and rounded by CInt, which rounds halves to even. With frmRatio 2, text 31
-                    ' gives 15.5 and is stored as 16; text 33 gives 16.5 and is stored as 16.
-                    arString(3) = CInt(EditLeftTxt.Text / frmRatio)
-                    arString(4) = CInt(EditTopTxt.Text / frmRatio)
-                    arString(5) = CInt(EditWidthTxt.Text / frmRatio)
-                    arString(6) = CInt(EditHeightTxt.Text / frmRatio)
+                        ' The boxes hold screen pixels, while the file stores them divided by frmRatio
+                        ' and rounded by CInt, which rounds halves to even. With frmRatio 2, text 31
+                        ' gives 15.5 and is stored as 16; text 33 gives 16.5 and is stored as 16.
+                        arString(3) = CInt(Val(EditLeftTxt.Text) / frmRatio)
+                        arString(4) = CInt(Val(EditTopTxt.Text) / frmRatio)
+                        arString(5) = CInt(Val(EditWidthTxt.Text) / frmRatio)
+                        arString(6) = CInt(Val(EditHeightTxt.Text) / frmRatio)
 
-                    ' Field 9 is replaced only when BasePath plus the chosen path exists;
-                    ' otherwise the stored background stays.
-                    If Not File.Exists(BasePath & lblImagePath.Text) Then
-                        IncEditBG = MyMainUI.NewDefualtImage
-                    Else
-                        arString(9) = lblImagePath.Text
+                        ' Field 9 is replaced only when BasePath plus the chosen path exists;
+                        ' otherwise the stored background stays.
+                        If Not File.Exists(BasePath & lblImagePath.Text) Then
+                            IncEditBG = MyMainUI.NewDefualtImage
+                        Else
+                            arString(9) = lblImagePath.Text
+
+                        End If
+
+                        curStr = arString(2).ToString
+
+                        ' The fields are rejoined with a leading comma, which Remove(0, 1) drops:
+                        ' fields A, B, C give ",A,B,C" and then "A,B,C".
+                        For idx = 0 To arString.Length - 1
+                            outLine = outLine & "," & arString(idx)
+                        Next
+
+                        slines(i) = outLine.Remove(0, 1)
+
+                        System.IO.File.WriteAllLines(IncSubClassPath, slines, System.Text.Encoding.UTF8)
+
+                        LeftlblAfterEditText.Text = TitleLabel.Text
+                        LeftlblAfterEditText.Name = TitleLabel.Text
+
+                        ' Other code finds the panel, button and IncContent entry by Name, so each is
+                        ' renamed to the new title. Only the first match is renamed.
+                        For Each ipnl As Panel In PagePanel
+                            If IsNothing(ipnl) Then
+                                Continue For
+                            Else
+                                If ipnl.Name = NowINCSubClass Then
+                                    ipnl.Name = TitleLabel.Text
+                                    Exit For
+                                End If
+                            End If
+                        Next
+
+
+                        For Each ilbl As Label In IncSubClassBtn
+                            If IsNothing(ilbl) Then
+                                Continue For
+                            Else
+                                If ilbl.Name = NowINCSubClass Then
+                                    ilbl.Name = TitleLabel.Text
+
+                                    Exit For
+                                End If
+                            End If
+                        Next
+
+                        For idkkl As Integer = 0 To IncContent.Length - 1
+                            If IsNothing(IncContent(idkkl)) Then
+                            Else
+                                If IncContent(idkkl).cName = NowINCSubClass Then
+                                    ' IncContent takes the stored values, already divided by frmRatio,
+                                    ' not the on-screen pixels.
+                                    IncContent(idkkl).cName = TitleLabel.Text
+                                    IncContent(idkkl).bkImage = arString(9)
+                                    IncContent(idkkl).cHeight = arString(6)
+                                    IncContent(idkkl).cLeft = arString(3)
+                                    IncContent(idkkl).cTop = arString(4)
+                                    IncContent(idkkl).cWidth = arString(5)
+                                    Exit For
+                                End If
+                            End If
+                        Next
 
                     End If
-
-                    curStr = arString(2).ToString
-
-                    ' The fields are rejoined with a leading comma, which Remove(0, 1) drops:
-                    ' fields A, B, C give ",A,B,C" and then "A,B,C".
-                    For idx = 0 To arString.Length - 1
-                        outLine = outLine & "," & arString(idx)
-                    Next
-
-                    slines(i) = outLine.Remove(0, 1)
-
-                    System.IO.File.WriteAllLines(IncSubClassPath, slines, System.Text.Encoding.UTF8)
-
-                    LeftlblAfterEditText.Text = TitleLabel.Text
-                    LeftlblAfterEditText.Name = TitleLabel.Text
-
-                    ' Other code finds the panel, button and IncContent entry by Name, so each is
-                    ' renamed to the new title. Only the first match is renamed.
-                    For Each ipnl As Panel In PagePanel
-                        If IsNothing(ipnl) Then
-                            Continue For
-                        Else
-                            If ipnl.Name = NowINCSubClass Then
-                                ipnl.Name = TitleLabel.Text
-                                Exit For
-                            End If
-                        End If
-                    Next
-
-
-                    For Each ilbl As Label In IncSubClassBtn
-                        If IsNothing(ilbl) Then
-                            Continue For
-                        Else
-                            If ilbl.Name = NowINCSubClass Then
-                                ilbl.Name = TitleLabel.Text
-
-                                Exit For
-                            End If
-                        End If
-                    Next
-
-                    For idkkl As Integer = 0 To IncContent.Length - 1
-                        If IsNothing(IncContent(idkkl)) Then
-                        Else
-                            If IncContent(idkkl).cName = NowINCSubClass Then
-                                ' IncContent takes the stored values, already divided by frmRatio,
-                                ' not the on-screen pixels.
-                                IncContent(idkkl).cName = TitleLabel.Text
-                                IncContent(idkkl).bkImage = arString(9)
-                                IncContent(idkkl).cHeight = arString(6)
-                                IncContent(idkkl).cLeft = arString(3)
-                                IncContent(idkkl).cTop = arString(4)
-                                IncContent(idkkl).cWidth = arString(5)
-                                Exit For
-                            End If
-                        End If
-                    Next
-
+                    ' Only the first line with the page name is changed.
+                    If curIndex <> -1 Then
+                        Exit For
+                    End If
                 End If
-                ' Only the first line with the page name is changed.
-                If curIndex <> -1 Then
-                    Exit For
-                End If
-            End If
-        Next i
+            Next i
+        Catch ex As Exception
+            ' The editor stays open as it was, with the main screen still disabled, for another
+            ' Save or for Cancel, which gives the main screen back.
+            debugAP(ex)
+            fmMain1.TimerPBar.Enabled = False
+            Exit Sub
+        End Try
 
         IncTitleEdit.Visible = False
         fmMain1.IncEdited = False
@@ -1134,19 +1142,18 @@ Public Class fmLeftButtonEdit
     End Sub
 
     ''' <summary>
-    ''' The box's Name selects the property, and Left is tested first. sender.text is converted to
-    ''' Integer by late binding, so "12.5" becomes 12, and empty or non-numeric text throws
-    ''' InvalidCastException.
+    ''' The box's Name selects the property, and Left is tested first. sender.text is read by Val,
+    ''' so "12.5" becomes 12, "130x" 130, and a cleared box 0 until a number is typed.
     ''' </summary>
     Private Sub EditLeftTxt_TextChanged(sender As Object, e As EventArgs) Handles EditTopTxt.TextChanged, EditWidthTxt.TextChanged, EditLeftTxt.TextChanged, EditHeightTxt.TextChanged
         If sender.name.ToString.Contains("Left") Then
-            LeftlblAfterEdit.Left = (sender.text)
+            LeftlblAfterEdit.Left = Val(sender.text)
         ElseIf sender.name.ToString.Contains("Top") Then
-            LeftlblAfterEdit.Top = (sender.text)
+            LeftlblAfterEdit.Top = Val(sender.text)
         ElseIf sender.name.ToString.Contains("Width") Then
-            LeftlblAfterEdit.Width = (sender.text)
+            LeftlblAfterEdit.Width = Val(sender.text)
         ElseIf sender.name.ToString.Contains("Height") Then
-            LeftlblAfterEdit.Height = (sender.text)
+            LeftlblAfterEdit.Height = Val(sender.text)
         End If
         ' The caption is kept 1 * frmRatio pixels below the button and centred under it.
         LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1

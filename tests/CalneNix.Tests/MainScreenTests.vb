@@ -138,4 +138,26 @@ Public Class MainScreenTests
         Assert.Equal(row(2), NowINCSubClass)
         Assert.True(PagePanel(before).Visible)
     End Sub
+
+    ' The page editor on Yard: a box cleared or holding a stray letter is read as its number; a save
+    ' that cannot read the layout file stops the progress and keeps the editor open for a retry.
+    <Fact>
+    Public Sub ThePageEditorTakesAnyBoxTextAndGivesTheScreenBack()
+        Dim ed As fmLeftButtonEdit = Global.CalneNix.My.MyProject.Forms.fmLeftButtonEdit
+        f.IncEdited = True
+        f.IncSubClassBtnClick(IncSubClassBtn(1), Nothing)
+        ed.EditWidthTxt.Text = ""
+        ed.EditWidthTxt.Text = "130x"
+        Assert.Equal(130, IncSubClassBtn(1).Width)
+        File.Move(IncSubClassPath, IncSubClassPath & "~")
+        Try
+            ed.EditSaveButton.PerformClick()
+        Finally
+            File.Move(IncSubClassPath & "~", IncSubClassPath)
+        End Try
+        Assert.True(Not f.Enabled And Not f.TimerPBar.Enabled And ed.Visible)
+        ed.EditSaveButton.PerformClick()
+        Assert.True(f.Enabled And Not f.TimerPBar.Enabled And Not ed.Visible)
+        Assert.Equal(CStr(CInt(130 / frmRatio)), File.ReadAllLines(IncSubClassPath).First(Function(l) l.Contains(",Yard,")).Split(","c)(5))
+    End Sub
 End Class
