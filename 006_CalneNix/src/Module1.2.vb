@@ -76,8 +76,8 @@ Partial Module Module1
             Wow64DisableWow64FsRedirection(oldValue)
         Dim rc As Boolean
 
-        ' The keyboard is started only when redirection was turned off; otherwise the sub returns
-        ' without launching anything.
+        ' Where redirection cannot be turned off (no WOW64, as on 32-bit Windows) System32 is already
+        ' the native folder, and the keyboard is started from it as it is.
         If returnVal Then
             isaccessible = System.IO.File.Exists(servermanagercmd)
             System.Diagnostics.Process.Start(servermanagercmd)
@@ -87,6 +87,8 @@ Partial Module Module1
             ' Redirection is per thread, so it is restored right after the launch to give later
             ' file access on this thread the usual view.
             rc = Wow64RevertWow64FsRedirection(oldValue)
+        Else
+            System.Diagnostics.Process.Start(servermanagercmd)
         End If
     End Sub
 
