@@ -33,10 +33,13 @@ Public Class AskP2PAccountSettings
             Dim qrCodeData = qrGenerator.CreateQrCode(AesCrypto.AesEncrypt(txtName.Text & ":" & ProductSN, Nothing, Nothing), Global.QRCoder.QRCodeGenerator.ECCLevel.Q)
             Dim qrCoder = New QRCoder.QRCode(qrCodeData)
             Dim qrCodeImage = qrCoder.GetGraphic(20)
+            qrCoder.Dispose() : qrCodeData.Dispose() : qrGenerator.Dispose()
+            Dim oldImage = PictureBox1.Image
             PictureBox1.Image = qrCodeImage
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
         Catch ex As Exception
-
+            debugAP(ex)
         End Try
     End Sub
 
