@@ -185,7 +185,7 @@ Public Class fmLeftButtonEdit
         Dim obool As Boolean = True
         Dim dlg As New OpenFileDialog()
         dlg.InitialDirectory = PicPath
-        dlg.Filter = "bmp files (*.bmp)|*.bmp|jpg files (*.jpg)|*.jpg|png files (*.png)|*.png|gif files (gif.*)|gif.*"
+        dlg.Filter = "bmp files (*.bmp)|*.bmp|jpg files (*.jpg)|*.jpg|png files (*.png)|*.png|gif files (*.gif)|*.gif"
         dlg.FilterIndex = 3
         dlg.RestoreDirectory = True
         dlg.ShowDialog()
@@ -459,9 +459,9 @@ Public Class fmLeftButtonEdit
             ' MyMainUI.NewDefualtImage and then to an embedded image. Both
             ' file paths are relative to BasePath.
             If System.IO.File.Exists(BasePath & IncContent(lop).bkImage.Trim) Then
-                .BackgroundImage = Image.FromStream(System.IO.File.OpenRead(BasePath & IncContent(lop).bkImage))
+                .BackgroundImage = fmMain.LoadImage(BasePath & IncContent(lop).bkImage.Trim)
             ElseIf System.IO.File.Exists(BasePath & MyMainUI.NewDefualtImage) Then
-                .BackgroundImage = Image.FromStream(System.IO.File.OpenRead(BasePath & MyMainUI.NewDefualtImage))
+                .BackgroundImage = fmMain.LoadImage(BasePath & MyMainUI.NewDefualtImage)
             Else
                 .BackgroundImage = Base64ToImage("iVBORw0KGgoAAAANSUhEUgAAAGYAAAAwCAYAAADjCA+IAAAABGdBTUEAANcNO+1PKAAAACBjSFJNAACHDQAAjB8AAO8qAACJeQAAhWwAAN7rAAA+mAAAKhLUAjFeAAAK7mlDQ1BJQ0MgUHJvZmlsZQAASMetlnk4lF8bx88YW/a9TJYZQjF2EiXLYJB9X8Y2DMY6zYzJrixZS8QQQiRZKypbRFqkRVJSYUpCREmbxPwe+b3X73r/eN/3n/d7Xee6Ps993c997vuc5zznBoB73I9ECmMBAIRHUMkOWGOkm7sHkuMF4AZcgAfAgI6fP4VkZGdnBf6jvo9CfpBGlDdjFaMbLjTqBfyOaBTbvsHTEwH+u3jJ0IQAwJAQiwRtsdYm47fYfJOPUElUiHGb7B/sFwAxCWI02ckBA3EZxHxBW9y4yfgtvrHJNP+gzXcfAsAuFBFAhPLheAMAnC+AQPEHgOsz5HPan0SGfLhTIVYOD4+E4nNfhXj35lpspRmyCIA+DYqB/ccW0A3ARTsAxGf/sSmgAUA4AdDy4x/bisOf9YGJDVECNTX+mGA8xgCwTTKZK/JQPvkArOcxmWtVTOZ6NZTbOAC9Yf5RZNrfawSDDQPwv5636vxbcGhCaFNZklgXOHi2KXJL8SzzNQl4Cq4KZ4owxQjbB8TFEL47KySGpODSUkgMyk6GKBuyiyoXIR+hgN/tsgerqKokqbSOfqfcp1KuGq9mr66kztR4qlmnFaVttld07xud5n0xuhg9Ab0X+6sOhOtr6zMP3jZIMTQx/GyUZ6xlPILBY1ZM0kyFTUvMZM2asTrYG+YY8wcWThYTlsGWXw+lWIlZNVobW7+xSbaVsx2wC7Xns291cHFYdSx3Mnaacc52UXcZdY13k3W7707y2OHR60nECeN6vIjeot63fEi+0r5DfkfxmvgZ/7IARwI34W5gSpBh0EZwDzExZH/Ir9COMFq4VvhKxOXISJIyaeFwHTmIIkeZplZF+dKkaZNHzkZ7xUjEjMeWxeHiJeMZCZWJ/klySXNHG4+RkrWT11L6UjPS7I6LH3+X3pwRk2mWJZL1Lrs1J+2E+0nlXNbc8VPX8/Lyw0+bF8gW/C58Rm8qSin2OKNWwl4yUdpSlnHWu1yrgrtiqrLzXH5VWDX2vGwNqGFc6K2tupheF1Hv2mDaqNWk2Iy6hLyMuoJu0Wt1ukq5Vn19rH13R1rnzxvk7o83A3snb7n0P75jerd7YO/9Sw/2PDz/GDVUOYx6WvNM+XnbC7OxV6+o4yITHQziW5mp99NXZ/Lnjs2nfTy/9H7ZcYX5A/aricmE9p8FPshWweG2DcZVxSPLe45fUiBFcEHYUaRMdH47ekeQ+HnEEwm4pIyUubQ3MhqVKkOXLdlVI1cpX61QsrtwT7pijBIR7aRsrCKvyq/6RW1UvUODrknTstdW3su1d0qne1+Bbpie6X7E/i8HBvTLD9IMDA35DF8Y0Y3dMSKYByappjqmM2ZFWFPsonmxhbHFjGX2IY1DI1ZUazHrNhtnm6+2hXaqdoP2gfZMhwJHJcdbTs5Os86xLvwu5a6qrn1ujm5T7hQPNg+6p4JnB84Kx/CieHN6l/to+zz2DfaD+1XhjfBT/pkBGgHjhBOBRoHfgxqD/YkI4nBIRqhB6I+w5vDACKmI0chcEpbEPNxBJlOUKDPUyigPmijtyZGcaPMY1pi+2KQ4/bi1+M6EmETdxF9JXUcTjhkmsyYPpJxIdUxDpE0db0iPyjDM5Ml8mVWbfSTH/MTOE0snb+eWniLnYfOl8pdP3y4oLgym6xZxFb0qbjgTW2JZiiidL+s8m12Oq1CtZKkcPddYlVLteV67RrDm04Xh2taLpXVp9dSGoEavJlyz16XQy/FXylvuXIVds77e1K7UcblL+0Z7z/6b3X0Hb928bXSn/57ZwP1BmwfPHnk9nnsS9ZR9pPS51ujTsahXUq+HJtIZVm8RU9+n385MzH1ekF4kf1r50vptcrVnc/9BH4sd/ABrAJs1uw8HltN0mzqXNDc/9wrPLO9tvmb+XIFwQUchtLCA8ILIXdELYrHbXXYoi8PFGYjLO9MlcJIqUuxSz6VrkXEocxmEzAfZ9l1Zcs7ysvJfFLp35+xxVUQpLim1oY8pW6uIqDBU69Qo6gYafBpvNK9pZWnj9+rpCOks7uvTLdIL3b/vAOeBx/p5B10NuA16DaONJI36jUMw7JgSEzWTe6Y2ps/McGbvsQHYt+Y+5gwLT4sRSyvLu4eMDrVbqVrVWqOsS2yEbHJs2W2TbZl2CXbr9gkOLA5ZjiLQ30LN6YFzoAvcpd2V5LbHbc79ogfRU9FzAdfkRfLW9P7h0+mb5GeC34Z/4k8P8CLIExYDrwcdDbYgihAZIQ2h0WEm4ULhbyIuRSaSbA5LH14m36IUUolR+jQh2uyR7uiCmLBYkzjJuB/xwwmNiRlJhKPGx5DHNpInU7pTy9Lijjunq2VwZjAyr2dlZXvnaJxgPfHiZF1u7CmrPKm8z/n9p+kFIYUGdFH6x6I7xRVn4ks8Sw+Uoc5ynP1aPlXxonL43HDVy+oPNawXlGp9LzbWczTkN+k3/7zc2hJ6FXVttC2rQ7/z842qHudezr4b/Yfv7L47NVA+iHso/WhmqGU4dQT3XP+F3Evx1+ITCgzTt9Hv+mfQc30LWUslXxS/V2/u/9Z99+dCYAfgzBkA3KFhvwBAHjQUuADY/gkAO14AnHQBTK8QwDTVAYzbHsBB9Ob9AQ0OIAikgBowBwSQAVrBDEwWRoR1sYizpLEw4ZmssqyP2XLYcRyGnDrbjLh8uE/xjPDJ82cK8goticpsL0SoS7yUDkMxdvnL/9pThXZXlVL/qNWvU6EXr+9qiMawmX4y/3Bo2ZbDQckZ51bkOemjjE8jTBPNwy6RdlCSafOx1gkNx1hSA9MZ2cEnmflVdKsza2frzzmf/3kxt1H4UlLL0LW19o2uJz2hvYP9qDsJ9xiDJg+bh8SHj498HfUbe/Rae6KEsTplP105M/MBuWC9GPopZpmy4vFtz/c3P+NXf625/6avN29UMAl/zgsc6nkQQBVYgjBAB/dgAIaBnYLNsliwtME14F2sDqw/2ZrYKRwWnGrbFLjUuC14yLwNfF8EsIKdwo6iQmI/xGE7VSQTpRdlkuXMdmsqYVQi1Ju0vu07sJ928LTRSZNT2ErLbutZe0knb9d6D6Y3zq+PgA4uC+OPTCOv0Ugx7xIcjnalaqT3ZuNzhfOH6cUlAeWq577VXKnzbvx6ObL13vWvHZ9vtNxU74vu773LO+A72PZIcCh8+MEzxdGMsenXBycKGNNTKtOHZ+rnxuZXF3k/CSyzfHn7tf6754+V1chfj35zrcttIDZmmVl/6uUEKKjWFPAIpgDLY+FlKYZrwd+ylrOFsVty6HLqbrPgCuEu5ZnkU+cvEGQVogp/EA0W+7njPIImkSg1iIrcFa3wSilZ1UPTXEdZ7/1BrJGmCa/ZssW41RPbhw6PncfcZj3XfcTxugSf4MzQtoh5MjLKI7oobixJIjkkbSTTJWfp1JkCx2Kx0smKmuqgWon6nmbslaar823fOm9329zM6EvrP34n517x/doHXY+eDn18yvFs16jRmPermPHTk3VvuqbuTz+ZGZq7N3/1I30p7LP28tIK/Rv6e9NPxGrEr7q1+78frl/aOMwUYGYyX27Wu9Xz/ZGwwZaQGL8wIp7sRyUE/Kt5EvYhJpPDWwJpxZExei7BAAkwwA/6IIgAD8gQUaGjEAD+X6ISov/0bZhIUgyZGBRMRRpBXTQBiYkMJ0VRCWQ00iLCXwWN1FBT09z02+pPN8UuAEAZapPa4+hH/z0qAH8BAzuo8UcNcQ8AAALoSURBVHhe7dzLS1RhGMfxQ5sW0T5q42W0dtlFKVdSyHgbjWk0U8fGK8OYaaM23UibWokoFII4zTjabSO06A9RaiMS/QEtLRC8PZ3vLII3Du067yyeH3xBzjmzeT84zCDosPn51TOZTP5l5s3a92zurWj+x9ljgEUBZXF28dRK/r1sbn6VnZ2forMzzh4DLDBxlpfzzzc2vsjBwaGsrHyUyclpGR9/ovkYZ87ZY4AFJk42u/pjd3dX1tc/y+jYI81iGGCBicP7G5uZnpWRkZRmMQwYJn9gHj5+IfH4pGYxDJgBk0qlZWgoqVkMA2bATE3NyMDAmGYxDJgBMzHxTGKxUc1iGDADZsz9PN3VHdcshgEzYPgc3dk5pFkMA2bAjIymJNLer1kMA2bAJBIPJByOaRbDgBkwfMFpu9GrWQwDZsAMDycl1NqjWQwDZsAMDo5LU1OnZjEMmAHT737zDDZ0aBbDgBkwff33pL4+olkMA2bA3IndlWvXw5rFMGAGTLQ3IXV1bZrFMGAGTHdPXKou1MnZc1ekorJG8zHOnLPHgBkwNyN9ni/S/AsDZsC0up+jAxU1msUwYAZMKNTt+bDmXxgwhSmy/gFTrVnME6alpcvzYc2/MGAKU2R5woSau6QiUK1ZDANm/sa4FwPuTc1eGDADprn5tpQHLmsWw4ApTJHlCcMfarwe1vwLA/YXzC0JlF/SLIYBM2Aa3Ytl7k3NXhgwA6ahsUNKyy5qFsOAGTDBhnYpKa3SLIYBM2GCESkpOa9ZDAOmMEWWwhRpnjDhcNTzYc2/MGAFmEx27dfe3r7kcu88H9b8CwMsMHGWljK5ra3tgtTc3GuprQ16vkj7f3HmnD3DAhMnnU5fza9+kO3tb3J0dFS4qfN/nD0GWGDCv5M5nkwmmxYWXn1azuQPeX/T/I+zxwALTIA55nbC7bRbwK1SsxJnjwEWmBTGDyhx8aRmJc4eA9fCcX4DDZLZTJa8daEAAAAASUVORK5CYII=")
             End If
@@ -687,116 +687,124 @@ Public Class fmLeftButtonEdit
         fmMain1.TimerPBar.Enabled = True
 
 
-        ' Only a checked box writes FirstPage, so unchecking leaves an existing value as it is.
-        ' The stored value is the title, which initComponent2 compares with NowINCSubClass.
-        If ckIsHome.Checked = True Then
-            Debug.Print("IncFirstEdit")
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\" & VendorName & "\Setting", "FirstPage", TitleLabel.Text)
-            fmMain1.FirstPageName = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" & VendorName & "\Setting", "FirstPage", "")
-            fmMain1.FuncDesc.Text = Lan_rStr28
-        End If
+        Try
+            ' Only a checked box writes FirstPage, so unchecking leaves an existing value as it is.
+            ' The stored value is the title, which initComponent2 compares with NowINCSubClass.
+            If ckIsHome.Checked = True Then
+                Debug.Print("IncFirstEdit")
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\" & VendorName & "\Setting", "FirstPage", TitleLabel.Text)
+                fmMain1.FirstPageName = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" & VendorName & "\Setting", "FirstPage", "")
+                fmMain1.FuncDesc.Text = Lan_rStr28
+            End If
 
-        Dim myString As String = ""
-        Dim slines As String() = System.IO.File.ReadAllLines(IncSubClassPath, System.Text.Encoding.UTF8)
-        Dim curIndex As Integer = -1
-        Dim i As Integer = -1
-        Dim idx As Integer = -1
-        Dim curStr As String = ""
-        Dim outLine As String = ""
+            Dim myString As String = ""
+            Dim slines As String() = System.IO.File.ReadAllLines(IncSubClassPath, System.Text.Encoding.UTF8)
+            Dim curIndex As Integer = -1
+            Dim i As Integer = -1
+            Dim idx As Integer = -1
+            Dim curStr As String = ""
+            Dim outLine As String = ""
 
 
-        For i = 0 To slines.Length - 1
-            Dim arString() As String = Split(slines(i), ",")
-            If arString.Length > 5 Then
-                ' Matching uses the old page name. NowINCSubClass becomes the new title only after
-                ' the loop.
-                If NowINCSubClass = arString(2).Trim Then
-                    curIndex = i
+            For i = 0 To slines.Length - 1
+                Dim arString() As String = Split(slines(i), ",")
+                If arString.Length > 5 Then
+                    ' Matching uses the old page name. NowINCSubClass becomes the new title only after
+                    ' the loop.
+                    If NowINCSubClass = arString(2).Trim Then
+                        curIndex = i
 
-                    arString(2) = TitleLabel.Text.Trim
+                        arString(2) = TitleLabel.Text.Trim
 
-                    ' The boxes hold screen pixels, while the file stores them divided by frmRatio
-                    ' and rounded by CInt, which rounds halves to even. With frmRatio 2, text 31
-                    ' gives 15.5 and is stored as 16; text 33 gives 16.5 and is stored as 16.
-                    arString(3) = CInt(EditLeftTxt.Text / frmRatio)
-                    arString(4) = CInt(EditTopTxt.Text / frmRatio)
-                    arString(5) = CInt(EditWidthTxt.Text / frmRatio)
-                    arString(6) = CInt(EditHeightTxt.Text / frmRatio)
+                        ' The boxes hold screen pixels, while the file stores them divided by frmRatio
+                        ' and rounded by CInt, which rounds halves to even. With frmRatio 2, text 31
+                        ' gives 15.5 and is stored as 16; text 33 gives 16.5 and is stored as 16.
+                        arString(3) = CInt(Val(EditLeftTxt.Text) / frmRatio)
+                        arString(4) = CInt(Val(EditTopTxt.Text) / frmRatio)
+                        arString(5) = CInt(Val(EditWidthTxt.Text) / frmRatio)
+                        arString(6) = CInt(Val(EditHeightTxt.Text) / frmRatio)
 
-                    ' Field 9 is replaced only when BasePath plus the chosen path exists;
-                    ' otherwise the stored background stays.
-                    If Not File.Exists(BasePath & lblImagePath.Text) Then
-                        IncEditBG = MyMainUI.NewDefualtImage
-                    Else
-                        arString(9) = lblImagePath.Text
+                        ' Field 9 is replaced only when BasePath plus the chosen path exists;
+                        ' otherwise the stored background stays.
+                        If Not File.Exists(BasePath & lblImagePath.Text) Then
+                            IncEditBG = MyMainUI.NewDefualtImage
+                        Else
+                            arString(9) = lblImagePath.Text
+
+                        End If
+
+                        curStr = arString(2).ToString
+
+                        ' The fields are rejoined with a leading comma, which Remove(0, 1) drops:
+                        ' fields A, B, C give ",A,B,C" and then "A,B,C".
+                        For idx = 0 To arString.Length - 1
+                            outLine = outLine & "," & arString(idx)
+                        Next
+
+                        slines(i) = outLine.Remove(0, 1)
+
+                        System.IO.File.WriteAllLines(IncSubClassPath, slines, System.Text.Encoding.UTF8)
+
+                        LeftlblAfterEditText.Text = TitleLabel.Text
+                        LeftlblAfterEditText.Name = TitleLabel.Text
+
+                        ' Other code finds the panel, button and IncContent entry by Name, so each is
+                        ' renamed to the new title. Only the first match is renamed.
+                        For Each ipnl As Panel In PagePanel
+                            If IsNothing(ipnl) Then
+                                Continue For
+                            Else
+                                If ipnl.Name = NowINCSubClass Then
+                                    ipnl.Name = TitleLabel.Text
+                                    Exit For
+                                End If
+                            End If
+                        Next
+
+
+                        For Each ilbl As Label In IncSubClassBtn
+                            If IsNothing(ilbl) Then
+                                Continue For
+                            Else
+                                If ilbl.Name = NowINCSubClass Then
+                                    ilbl.Name = TitleLabel.Text
+
+                                    Exit For
+                                End If
+                            End If
+                        Next
+
+                        For idkkl As Integer = 0 To IncContent.Length - 1
+                            If IsNothing(IncContent(idkkl)) Then
+                            Else
+                                If IncContent(idkkl).cName = NowINCSubClass Then
+                                    ' IncContent takes the stored values, already divided by frmRatio,
+                                    ' not the on-screen pixels.
+                                    IncContent(idkkl).cName = TitleLabel.Text
+                                    IncContent(idkkl).bkImage = arString(9)
+                                    IncContent(idkkl).cHeight = arString(6)
+                                    IncContent(idkkl).cLeft = arString(3)
+                                    IncContent(idkkl).cTop = arString(4)
+                                    IncContent(idkkl).cWidth = arString(5)
+                                    Exit For
+                                End If
+                            End If
+                        Next
 
                     End If
-
-                    curStr = arString(2).ToString
-
-                    ' The fields are rejoined with a leading comma, which Remove(0, 1) drops:
-                    ' fields A, B, C give ",A,B,C" and then "A,B,C".
-                    For idx = 0 To arString.Length - 1
-                        outLine = outLine & "," & arString(idx)
-                    Next
-
-                    slines(i) = outLine.Remove(0, 1)
-
-                    System.IO.File.WriteAllLines(IncSubClassPath, slines, System.Text.Encoding.UTF8)
-
-                    LeftlblAfterEditText.Text = TitleLabel.Text
-                    LeftlblAfterEditText.Name = TitleLabel.Text
-
-                    ' Other code finds the panel, button and IncContent entry by Name, so each is
-                    ' renamed to the new title. Only the first match is renamed.
-                    For Each ipnl As Panel In PagePanel
-                        If IsNothing(ipnl) Then
-                            Continue For
-                        Else
-                            If ipnl.Name = NowINCSubClass Then
-                                ipnl.Name = TitleLabel.Text
-                                Exit For
-                            End If
-                        End If
-                    Next
-
-
-                    For Each ilbl As Label In IncSubClassBtn
-                        If IsNothing(ilbl) Then
-                            Continue For
-                        Else
-                            If ilbl.Name = NowINCSubClass Then
-                                ilbl.Name = TitleLabel.Text
-
-                                Exit For
-                            End If
-                        End If
-                    Next
-
-                    For idkkl As Integer = 0 To IncContent.Length - 1
-                        If IsNothing(IncContent(idkkl)) Then
-                        Else
-                            If IncContent(idkkl).cName = NowINCSubClass Then
-                                ' IncContent takes the stored values, already divided by frmRatio,
-                                ' not the on-screen pixels.
-                                IncContent(idkkl).cName = TitleLabel.Text
-                                IncContent(idkkl).bkImage = arString(9)
-                                IncContent(idkkl).cHeight = arString(6)
-                                IncContent(idkkl).cLeft = arString(3)
-                                IncContent(idkkl).cTop = arString(4)
-                                IncContent(idkkl).cWidth = arString(5)
-                                Exit For
-                            End If
-                        End If
-                    Next
-
+                    ' Only the first line with the page name is changed.
+                    If curIndex <> -1 Then
+                        Exit For
+                    End If
                 End If
-                ' Only the first line with the page name is changed.
-                If curIndex <> -1 Then
-                    Exit For
-                End If
-            End If
-        Next i
+            Next i
+        Catch ex As Exception
+            ' The editor stays open as it was, with the main screen still disabled, for another
+            ' Save or for Cancel, which gives the main screen back.
+            debugAP(ex)
+            fmMain1.TimerPBar.Enabled = False
+            Exit Sub
+        End Try
 
         IncTitleEdit.Visible = False
         fmMain1.IncEdited = False
@@ -1134,19 +1142,18 @@ Public Class fmLeftButtonEdit
     End Sub
 
     ''' <summary>
-    ''' The box's Name selects the property, and Left is tested first. sender.text is converted to
-    ''' Integer by late binding, so "12.5" becomes 12, and empty or non-numeric text throws
-    ''' InvalidCastException.
+    ''' The box's Name selects the property, and Left is tested first. sender.text is read by Val,
+    ''' so "12.5" becomes 12, "130x" 130, and a cleared box 0 until a number is typed.
     ''' </summary>
     Private Sub EditLeftTxt_TextChanged(sender As Object, e As EventArgs) Handles EditTopTxt.TextChanged, EditWidthTxt.TextChanged, EditLeftTxt.TextChanged, EditHeightTxt.TextChanged
         If sender.name.ToString.Contains("Left") Then
-            LeftlblAfterEdit.Left = (sender.text)
+            LeftlblAfterEdit.Left = Val(sender.text)
         ElseIf sender.name.ToString.Contains("Top") Then
-            LeftlblAfterEdit.Top = (sender.text)
+            LeftlblAfterEdit.Top = Val(sender.text)
         ElseIf sender.name.ToString.Contains("Width") Then
-            LeftlblAfterEdit.Width = (sender.text)
+            LeftlblAfterEdit.Width = Val(sender.text)
         ElseIf sender.name.ToString.Contains("Height") Then
-            LeftlblAfterEdit.Height = (sender.text)
+            LeftlblAfterEdit.Height = Val(sender.text)
         End If
         ' The caption is kept 1 * frmRatio pixels below the button and centred under it.
         LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
