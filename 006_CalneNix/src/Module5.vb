@@ -75,15 +75,19 @@ Module Module5
     Public Sub InitialSREngine()
         Dim targetCulture As String = "en-US"
         If _sre IsNot Nothing Then
+            _sre.Dispose()
             _sre = Nothing
         End If
         If _sreClass IsNot Nothing Then
+            _sreClass.Dispose()
             _sreClass = Nothing
         End If
         If _sreFunction IsNot Nothing Then
+            _sreFunction.Dispose()
             _sreFunction = Nothing
         End If
         If _sreConfirm IsNot Nothing Then
+            _sreConfirm.Dispose()
             _sreConfirm = Nothing
         End If
         Try
@@ -125,7 +129,7 @@ Module Module5
             _sre.LoadGrammar(initialG)
             _sre.SetInputToDefaultAudioDevice()
             ' Multiple mode keeps recognizing after each result until the engine is stopped or
-            ' dropped.
+            ' disposed.
             _sre.RecognizeAsync(RecognizeMode.Multiple)
         Catch ex As Exception
             debugAP(ex)
@@ -136,9 +140,13 @@ Module Module5
     ''' Dropping the WithEvents references detaches all four handlers at once.
     ''' </summary>
     Public Sub DisableSREngine()
+        _sre?.Dispose()
         _sre = Nothing
+        _sreClass?.Dispose()
         _sreClass = Nothing
+        _sreFunction?.Dispose()
         _sreFunction = Nothing
+        _sreConfirm?.Dispose()
         _sreConfirm = Nothing
     End Sub
     ''' <summary>
@@ -146,7 +154,7 @@ Module Module5
     ''' built for whatever NowINCSubClass is at that moment.
     ''' </summary>
     Private Sub _sre_SpeechRecognized(ByVal sender As Object, ByVal e As SpeechRecognizedEventArgs) Handles _sre.SpeechRecognized
-        Cursor.Position.Offset(1, 0)
+        Cursor.Position = New Point(Cursor.Position.X + 1, Cursor.Position.Y)
 
         ' Every recognized phrase restarts the countdown from SR_Timeout.
         BackToInitCountDown = SR_Timeout
@@ -163,12 +171,15 @@ Module Module5
     Public Sub InitialSRClassEngine()
         Dim targetCulture As String = "en-US"
         If _sreClass IsNot Nothing Then
+            _sreClass.Dispose()
             _sreClass = Nothing
         End If
         If _sreFunction IsNot Nothing Then
+            _sreFunction.Dispose()
             _sreFunction = Nothing
         End If
         If _sreConfirm IsNot Nothing Then
+            _sreConfirm.Dispose()
             _sreConfirm = Nothing
         End If
         Try
@@ -248,9 +259,11 @@ Module Module5
     Public Sub InitalSRFunctionEngine()
         Dim targetCulture As String = "en-US"
         If _sreFunction IsNot Nothing Then
+            _sreFunction.Dispose()
             _sreFunction = Nothing
         End If
         If _sreConfirm IsNot Nothing Then
+            _sreConfirm.Dispose()
             _sreConfirm = Nothing
         End If
         Try
@@ -333,6 +346,7 @@ Module Module5
                 ' Assigning Nothing to a WithEvents field detaches its Handles method, so
                 ' function-stage results stop arriving while the confirm stage is active. The same
                 ' holds wherever these engine fields are set to Nothing.
+                _sreFunction.Dispose()
                 _sreFunction = Nothing
                 If MyLangSetting = "ENG" Then
                     Speak(e.Result.Text + " Confirm Command is")
@@ -352,6 +366,7 @@ Module Module5
     Public Sub InitalSRConfirmEngine()
         Dim targetCulture As String = "en-US"
         If _sreConfirm IsNot Nothing Then
+            _sreConfirm.Dispose()
             _sreConfirm = Nothing
         End If
         Try
@@ -398,6 +413,7 @@ Module Module5
         End Try
     End Sub
     Public Sub DiableSRConfirmEnagine()
+        _sreConfirm?.Dispose()
         _sreConfirm = Nothing
     End Sub
     Private Sub _sreConfirm_SpeechRecognized(ByVal sender As Object, ByVal e As SpeechRecognizedEventArgs) Handles _sreConfirm.SpeechRecognized
@@ -438,8 +454,7 @@ Module Module5
             InitialSRClassEngine()
             InitalSRFunctionEngine()
         Catch ex As Exception
-            liveCenterLog = log4net.LogManager.GetLogger("Log4NetAssembly1")
-            liveCenterLog.Info("Form1_Load() - Start")
+            debugAP(ex)
         End Try
 
     End Sub

@@ -7,7 +7,7 @@
 // (case and spacing aside); SpeechRecognized then reports the grammar's own wording in
 // Result.Text. The event comes on the synchronization context of the RecognizeAsync call (the UI
 // thread when called from it, through a handle made there: Mono's WinForms context does not reach
-// every UI thread). An engine stops on RecognizeAsyncStop, or once no handler is left
+// every UI thread). An engine stops on RecognizeAsyncStop or Dispose, or once no handler is left
 // on SpeechRecognized (the program drops engines by setting its WithEvents fields to Nothing).
 using System;
 using System.Collections.Generic;
@@ -95,7 +95,7 @@ namespace Microsoft.Speech.Recognition
         public RecognitionResult Result { get; private set; }
     }
 
-    public class SpeechRecognitionEngine
+    public class SpeechRecognitionEngine : IDisposable
     {
         private readonly List<Grammar> grammars = new List<Grammar>();
         private string input;
@@ -141,6 +141,8 @@ namespace Microsoft.Speech.Recognition
                 poll = null;
             }
         }
+
+        public void Dispose() { RecognizeAsyncStop(); }
 
         private void Poll(object state)
         {

@@ -96,6 +96,9 @@ Public Class VoiceTests
         Hear("Sprinkler")
         Hear("House Keeper")
         Assert.True(WaitFor(Function() Replies.Length = 1))
+        ' The first page's button stage, replaced on the page change, hears nothing more.
+        Dim stale As Integer = 0
+        AddHandler _sreFunction.SpeechRecognized, Sub() stale += 1
         Hear("Yard")
         Assert.True(WaitFor(Function() Replies.Length = 2))
         Assert.Equal("Yard", NowINCSubClass)
@@ -110,6 +113,7 @@ Public Class VoiceTests
         Hear("Cancel")
         Assert.True(WaitFor(Function() Replies.Length = 7))
         Assert.Equal({"Yes Sir", "Yard", "Sprinkler Confirm Command is", "Sprinkler is running", "Done", "Sprinkler Confirm Command is", "Cancelled"}, Replies)
+        Assert.Equal(0, stale)
     End Sub
 
     <Fact>
