@@ -120,7 +120,7 @@ Module ModuleNet
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\" + VendorName + "\Setting", "security_SLEEP", _security_SLEEP, Microsoft.Win32.RegistryValueKind.String)
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\" + VendorName + "\Setting", "security_LEISURE", _security_LEISURE, Microsoft.Win32.RegistryValueKind.String)
 
-
+        Return True
     End Function
     Public Sub LoadWebSetting()
         isListenEnable = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" + VendorName + "\Setting", "isListenEnable", "True")
@@ -167,7 +167,7 @@ Module ModuleNet
     End Sub
 
     Public Function IsEmail(ByVal email As String) As Boolean
-        Static emailParser As New Regex("^[_a-z0-9-]+(.[a-z0-9-]+)@[a-z0-9-]+(.[a-z0-9-]+)*(.[a-z]{2,4})$")
+        Static emailParser As New Regex("^[_a-z0-9-]+(.[a-z0-9-]+)*@[a-z0-9-]+(.[a-z0-9-]+)*(.[a-z]{2,4})$", RegexOptions.IgnoreCase)
         Return emailParser.IsMatch(email)
     End Function
 
@@ -235,7 +235,7 @@ Module ModuleNet
 
         Dim nodeProcesses As Process() = Process.GetProcessesByName("node")
         For k = nodeProcesses.Length - 1 To 0 Step -1
-            nodeProcesses(k).Kill()
+            If nodeProcesses(k).MainModule.FileName.ToLower = IO.Path.GetFullPath(nodejsFile).ToLower Then nodeProcesses(k).Kill()
         Next
 
         Dim runningVersion As Boolean = True
@@ -262,7 +262,7 @@ Module ModuleNet
 
         nodeProcesses = Process.GetProcessesByName("node")
         For k = nodeProcesses.Length - 1 To 0 Step -1
-            nodeProcesses(k).Kill()
+            If nodeProcesses(k).MainModule.FileName.ToLower = IO.Path.GetFullPath(nodejsFile).ToLower Then nodeProcesses(k).Kill()
         Next
 
     End Sub
@@ -273,11 +273,12 @@ Module ModuleNet
     Private bwCheckUpdate As New BackgroundWorker
     Public Sub updateMain()
         Try
-            Dim client As New System.Net.WebClient()
-            Dim url As String = "http://www.relay.example:25115/update_hc/version.txt"
-            url = "http://www.relay.example:25115/update_hc/version.txt"
+            Using client As New System.Net.WebClient()
+                Dim url As String = "http://www.relay.example:25115/update_hc/version.txt"
+                url = "http://www.relay.example:25115/update_hc/version.txt"
 
-            server_version = client.DownloadString(url)
+                server_version = client.DownloadString(url)
+            End Using
 
             If server_version.Trim = My.Application.Info.Version.ToString().Trim Then
 
@@ -311,6 +312,7 @@ Module ModuleNet
 
     Private Sub wc_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
         Try
+            If e.Cancelled Or e.Error IsNot Nothing Then Exit Sub
 
             Dim updateForm = New AskUpgrade
             updateForm.SetProductSN(EverEncode.TurnUncode(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" + VendorName + "\SN", "VendorSN", "")))
@@ -335,7 +337,7 @@ Module ModuleNet
             End If
 
         Catch ex As Exception
-
+            liveCenterLog.Error(ex)
         End Try
     End Sub
 End Module

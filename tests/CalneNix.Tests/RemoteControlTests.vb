@@ -101,6 +101,26 @@ Public Class RemoteControlTests
     End Sub
 
     <RemoteControlFact>
+    Public Sub StartEndsTheNodeOfItsOwnPathOnly()
+        Dim saved() As String = {nodejsFile, nodejsAppFile, nodejsConfigFile}
+        Try
+            Directory.CreateDirectory(Path.Combine(dir, "config"))
+            Directory.CreateDirectory(Path.Combine(dir, "other"))
+            nodejsFile = Path.Combine(dir, "node.exe") : nodejsAppFile = Path.Combine(dir, "app.js") : nodejsConfigFile = Path.Combine(dir, "config", "Config.js")
+            ' An earlier run's web server and another program's node: sleep stands in for both.
+            File.Copy("/bin/sleep", nodejsFile) : File.Copy("/bin/sleep", Path.Combine(dir, "other", "node"))
+            Dim earlier As Process = Process.Start(nodejsFile, "60"), other As Process = Process.Start(Path.Combine(dir, "other", "node"), "60")
+            initNetworkControl()
+            Dim otherRuns As Boolean = Not other.HasExited
+            If otherRuns Then other.Kill()
+            Assert.True(earlier.WaitForExit(5000))
+            Assert.True(otherRuns)
+        Finally
+            nodejsFile = saved(0) : nodejsAppFile = saved(1) : nodejsConfigFile = saved(2)
+        End Try
+    End Sub
+
+    <RemoteControlFact>
     Public Sub OnlyAnotherVersionLeadsToTheDownloadAndThePrompt()
         Dim version As String = Global.CalneNix.My.MyProject.Application.Info.Version.ToString
         Dim requests As New Concurrent.ConcurrentQueue(Of String)
@@ -116,7 +136,7 @@ Public Class RemoteControlTests
                             Dim c As HttpListenerContext = server.GetContext()
                             requests.Enqueue(c.Request.Url.AbsolutePath)
                             Dim body() As Byte = Text.Encoding.ASCII.GetBytes(version)
-                            If c.Request.Url.AbsolutePath.EndsWith("version.txt") Then c.Response.OutputStream.Write(body, 0, body.Length) Else c.Response.StatusCode = 404
+                            c.Response.OutputStream.Write(body, 0, body.Length)
                             c.Response.Close()
                         Loop
                     Catch ex As Exception
