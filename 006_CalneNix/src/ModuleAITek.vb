@@ -47,7 +47,7 @@ Module ModuleAITek
             newProcess.StartInfo = newProcessStartInfo
             newProcess.Start()
         Catch ex As Exception
-
+            debugAP(ex)
         End Try
 
     End Sub
