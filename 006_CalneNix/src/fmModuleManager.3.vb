@@ -45,10 +45,10 @@ Partial Public Class fmModuleManager
                 ' can still be added.
                 Try
                     If data2.Length > 1 Then
-                        If data2(1).Length < 5 Then
+                        If data2(1).Length < 6 Then
                             Dim tmprndX As String = ""
                             ' The loop runs 6 minus the length times, so "12" becomes "000012" and
-                            ' "1234" becomes "001234"; a five-character serial is kept as is.
+                            ' "12345" becomes "012345".
                             For ct As Integer = 0 To 5 - data2(1).Length
                                 tmprndX &= "0"
                             Next
@@ -204,8 +204,8 @@ Partial Public Class fmModuleManager
         On Error Resume Next
         ' The grid is written to the file first and reloaded from it, so the grid shows exactly
         ' what was saved, including padded serials. The remote and Z-Wave content are refreshed
-        ' before the confirmation.
-        SaveGrid1DataInFile(RemoteTabPath)
+        ' before the confirmation. A failed save has told its message and keeps the grid.
+        If Not SaveGrid1DataInFile(RemoteTabPath) Then Exit Sub
         LoadIRRemote()
         ReadRemoteData2RemoteContent()
         'Zwave

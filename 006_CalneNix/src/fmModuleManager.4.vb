@@ -12,7 +12,7 @@ Imports CustomMessageBox
 Partial Public Class fmModuleManager
     Inherits System.Windows.Forms.Form
 
-    Private Sub SaveGrid1DataInFile(ByRef fName As String)
+    Private Function SaveGrid1DataInFile(ByRef fName As String) As Boolean
         Try
 
             ' The file must already exist. If it does not, the read throws and the catch shows the
@@ -58,6 +58,7 @@ Partial Public Class fmModuleManager
                 s = ""
             Next
             File.WriteAllText(fName, textTosave)
+            Return True
 
         Catch ex As Exception
             debugAP(ex)
@@ -66,7 +67,7 @@ Partial Public Class fmModuleManager
         Finally
 
         End Try
-    End Sub
+    End Function
 
     Private Sub SaveSerialDeviceGridDataInFile(ByRef fName As String)
         Try

@@ -50,9 +50,12 @@ Partial Public Class fmModuleManager
 
                     ' The text after "Value=" is read as one hex byte, e.g. "FF;" becomes "255"
                     ' and "63;" becomes "99". A value of more than two hex digits overflows
-                    ' Byte.Parse and throws, and this function has no error handler.
-                    status = Byte.Parse(splits(1).Replace(";", ""), System.Globalization.NumberStyles.HexNumber).ToString()
-                    Exit For
+                    ' Byte.Parse and throws, and this function has no error handler. A line
+                    ' without "Value=" is skipped.
+                    If (splits.Length > 1) Then
+                        status = Byte.Parse(splits(1).Replace(";", ""), System.Globalization.NumberStyles.HexNumber).ToString()
+                        Exit For
+                    End If
                 End If
             Next
 
@@ -160,9 +163,9 @@ Partial Public Class fmModuleManager
                     Dim splits() As String = Split(log(i), "METER_REPORT, Value=21 44 ")
                     Dim splits2() As String = Split(splits(1).Replace(";", ""), " ")
                     If (splits2.Length > 2) Then
-                        ' The third and fourth tokens after the prefix form a big-endian 16-bit
-                        ' number, e.g. "00 00 0C 36" gives 12*256+54 = "3126 KWH".
-                        status = ((Int32.Parse(splits2(2), System.Globalization.NumberStyles.HexNumber) * 256) + Int32.Parse(splits2(3), System.Globalization.NumberStyles.HexNumber)).ToString() + " KWH"
+                        ' The four bytes after the prefix are one big-endian Int32 in hundredths
+                        ' (precision 2), e.g. "00 01 0C 36" gives 68662, shown as "686.62 KWH".
+                        status = (Single.Parse(Int32.Parse(splits(1).Replace(";", "").Replace(" ", "").Substring(0, 8), System.Globalization.NumberStyles.HexNumber).ToString()) / 100.0).ToString() + " KWH"
                         Exit For
                     End If
 
@@ -174,8 +177,10 @@ Partial Public Class fmModuleManager
                 ' order used for the first group of models.
                 If (log(i).Contains("NodeID:" & id.PadLeft(3, "0")) And (log(i).Contains("BASIC_SET") Or log(i).Contains("BASIC_REPORT"))) Then
                     Dim splits() As String = Split(log(i), "Value=")
-                    status = Byte.Parse(splits(1).Replace(";", ""), System.Globalization.NumberStyles.HexNumber).ToString()
-                    Exit For
+                    If (splits.Length > 1) Then
+                        status = Byte.Parse(splits(1).Replace(";", ""), System.Globalization.NumberStyles.HexNumber).ToString()
+                        Exit For
+                    End If
                 End If
 
             Next
@@ -183,8 +188,10 @@ Partial Public Class fmModuleManager
             For i = log.Length - 1 To 0 Step -1
                 If (log(i).Contains("NodeID:" & id.PadLeft(3, "0")) And log(i).Contains("BASIC_REPORT")) Then
                     Dim splits() As String = Split(log(i), "Value=")
-                    status = Byte.Parse(splits(1).Replace(";", ""), System.Globalization.NumberStyles.HexNumber).ToString()
-                    Exit For
+                    If (splits.Length > 1) Then
+                        status = Byte.Parse(splits(1).Replace(";", ""), System.Globalization.NumberStyles.HexNumber).ToString()
+                        Exit For
+                    End If
                 End If
 
             Next
@@ -192,8 +199,10 @@ Partial Public Class fmModuleManager
             For i = log.Length - 1 To 0 Step -1
                 If (log(i).Contains("NodeID:" & id.PadLeft(3, "0")) And log(i).Contains("BASIC_REPORT")) Then
                     Dim splits() As String = Split(log(i), "Value=")
-                    status = Byte.Parse(splits(1).Replace(";", ""), System.Globalization.NumberStyles.HexNumber).ToString()
-                    Exit For
+                    If (splits.Length > 1) Then
+                        status = Byte.Parse(splits(1).Replace(";", ""), System.Globalization.NumberStyles.HexNumber).ToString()
+                        Exit For
+                    End If
                 End If
 
             Next
@@ -201,8 +210,10 @@ Partial Public Class fmModuleManager
             For i = log.Length - 1 To 0 Step -1
                 If (log(i).Contains("NodeID:" & id.PadLeft(3, "0")) And log(i).Contains("BASIC_REPORT")) Then
                     Dim splits() As String = Split(log(i), "Value=")
-                    status = Byte.Parse(splits(1).Replace(";", ""), System.Globalization.NumberStyles.HexNumber).ToString()
-                    Exit For
+                    If (splits.Length > 1) Then
+                        status = Byte.Parse(splits(1).Replace(";", ""), System.Globalization.NumberStyles.HexNumber).ToString()
+                        Exit For
+                    End If
                 End If
             Next
             Debug.Print("")
@@ -210,8 +221,10 @@ Partial Public Class fmModuleManager
             For i = log.Length - 1 To 0 Step -1
                 If (log(i).Contains("NodeID:" & id.PadLeft(3, "0")) And log(i).Contains("BASIC_REPORT")) Then
                     Dim splits() As String = Split(log(i), "Value=")
-                    status = Byte.Parse(splits(1).Replace(";", ""), System.Globalization.NumberStyles.HexNumber).ToString()
-                    Exit For
+                    If (splits.Length > 1) Then
+                        status = Byte.Parse(splits(1).Replace(";", ""), System.Globalization.NumberStyles.HexNumber).ToString()
+                        Exit For
+                    End If
                 End If
 
             Next

@@ -209,17 +209,19 @@ Partial Public Class fmModuleManager
                 For j = res.Length - 1 To 0 Step -1
                     If res(j).Contains("NodeID:" & id.PadLeft(3, "0")) And (res(j).Contains("BASIC_SET") Or res(j).Contains("BASIC_REPORT")) Then
                         Dim r = Split(res(j), "Value=")
-                        nodeStatus = byte.Parse(r(1).Replace(";", ""), Globalization.NumberStyles.HexNumber).ToString
-                        Exit For
+                        If r.Length > 1 Then
+                            nodeStatus = byte.Parse(r(1).Replace(";", ""), Globalization.NumberStyles.HexNumber).ToString
+                            Exit For
+                        End If
                     End If
                 Next
             ElseIf sn = "ZE-HSM020" Then
                 For j = res.Length - 1 To 0 Step -1
                     If res(j).Contains("NodeID:" & id.PadLeft(3, "0")) And (res(j).Contains("SENSOR_BINARY_REPORT") Or res(j).Contains("BASIC_REPORT") Or res(j).Contains("BASIC_SET")) Then
                         Dim r = Split(res(j), "Value=")
-                        ' An empty value still ends the scan, because Exit For is outside this
-                        ' check, and the status stays "".
-                        If r(1) <> "" Then
+                        ' An empty or missing value still ends the scan, because Exit For is
+                        ' outside this check, and the status stays "".
+                        If r.Length > 1 AndAlso r(1) <> "" Then
                             nodeStatus = byte.Parse(r(1).Replace(";", ""), Globalization.NumberStyles.HexNumber).ToString
                         End If
                         Exit For
@@ -269,8 +271,10 @@ Partial Public Class fmModuleManager
                 For j = res.Length - 1 To 0 Step -1
                     If res(j).Contains("NodeID:" & id.PadLeft(3, "0")) And res(j).Contains("BASIC_REPORT") Then
                         Dim r = Split(res(j), "Value=")
-                        nodeStatus = byte.Parse(r(1).Replace(";", ""), Globalization.NumberStyles.HexNumber).ToString
-                        Exit For
+                        If r.Length > 1 Then
+                            nodeStatus = byte.Parse(r(1).Replace(";", ""), Globalization.NumberStyles.HexNumber).ToString
+                            Exit For
+                        End If
                     End If
                 Next
             ElseIf sn = "TD-1200Z1" Or sn = "ZM-7261D" Or sn = "ZM-7261" Then
@@ -279,9 +283,9 @@ Partial Public Class fmModuleManager
                         Dim r = Split(res(j), "METER_REPORT, Value=21 44 ")
                         Dim rr = Split(r(1).Replace(";", ""), " ")
                         If rr.Length > 2 Then
-                            ' Tokens 2 and 3 form a big-endian 16-bit count with no scaling, e.g.
-                            ' "01 2C" gives "300 KWH".
-                            nodeStatus = (Int32.Parse(rr(2), System.Globalization.NumberStyles.HexNumber) * 256 + Int32.Parse(rr(3), System.Globalization.NumberStyles.HexNumber)).ToString & " KWH"
+                            ' The four bytes form a big-endian Int32 in hundredths (precision 2),
+                            ' e.g. "00 00 01 2C" gives "3 KWH" and "00 01 0C 36" "686.62 KWH".
+                            nodeStatus = (Single.Parse(Int32.Parse(r(1).Replace(";", "").Replace(" ", "").Substring(0, 8), System.Globalization.NumberStyles.HexNumber).ToString) / 100.0).ToString & " KWH"
                         End If
                         Exit For
                     End If
@@ -308,8 +312,8 @@ Partial Public Class fmModuleManager
                     If res(j).Contains("NodeID:" & id.PadLeft(3, "0")) And res(j).Contains("SENSOR_MULTILEVEL_REPORT, Value=05") Then
                         Dim r = Split(res(j), "Value=")
                         ' The rest after "05 01 " is read as hex and padded to two digits, e.g.
-                        ' "37" gives "55%" and "07" gives "07%".
-                        nodeStatusHumit = Int32.Parse(r(1).Replace("05 01 ", ""), System.Globalization.NumberStyles.HexNumber).ToString("00") & "%"
+                        ' "37;" gives "55%" and "07;" gives "07%".
+                        nodeStatusHumit = Int32.Parse(r(1).Replace("05 01 ", "").Replace(";", ""), System.Globalization.NumberStyles.HexNumber).ToString("00") & "%"
                         Exit For
                     End If
                 Next

@@ -325,10 +325,11 @@ Partial Public Class fmModuleManager
             If dd.Length > 10 And subClass1All2(i).StartsWith("//") = False Then
                 If dd(0).ToUpper = "S" And dd(dd.Length - 1).ToUpper = "E" Then
 
-                    If subClass1All2(i).Contains(zwaveName) Then
+                    If dd(8).Contains(zwaveName) Then
 
                         ' Field 8 is a ";"-separated list. Any entry that mentions this controller
-                        ' is cut out and the rest are kept.
+                        ' is cut out and the rest are kept; the controller named in another field
+                        ' leaves the line as it is.
                         Dim tempS3() As String = Split(dd(8), ";")
                         For i33 As Integer = 0 To tempS3.Length - 1
 

@@ -241,11 +241,11 @@ Partial Public Class fmModuleManager
     Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
         Try
             writeCSV(gridZ2, "c:\braranix_zwave_list.csv")
-            ' Process.Start opens the CSV in whatever program is associated with .csv. Any failure
-            ' in writing or opening is swallowed without a message.
+            ' Process.Start opens the CSV in whatever program is associated with .csv. A failure
+            ' in writing or opening is told in a message.
             System.Diagnostics.Process.Start("c:\braranix_zwave_list.csv")
         Catch ex As Exception
-
+            CustomMessageBox.cMessagebox.Show(ex.Message, My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
         End Try
     End Sub
 
@@ -311,7 +311,7 @@ Partial Public Class fmModuleManager
             writeCSV(DataGridView1, "c:\braranix_irball_list.csv")
             System.Diagnostics.Process.Start("c:\braranix_irball_list.csv")
         Catch ex As Exception
-
+            CustomMessageBox.cMessagebox.Show(ex.Message, My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
         End Try
     End Sub
 
@@ -464,7 +464,7 @@ Partial Public Class fmModuleManager
             writeCSV(dgSerialDevice, "c:\braranix_serialdevice_list.csv")
             System.Diagnostics.Process.Start("c:\braranix_serialdevice_list.csv")
         Catch ex As Exception
-
+            CustomMessageBox.cMessagebox.Show(ex.Message, My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
         End Try
     End Sub
 

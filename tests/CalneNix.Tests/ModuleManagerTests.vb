@@ -95,6 +95,9 @@ Public Class ModuleManagerTests
         File.WriteAllLines(ZHomeidName, {"S,0BADCAFE,Garage,E"})
         ReadSubClass12SubClass1Content(SubClass1Path)
         File.WriteAllText(setup.NetFile, "controller C0FFEE01" & vbLf & String.Join(vbLf, c0ffee01Lines) & vbLf & "controller 0BADCAFE" & vbLf & "node 2 BINARY_SWITCH SWITCH listening" & vbLf)
+        ' The stand-in reads the changed file at its next call (a reset's new home id is gone).
+        Dim c = mm.GetZWaveControllerByHomeID("C0FFEE01")
+        c.MainForm.CalneNixGetListeningNodeStatus(c.DocumentModel.Devices(0))
     End Sub
 
     Private Sub Handler(name As String)
@@ -166,6 +169,16 @@ Public Class ModuleManagerTests
     End Sub
 
     <Fact>
+    Public Sub ResetKeepsAButtonThatOnlyNamesTheController()
+        Seed({}, "node 2 BINARY_SWITCH SWITCH listening")
+        File.AppendAllLines(SubClass1Path, {"S,9,0BADCAFE hall,0,0,100,100,1,,False,E"})
+        mm.initZwaveUI("0BADCAFE")
+        Answering(Sub(f) Press(f, "Yes"), "btnResetController_Click")
+        Assert.Contains("S,9,0BADCAFE hall,0,0,100,100,1,,False,E", File.ReadAllLines(SubClass1Path))
+        Assert.DoesNotContain("UZB = 0BADCAFE", File.ReadAllText(SubClass1Path))
+    End Sub
+
+    <Fact>
     Public Sub RenamingAControllerAddsOneLine()
         Seed({}, "node 2 BINARY_SWITCH SWITCH listening")
         mm.initZwaveUI("C0FFEE01")
@@ -192,6 +205,48 @@ Public Class ModuleManagerTests
         Assert.Equal("TV", Remote(1).DeviceName)
     End Sub
 
+    ' A save that fails is told once, not followed by "Saved".
+    <Fact>
+    Public Sub RemotesSaveFailureIsNotToldAsSaved()
+        mm.LoadIRRemote()
+        File.Delete(RemoteTabPath)
+        Directory.CreateDirectory(RemoteTabPath)
+        Dim told As New List(Of String)
+        Try
+            Answering(Sub(f)
+                          told.Add(f.Controls.OfType(Of Label)().First().Text)
+                          Press(f, "OK")
+                      End Sub, "Button10_Click")
+        Finally
+            Directory.Delete(RemoteTabPath)
+        End Try
+        Assert.Equal({Lan_rStr48}, told)
+    End Sub
+
+    ' In a folder without "c:" no list can be written: each export says so.
+    <Fact>
+    Public Sub ExportsTellWhenTheListCannotBeWritten()
+        Dim cwd As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        File.WriteAllText(SerialDevicePath, "Dimmer,控制器,HD4504M_Dimms,COM5,9600,hall,0A" & vbLf)
+        mm.LoadIRRemote()
+        mm.LoadSerialDevice()
+        mm.gridZ2.Rows.Add()
+        Dim told As Integer = 0
+        Try
+            For Each h In {"btnExport_Click", "btnExportIR_Click", "btnExportSerialDevice_Click"}
+                Answering(Sub(f)
+                              told += 1
+                              Press(f, "OK")
+                          End Sub, h)
+            Next
+        Finally
+            mm.gridZ2.Rows.Clear()
+            Environment.CurrentDirectory = cwd
+        End Try
+        Assert.Equal(3, told)
+    End Sub
+
     <Fact>
     Public Sub SerialDevicesSaveAndReadBack()
         File.WriteAllText(SerialDevicePath, "")
@@ -213,14 +268,28 @@ Public Class ModuleManagerTests
         Assert.Equal(saved, mm.dgSerialDevice.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))
     End Sub
 
+    ' Node 4's log on C0FFEE01: one line a report, a second apart.
+    Private Function Logged(ParamArray reports() As String) As Zensys.PCController.Controllers.ControllerManager
+        Dim m = mm.GetZWaveControllerByHomeID("C0FFEE01")
+        m.LogForm.txtLog.Text = String.Join("", reports.Select(Function(r, n) "10:00:0" & n & ".000 RECV: NodeID:004 - COMMAND_CLASS_" & r & vbCrLf))
+        Return m
+    End Function
+
     <Fact>
     Public Sub SensorValuesTakeHighAndLowByte()
-        Dim m = mm.GetZWaveControllerByHomeID("C0FFEE01")
-        m.LogForm.txtLog.Text = String.Join(vbCrLf, {
-            "10:00:00.000 RECV: NodeID:004 - COMMAND_CLASS_BASIC.BASIC_SET, Value=FF",
-            "10:00:01.000 RECV: NodeID:004 - COMMAND_CLASS_SENSOR_MULTILEVEL.SENSOR_MULTILEVEL_REPORT, Value=01 42 0A 2F",
-            "10:00:02.000 RECV: NodeID:004 - COMMAND_CLASS_SENSOR_MULTILEVEL.SENSOR_MULTILEVEL_REPORT, Value=05 42 17 98",
-            "10:00:03.000 RECV: NodeID:004 - COMMAND_CLASS_SENSOR_MULTILEVEL.SENSOR_MULTILEVEL_REPORT, Value=03 42 13 EC", ""})
+        Dim m = Logged("BASIC.BASIC_SET, Value=FF", "SENSOR_MULTILEVEL.SENSOR_MULTILEVEL_REPORT, Value=01 42 0A 2F",
+                       "SENSOR_MULTILEVEL.SENSOR_MULTILEVEL_REPORT, Value=05 42 17 98", "SENSOR_MULTILEVEL.SENSOR_MULTILEVEL_REPORT, Value=03 42 13 EC")
         Assert.Equal("P255,T26.07°C,H60%,L51%", mm.GetNodeStatus("4", "ZD-2301-M4", Manufactuarers.Unknown, m))
+    End Sub
+
+    ' Report lines end in ";"; a basic report without a value is passed over.
+    <Fact>
+    Public Sub StatusReadsMeterTotalsHumidityAndSkipsValuelessReports()
+        Dim m = Logged("BASIC.BASIC_REPORT, Value=FF;", "BASIC.BASIC_REPORT;", "METER.METER_REPORT, Value=21 44 00 01 0C 36 00 3C 00 01 0C 00;",
+                       "SENSOR_MULTILEVEL.SENSOR_MULTILEVEL_REPORT, Value=05 01 37;")
+        Assert.Equal("255", mm.GetListeningNodeStatus("4", "DIMMER", Manufactuarers.Unknown, m))
+        Assert.Equal("686.62 KWH", mm.GetListeningNodeStatus("4", "ZM-7261", Manufactuarers.Unknown, m))
+        Assert.Equal("686.62 KWH", mm.GetNodeStatus("4", "TD-1200Z1", Manufactuarers.Unknown, m))
+        Assert.Equal("55%", mm.GetNodeStatus("4", "ZE-ST8140", Manufactuarers.Unknown, m))
     End Sub
 End Class
