@@ -3,7 +3,7 @@ using System.Data;
 using System.Data.SQLite;
 using System.IO;
 using System.Linq;
-using System.Reflection;
+using System.Diagnostics;
 using System.Threading;
 using BraraNix.DBControl;
 using Xunit;
@@ -83,12 +83,17 @@ namespace BraraNix.Tests
 
             Assert.Equal(new[] { 0L, 1L }, Rows("select pushed from PushLog order by id").Rows.Cast<DataRow>().Select(r => (long)r["pushed"]));
 
+            // The relay stand-in runs only for this push: the program's tests use its port too.
             string relayLog = file + ".relay";
-            Environment.SetEnvironmentVariable("PUSH_RELAY_LOG", relayLog);
-            new Thread(() => Assembly.Load("PushRelay").EntryPoint.Invoke(null, new object[] { new string[0] })) { IsBackground = true }.Start();
-            Thread.Sleep(1000);
-            db.SendPush(1, "Alarm", 2, "Door", DateTime.UtcNow, "Door & hall = open #2");
-            for (int i = 0; i < 100 && !File.Exists(relayLog); i++) Thread.Sleep(100);
+            var psi = new ProcessStartInfo("mono", "\"" + Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PushRelay.exe") + "\"") { UseShellExecute = false, RedirectStandardOutput = true };
+            psi.EnvironmentVariables["PUSH_RELAY_LOG"] = relayLog;
+            using (Process relay = Process.Start(psi))
+            {
+                relay.StandardOutput.ReadLine();
+                db.SendPush(1, "Alarm", 2, "Door", DateTime.UtcNow, "Door & hall = open #2");
+                for (int i = 0; i < 100 && !File.Exists(relayLog); i++) Thread.Sleep(100);
+                relay.Kill();
+            }
             Assert.Equal("/push/Android.php\tDoor & hall = open #2\tkey1\n", File.ReadAllText(relayLog));
             File.Delete(relayLog);
             Assert.True(db.ClearAllPushUsers());
