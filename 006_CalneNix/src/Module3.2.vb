@@ -60,18 +60,19 @@ Partial Module Module3
                     ' The resource name must equal the project's root namespace plus the embedded
                     ' file name. GetManifestResourceStream returns Nothing for an unknown name,
                     ' and the failure is then caught below.
-                    Dim s1 As Stream = currentAssembly.GetManifestResourceStream(resourcename)
-                    Dim bytesRead As Integer
-                    Dim fs As New FileStream(BasePath & "\centerdb.sdf", FileMode.OpenOrCreate)
-                    ' The copy runs one byte per iteration, s1.Length times in all. OpenOrCreate
-                    ' creates the file, because this branch only runs when it is absent.
-                    For bytesRead = 1 To s1.Length
-                        fs.WriteByte(s1.ReadByte())
-                    Next
-                    fs.Close()
+                    Using s1 As Stream = currentAssembly.GetManifestResourceStream(resourcename), fs As New FileStream(BasePath & "\centerdb.sdf", FileMode.OpenOrCreate)
+                        Dim bytesRead As Integer
+                        ' The copy runs one byte per iteration, s1.Length times in all. OpenOrCreate
+                        ' creates the file, because this branch only runs when it is absent.
+                        For bytesRead = 1 To s1.Length
+                            fs.WriteByte(s1.ReadByte())
+                        Next
+                    End Using
                 End If
             Catch ex As Exception
                 debugAP(ex)
+                ' A copy that failed leaves no partial database, so the next run copies it again.
+                System.IO.File.Delete(BasePath & "\centerdb.sdf")
             End Try
         Catch ex As Exception
             debugAP(ex)
@@ -236,11 +237,12 @@ Partial Module Module3
     End Sub
     Public Sub PlayBackgroundSoundFileLoop(ByVal WavePath As String, ByVal WaveCount As Integer)
         ' A Static local is initialised only on the first call. After that the counter is shared
-        ' across all calls, and the WaveCount of later calls has no effect.
+        ' across all calls; each stop starts it again from the WaveCount of the stopping call.
         Static iWaveCount As Integer = WaveCount
         iWaveCount -= 1
         If iWaveCount = 0 Then
             My.Computer.Audio.Stop()
+            iWaveCount = WaveCount
         Else
             If System.IO.File.Exists(WavePath) Then My.Computer.Audio.Play(WavePath, AudioPlayMode.BackgroundLoop)
         End If
@@ -304,9 +306,9 @@ Partial Module Module3
                             If Val(tmpStatus) = 2 Then 'When 2 時 即可下載. tmpStatus.ToString = "2"
                                 If System.IO.Directory.Exists(LastSaveDir) = True Then
                                     If Right(LastSaveDir, 1) = "\" Then
-                                        SaveFile.InitialDirectory = LastSaveDir
                                         LastSaveDir = Microsoft.VisualBasic.Left(LastSaveDir, LastSaveDir.Length - 1)
                                     End If
+                                    SaveFile.InitialDirectory = LastSaveDir
                                     SaveFile.FileName = "temp.irc"
                                 Else
                                     SaveFile.InitialDirectory = IRCBasePath
@@ -346,6 +348,7 @@ Partial Module Module3
                             Dim elapsedTime As Integer = DateDiff(DateInterval.Second, CurrentTime, Now)
                         End Try
                     Loop
+                    SaveFile.Dispose()
                 Loop
             End If
         Catch ex As Exception

@@ -444,7 +444,8 @@ A1:
                     If tempStr1.Length >= 5 Then
                         If tempStr1(0).Trim <> "" Then
                             ' The slot is created before parsing. If parsing throws, ii is not
-                            ' advanced and the next valid line overwrites that slot.
+                            ' advanced, the slot is left blank and inactive, and the next valid
+                            ' line overwrites it.
                             ReDim Preserve Schedule(ii)
                             Schedule(ii) = New sScheduleConetnt
                             Try
@@ -471,6 +472,7 @@ A1:
                     End If
                 Catch ex As Exception
                     debugAP(ex)
+                    Schedule(ii) = New sScheduleConetnt
                 End Try
             Next
         Else

@@ -151,7 +151,7 @@ Partial Module Module3
                     ' Only lines whose first and last comma-separated fields are "[" and "]" are
                     ' records, and all other lines are skipped. Fields 1 to 5 are read as SN,
                     ' DeviceID, DeviceName, DevicelogoPath and DeviceTip.
-                    If Trim(RemoteTabData(0)) = "[" And Trim(RemoteTabData(RemoteTabData.Length - 1)) = "]" Then
+                    If Trim(RemoteTabData(0)) = "[" And Trim(RemoteTabData(RemoteTabData.Length - 1)) = "]" And RemoteTabData.Length > 6 Then
                         ' The array grows by one slot per record, so it ends with exactly xx
                         ' entries. If no line matches, the array is never resized and keeps
                         ' whatever it held before.
@@ -167,7 +167,7 @@ Partial Module Module3
             Next
         Else
             Dim RemoteStr As String = ""
-            IO.File.AppendAllText(ClassTabPath, RemoteStr, System.Text.Encoding.UTF8)
+            IO.File.AppendAllText(SaverTabPath, RemoteStr, System.Text.Encoding.UTF8)
         End If
     End Sub
 
@@ -180,7 +180,7 @@ Partial Module Module3
 
                 Dim RemoteTabData() As String = Split(sRemoteTAB(ii), ",", -1, CompareMethod.Binary)
                 If RemoteTabData.Length > 1 Then
-                    If Trim(RemoteTabData(0)) = "[" And Trim(RemoteTabData(RemoteTabData.Length - 1)) = "]" And RemoteTabData.Length > 4 Then
+                    If Trim(RemoteTabData(0)) = "[" And Trim(RemoteTabData(RemoteTabData.Length - 1)) = "]" And RemoteTabData.Length > 6 Then
                         ReDim Preserve Remote(xx)
                         ' ReDim Preserve leaves the new slot at its default, so it is given a new
                         ' RemoteContent before its fields are set.
@@ -197,7 +197,7 @@ Partial Module Module3
             Next
         Else
             Dim RemoteStr As String = ""
-            IO.File.AppendAllText(ClassTabPath, RemoteStr, System.Text.Encoding.UTF8)
+            IO.File.AppendAllText(RemoteTabPath, RemoteStr, System.Text.Encoding.UTF8)
         End If
     End Sub
     Public Sub ReadZWaveData2ZWaveContent()
@@ -212,7 +212,7 @@ Partial Module Module3
                     ' Records use the same bracket framing as the remotes, but with an extra
                     ' DeviceType at field 4. That shifts the logo path to field 5 and the tip to
                     ' field 6, so a record needs at least 8 fields including the brackets.
-                    If Trim(RemoteTabData(0)) = "[" And Trim(RemoteTabData(RemoteTabData.Length - 1)) = "]" Then
+                    If Trim(RemoteTabData(0)) = "[" And Trim(RemoteTabData(RemoteTabData.Length - 1)) = "]" And RemoteTabData.Length > 7 Then
                         ReDim Preserve ZWave(xx)
                         ZWave(xx) = New ZWaveContent
                         ZWave(xx).SN = Trim(RemoteTabData(1))
@@ -230,7 +230,7 @@ Partial Module Module3
             Next
         Else
             Dim RemoteStr As String = ""
-            IO.File.AppendAllText(ClassTabPath, RemoteStr, System.Text.Encoding.UTF8)
+            IO.File.AppendAllText(ZWaveTabPath, RemoteStr, System.Text.Encoding.UTF8)
         End If
     End Sub
     Public Sub ReadDogData2subClass1Content(Path As String)
@@ -253,7 +253,7 @@ Partial Module Module3
                             If DogTabData(1) = SubClass1Content(jj).SN Then
                                 SubClass1Content(jj).DogRun = Boolean.Parse(DogTabData(2))
                                 SubClass1Content(jj).IsAutoAlarm = Boolean.Parse(DogTabData(3))
-                                SubClass1Content(jj).AutoAlarmDelayTime = Decimal.Parse(DogTabData(4))
+                                SubClass1Content(jj).AutoAlarmDelayTime = Decimal.Parse(DogTabData(4), Globalization.CultureInfo.InvariantCulture)
                                 ' Only the first entry with a matching SN is updated.
                                 Exit For
                             End If

@@ -4,28 +4,30 @@ Imports System.IO.File
 Partial Module Module3
 
     Public Sub ReadSubClass12SubClass1Content(ByVal Path As String)
-        Dim SubClass1Str As String = System.IO.File.ReadAllText(Path, System.Text.Encoding.UTF8)
-        ' Collapses blank lines before parsing, and the cleaned text replaces the file on disk.
-        ' Replace makes one pass, so three line breaks in a row become two: "a", blank, blank, "b"
-        ' is saved as "a", blank, "b".
-        System.IO.File.WriteAllText(Path, SubClass1Str.Replace(vbCrLf & vbCrLf, vbCrLf), System.Text.Encoding.UTF8)
+        If System.IO.File.Exists(Path) Then
+            Dim SubClass1Str As String = System.IO.File.ReadAllText(Path, System.Text.Encoding.UTF8)
+            ' Collapses blank lines before parsing, and the cleaned text replaces the file on disk.
+            ' Replace makes one pass, so three line breaks in a row become two: "a", blank, blank, "b"
+            ' is saved as "a", blank, "b".
+            System.IO.File.WriteAllText(Path, SubClass1Str.Replace(vbCrLf & vbCrLf, vbCrLf), System.Text.Encoding.UTF8)
+        End If
         Dim i As UInt32 = 0
         Dim ii As UInt32 = 0
         If System.IO.File.Exists(Path) Then
             ' The cleaned file is read again, so the array holds the text as it now stands on
             ' disk.
             sSubClass1TAB = System.IO.File.ReadAllLines(Path, System.Text.Encoding.UTF8)
+            If sSubClass1TAB.Length = 0 Then
+                Dim result As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr51, My.Application.Info.Title.ToString, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", "")
+            End If
             For j As Integer = 0 To sSubClass1TAB.Length - 1
-                If sSubClass1TAB.Length = 0 Then
-                    Dim result As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr51, My.Application.Info.Title.ToString, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", "")
-                End If
                 Dim tab2 As String() = Split(sSubClass1TAB(j), ",")
 
                 ' A layout record is a comma line whose first and last fields are S and E, trimmed
                 ' and in any case. Fields 1 to 9 are SN, name, left, top, width, height,
                 ' description, function string and transparency, so a record needs at least 11
                 ' fields.
-                If tab2.Length > 1 Then
+                If tab2.Length >= 11 Then
                     If Trim(tab2(0)).ToUpper = "S" And Trim(tab2(tab2.Length - 1)).ToUpper = "E" Then
                         ' The array grows by one only for each accepted record. Slots 0 to i-1
                         ' hold the valid records in file order, and other lines leave no gap.
@@ -169,7 +171,7 @@ Partial Module Module3
 
                             ' A line with just port and command, S,SN,port,cmd,E, has E at index
                             ' 4, and the baud rate then defaults to 9600.
-                            If buf1(4) = "E" Then
+                            If Trim(buf1(4)).ToUpper = "E" Then
                                 SubClass1Content(j).SendSignalBaudrate = "9600"
                             Else
                                 SubClass1Content(j).SendSignalBaudrate = buf1(4)
@@ -376,7 +378,7 @@ Partial Module Module3
                                 If Not SubClass1Content(j).TMallType = "on" And Not SubClass1Content(j).TMallType = "off" And Not SubClass1Content(j).TMallType = "scene" Then SubClass1Content(j).TMallType = "scene"
                                 ' E at index 4 means the line has no place field, and the default
                                 ' place is used.
-                                If buf1(4) = "E" Then
+                                If Trim(buf1(4)).ToUpper = "E" Then
                                     SubClass1Content(j).TMallPlace = "客厅"
                                 Else
                                     SubClass1Content(j).TMallPlace = buf1(4)

@@ -80,7 +80,7 @@ Partial Module Module3
 
                             ' In the short format, field 10 is the end marker. In that case the
                             ' baud rate defaults to 9600.
-                            If SubClassItem(10) = "E" Then
+                            If Trim(SubClassItem(10)).ToUpper = "E" Then
                                 SubClass1Content(k).TriggerSendSignalBaudrate = "9600"
                             Else
                                 SubClass1Content(k).TriggerSendSignalBaudrate = SubClassItem(10)
@@ -92,7 +92,7 @@ Partial Module Module3
                             ' 25 hold four triples of command, description and period. Field 26 is
                             ' the hex flag and field 12 is the enable flag.
                             If SubClassItem.Length > 16 Then
-                                If SubClassItem(27) = "E" Then
+                                If Trim(SubClassItem(27)).ToUpper = "E" Then
                                     SubClass1Content(k).TriggerSendSignalCmd(0) = SubClassItem(14)
                                     SubClass1Content(k).TriggerSendSignalCmdDesc(0) = SubClassItem(15)
                                     SubClass1Content(k).TriggerSendSignalNextTriggerPeriod(0) = SubClassItem(16)
@@ -118,7 +118,7 @@ Partial Module Module3
                                 ' For 13 to 16 fields, field 12 is the enable flag. If it is the
                                 ' "E" marker, the line ends there and the trigger stays disabled.
                                 If SubClassItem.Length > 12 Then
-                                    If SubClassItem(12) = "E" Then
+                                    If Trim(SubClassItem(12)).ToUpper = "E" Then
                                         SubClass1Content(k).TriggerSendSignalEnable = False
                                     Else
                                         SubClass1Content(k).TriggerSendSignalEnable = SubClassItem(12)
@@ -194,14 +194,16 @@ Partial Module Module3
                             HCSerialPorts.Add(RFxcomport1)
                         Catch ex As Exception
                             debugAP(ex)
+                            RFxcomport1.Close()
                         End Try
                     Else
+                        RFxcomport1.Close()
                         ' The log is cleared once it passes 1000 characters, before the next entry
                         ' is appended.
                         If HCSerialErrorDebug.Length > 1000 Then
                             HCSerialErrorDebug = ""
                         End If
-                        HCSerialErrorDebug = HCSerialErrorDebug & SubClass1Content(i).SN.ToString & "|" & SubClass1Content(i).cName & "'s SendSignalComPort  can not open" & "\r\n"
+                        HCSerialErrorDebug = HCSerialErrorDebug & SubClass1Content(i).SN.ToString & "|" & SubClass1Content(i).cName & "'s SendSignalComPort  can not open" & vbCrLf
                     End If
 
                 End If
@@ -249,12 +251,14 @@ Partial Module Module3
                             HCSerialPorts.Add(TriggerSerialPort)
                         Catch ex As Exception
                             debugAP(ex)
+                            TriggerSerialPort.Close()
                         End Try
                     Else
+                        TriggerSerialPort.Close()
                         If HCSerialErrorDebug.Length > 1000 Then
                             HCSerialErrorDebug = ""
                         End If
-                        HCSerialErrorDebug = HCSerialErrorDebug & SubClass1Content(i).SN.ToString & "|" & SubClass1Content(i).cName & "'s TriggerSendSignalComPort can not open" & "\r\n"
+                        HCSerialErrorDebug = HCSerialErrorDebug & SubClass1Content(i).SN.ToString & "|" & SubClass1Content(i).cName & "'s TriggerSendSignalComPort can not open" & vbCrLf
                     End If
 
 
@@ -278,12 +282,14 @@ Partial Module Module3
                                 HCSerialPorts.Add(SerialPort)
                             Catch ex As Exception
                                 debugAP(ex)
+                                SerialPort.Close()
                             End Try
                         Else
+                            SerialPort.Close()
                             If HCSerialErrorDebug.Length > 1000 Then
                                 HCSerialErrorDebug = ""
                             End If
-                            HCSerialErrorDebug = HCSerialErrorDebug & SubClass1Content(i).SN.ToString & "|" & SubClass1Content(i).cName & "'s TriggerSendSignalComPort can not open" & "\r\n"
+                            HCSerialErrorDebug = HCSerialErrorDebug & SubClass1Content(i).SN.ToString & "|" & SubClass1Content(i).cName & "'s TriggerSendSignalComPort can not open" & vbCrLf
                         End If
                     End If
                 End If
@@ -319,12 +325,14 @@ Partial Module Module3
                                         HCSerialPorts.Add(SerialPort)
                                     Catch ex As Exception
                                         debugAP(ex)
+                                        SerialPort.Close()
                                     End Try
                                 Else
+                                    SerialPort.Close()
                                     If HCSerialErrorDebug.Length > 1000 Then
                                         HCSerialErrorDebug = ""
                                     End If
-                                    HCSerialErrorDebug = HCSerialErrorDebug & SubClass1Content(i).SN.ToString & "|" & SubClass1Content(i).cName & "'s LivingSerialDeviceComPort  can not open" & "\r\n"
+                                    HCSerialErrorDebug = HCSerialErrorDebug & SubClass1Content(i).SN.ToString & "|" & SubClass1Content(i).cName & "'s LivingSerialDeviceComPort  can not open" & vbCrLf
                                 End If
                             End If
 

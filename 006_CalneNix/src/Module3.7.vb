@@ -264,10 +264,8 @@ Partial Module Module3
 
                     If humanCount = 3 Then
 
-                        ' The array has five slots but only four are filled. String.Join renders
-                        ' the empty fifth slot as nothing, so the label text ends with a trailing
-                        ' comma, for example "0,10,100,50,".
-                        Dim DimmerLevels(4) As String
+                        ' One slot per channel, so the label text reads, for example, "0,10,100,50".
+                        Dim DimmerLevels(3) As String
                         For i = 0 To d.Length - 1
 
 

@@ -44,7 +44,7 @@ Partial Module Module3
                         bIsAlreadyExist = True
                         ' For example, serial 12, enabled, no auto alarm and a delay of 30 gives
                         ' "S,12,True,False,30,E".
-                        strDogQueryData(index) = "S," & strsubclsSN & "," & IsEnable.ToString & "," & IsAutoAlarm.ToString & "," & delayTime.ToString & ",E"
+                        strDogQueryData(index) = "S," & strsubclsSN & "," & IsEnable.ToString & "," & IsAutoAlarm.ToString & "," & delayTime.ToString(Globalization.CultureInfo.InvariantCulture) & ",E"
                         Exit For
                     End If
                 End If
@@ -52,12 +52,14 @@ Partial Module Module3
             If Not bIsAlreadyExist Then
                 ' The leading newline keeps the new record on its own line when the file does not
                 ' end with one.
-                System.IO.File.AppendAllText(DogDataPath, vbNewLine & "S," & strsubclsSN & "," & IsEnable.ToString & "," & IsAutoAlarm.ToString & "," & delayTime.ToString & ",E", System.Text.Encoding.UTF8)
+                System.IO.File.AppendAllText(DogDataPath, vbNewLine & "S," & strsubclsSN & "," & IsEnable.ToString & "," & IsAutoAlarm.ToString & "," & delayTime.ToString(Globalization.CultureInfo.InvariantCulture) & ",E", System.Text.Encoding.UTF8)
             Else
                 ' The whole file is rewritten only when an existing record changed.
                 System.IO.File.WriteAllLines(DogDataPath, strDogQueryData, System.Text.Encoding.UTF8)
             End If
         Catch ex As Exception
+            debugAP(ex)
+            cMessagebox.Show(Lan_rStr48, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 

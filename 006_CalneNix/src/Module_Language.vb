@@ -254,12 +254,12 @@ Module Module_Language
             Lan_rStr8 = "产品序号"
             Lan_rStr9 = "输入错误，是否重新输入"
 
-            Lan_rStr2016011_001 = "已開啟"
-            Lan_rStr2016011_002 = "已關閉"
+            Lan_rStr2016011_001 = "已开启"
+            Lan_rStr2016011_002 = "已关闭"
             Lan_rStr2016011_003 = "是否要清除?"
             Lan_rStr2016011_004 = "是否要清除?"
 
-            Lan_rStr20190317_Rokid_001 = "已重置, 請至若琪APP選擇設備"
+            Lan_rStr20190317_Rokid_001 = "已重置, 请至若琪APP选择设备"
 
             Lan_rStr_AI_001 = "A.I离线语音控制.你可以呼叫唤醒词.听到应答后.再说控制指令:"
 
@@ -618,7 +618,7 @@ Module Module_Language
             ' Simplified Chinese, and anything that is neither "CHT" nor "CHS" gets English.
             If MyLangSetting = "CHS" Then
                 With fmPushNotiHistory
-                    .tsBtnRemoveAllUserNoti.Text = "清除所有推送用戶"
+                    .tsBtnRemoveAllUserNoti.Text = "清除所有推送用户"
                     .btnClearPushLog.Text = "清除所有推送记录"
                 End With
 
@@ -631,7 +631,7 @@ Module Module_Language
                     .btnShortcut.Text = "连结"
 
                     .UseSaver2.Text = "录码器"
-                    .CCTV.Text = "戶联网"
+                    .CCTV.Text = "户联网"
                     .btnAtDog.Text = "@Com"
                     .BtnSchedule.Text = "排程"
                     .CPUlbl.Text = "装置设定"
@@ -800,7 +800,7 @@ Module Module_Language
                     .lblStatusDesc.Text = "描述"
                     .TabPageNVR.Text = "NVR"
 
-                    .tabVoiceControl.Text = "語音控制"
+                    .tabVoiceControl.Text = "语音控制"
                     .lblControlWord.Text = "控制词"
                     .lblWord.Text = "名称"
                     .lblRokidHint.Text = "若要更新若琪语音设备,离开设定后,你可以对若琪说:搜索智能设备"

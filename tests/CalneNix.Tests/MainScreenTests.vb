@@ -18,6 +18,7 @@ Public Class MainScreen
     Public Sub New()
         Directory.CreateDirectory(dataDir)
         MovePaths(realBase, base)
+        Directory.CreateDirectory(Module1.Dir_Modules) ' as fmLogin's load makes it
         ' The button picture an installation ships (the embedded fallback image does not decode under Mono).
         Using bmp As New System.Drawing.Bitmap(8, 8)
             bmp.Save(Path.Combine(dataDir, "btn.png"), System.Drawing.Imaging.ImageFormat.Png)
@@ -137,5 +138,33 @@ Public Class MainScreenTests
         Assert.Equal(before + 1, IncContent.Length)
         Assert.Equal(row(2), NowINCSubClass)
         Assert.True(PagePanel(before).Visible)
+    End Sub
+
+    ' A first run has no layout file yet; a short record before a whole one is skipped.
+    <Fact>
+    Public Sub LayoutLoadCreatesAMissingFileAndSkipsAShortRecord()
+        Dim p As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".tab")
+        Try
+            ReadSubClass12SubClass1Content(p)
+            Assert.Equal("", File.ReadAllText(p))
+            File.WriteAllText(p, "S,3,Lamp,E" & vbCrLf & "S,8,Fan,0,0,100,100,1,,False,E")
+            ReadSubClass12SubClass1Content(p)
+            Assert.Equal("8", SubClass1Content(0).SN)
+            Assert.Equal(1, SubClass1Content.Length)
+        Finally
+            File.Delete(p)
+            ReadSubClass12SubClass1Content(SubClass1Path)
+        End Try
+    End Sub
+
+    ' Every WaveCount-th call stops the looped sound, in each round of calls.
+    <Fact>
+    Public Sub LoopedSoundCountsDownAgainAfterAStop()
+        Dim counter As FieldInfo = GetType(Module3).GetFields(BindingFlags.NonPublic Or BindingFlags.Static).First(Function(fi) fi.Name.EndsWith("$iWaveCount"))
+        For round As Integer = 1 To 2
+            PlayBackgroundSoundFileLoop("", 2)
+            PlayBackgroundSoundFileLoop("", 2)
+            Assert.Equal(2, CInt(counter.GetValue(Nothing)))
+        Next
     End Sub
 End Class
