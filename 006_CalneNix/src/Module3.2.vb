@@ -317,7 +317,7 @@ Partial Module Module3
                                 SaveFile.Filter = "IRC File|*.irc"
                                 If SaveFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                     FilePath = SaveFile.FileName
-                                    LastSaveDir = SaveFile.FileName.Substring(0, SaveFile.FileName.LastIndexOf("\"))
+                                    LastSaveDir = System.IO.Path.GetDirectoryName(SaveFile.FileName)
                                     ' ".irc" is appended when the name lacks it. The check is
                                     ' case-insensitive, so "TV.IRC" is left unchanged.
                                     If LCase(FilePath).Contains(".irc") = False Then FilePath &= ".irc"

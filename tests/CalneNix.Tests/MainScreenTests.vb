@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Reflection
+Imports System.Windows.Forms
 Imports Microsoft.Win32
 Imports Xunit
 Imports CalneNix
@@ -188,5 +189,42 @@ Public Class MainScreenTests
             PlayBackgroundSoundFileLoop("", 2)
             Assert.Equal(2, CInt(counter.GetValue(Nothing)))
         Next
+    End Sub
+
+    ' SAVER (IR learning): the learner is found on its port, and the code it learns is written to the
+    ' file named in the save dialog.
+    <Fact>
+    Public Sub SaverWritesTheLearnedCodeToTheFileNamedInTheDialog()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        File.WriteAllText(Path.Combine(dir, "COM5"), "")
+        File.WriteAllText(Path.Combine(dir, "COM5.description"), "USB IR Saver")
+        File.WriteAllBytes(Path.Combine(dir, "code"), {1, 2, 3})
+        Environment.SetEnvironmentVariable("SERIAL_COM_DIR", dir)
+        Environment.SetEnvironmentVariable("ZIRSAVER_CODE", Path.Combine(dir, "code"))
+        Dim licensed As Boolean = Copyrighted
+        Copyrighted = True ' a run behind the licence check
+        Dim field = Function(name As String) GetType(System.Windows.Forms.FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+        Try
+            Using t As New Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub()
+                                       For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Visible AndAlso o.GetType().Name = "DialogForm").ToList()
+                                           Dim dialog As Object = d.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d)
+                                           CType(field("fileNameComboBox").GetValue(dialog), ComboBox).Text = Path.Combine(dir, "tv-on.irc")
+                                           f.IsSaverStop = True
+                                           CType(field("openSaveButton").GetValue(dialog), Button).PerformClick()
+                                       Next
+                                   End Sub
+                t.Start()
+                GetType(fmMain).GetMethod("btnSaverRecord2_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty})
+            End Using
+            Assert.Equal({Path.Combine(dir, "TV-ON.irc")}, Directory.GetFiles(dir, "*.irc"))
+            Assert.Equal({1, 2, 3}, File.ReadAllBytes(Path.Combine(dir, "TV-ON.irc")))
+        Finally
+            Copyrighted = licensed
+            Environment.SetEnvironmentVariable("SERIAL_COM_DIR", Nothing)
+            Environment.SetEnvironmentVariable("ZIRSAVER_CODE", Nothing)
+            Directory.Delete(dir, True)
+        End Try
     End Sub
 End Class
