@@ -4,7 +4,6 @@ namespace CQIControl
 {
     partial class fmMain
     {
-        private System.Resources.ResourceManager resourceManager;
         private System.Windows.Forms.Button button2;
         private System.Windows.Forms.Button button3;
         private System.Windows.Forms.TextBox txtWebServer;
@@ -239,7 +238,7 @@ namespace CQIControl
             this.lbl1On.Name = "lbl1On";
             this.lbl1On.Size = new System.Drawing.Size(75, 21);
             this.lbl1On.TabIndex = 4;
-            this.lbl1On.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl1On.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl1Off
             // 
@@ -248,7 +247,7 @@ namespace CQIControl
             this.lbl1Off.Name = "lbl1Off";
             this.lbl1Off.Size = new System.Drawing.Size(75, 21);
             this.lbl1Off.TabIndex = 5;
-            this.lbl1Off.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl1Off.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl2On
             // 
@@ -257,7 +256,7 @@ namespace CQIControl
             this.lbl2On.Name = "lbl2On";
             this.lbl2On.Size = new System.Drawing.Size(75, 21);
             this.lbl2On.TabIndex = 4;
-            this.lbl2On.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl2On.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl2Off
             // 
@@ -266,7 +265,7 @@ namespace CQIControl
             this.lbl2Off.Name = "lbl2Off";
             this.lbl2Off.Size = new System.Drawing.Size(75, 21);
             this.lbl2Off.TabIndex = 5;
-            this.lbl2Off.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl2Off.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl3On
             // 
@@ -275,7 +274,7 @@ namespace CQIControl
             this.lbl3On.Name = "lbl3On";
             this.lbl3On.Size = new System.Drawing.Size(75, 21);
             this.lbl3On.TabIndex = 4;
-            this.lbl3On.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl3On.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl3Off
             // 
@@ -284,7 +283,7 @@ namespace CQIControl
             this.lbl3Off.Name = "lbl3Off";
             this.lbl3Off.Size = new System.Drawing.Size(75, 21);
             this.lbl3Off.TabIndex = 5;
-            this.lbl3Off.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl3Off.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl4On
             // 
@@ -293,7 +292,7 @@ namespace CQIControl
             this.lbl4On.Name = "lbl4On";
             this.lbl4On.Size = new System.Drawing.Size(75, 21);
             this.lbl4On.TabIndex = 4;
-            this.lbl4On.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl4On.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl4Off
             // 
@@ -302,7 +301,7 @@ namespace CQIControl
             this.lbl4Off.Name = "lbl4Off";
             this.lbl4Off.Size = new System.Drawing.Size(75, 21);
             this.lbl4Off.TabIndex = 5;
-            this.lbl4Off.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl4Off.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lblStatus1
             // 
@@ -452,7 +451,7 @@ namespace CQIControl
             this.lbl5On.Name = "lbl5On";
             this.lbl5On.Size = new System.Drawing.Size(75, 21);
             this.lbl5On.TabIndex = 4;
-            this.lbl5On.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl5On.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl6On
             // 
@@ -461,7 +460,7 @@ namespace CQIControl
             this.lbl6On.Name = "lbl6On";
             this.lbl6On.Size = new System.Drawing.Size(75, 21);
             this.lbl6On.TabIndex = 4;
-            this.lbl6On.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl6On.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl7On
             // 
@@ -470,7 +469,7 @@ namespace CQIControl
             this.lbl7On.Name = "lbl7On";
             this.lbl7On.Size = new System.Drawing.Size(75, 21);
             this.lbl7On.TabIndex = 4;
-            this.lbl7On.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl7On.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl8On
             // 
@@ -479,7 +478,7 @@ namespace CQIControl
             this.lbl8On.Name = "lbl8On";
             this.lbl8On.Size = new System.Drawing.Size(75, 21);
             this.lbl8On.TabIndex = 4;
-            this.lbl8On.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl8On.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl5Off
             // 
@@ -488,7 +487,7 @@ namespace CQIControl
             this.lbl5Off.Name = "lbl5Off";
             this.lbl5Off.Size = new System.Drawing.Size(75, 21);
             this.lbl5Off.TabIndex = 5;
-            this.lbl5Off.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl5Off.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl6Off
             // 
@@ -497,7 +496,7 @@ namespace CQIControl
             this.lbl6Off.Name = "lbl6Off";
             this.lbl6Off.Size = new System.Drawing.Size(75, 21);
             this.lbl6Off.TabIndex = 5;
-            this.lbl6Off.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl6Off.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl7Off
             // 
@@ -506,7 +505,7 @@ namespace CQIControl
             this.lbl7Off.Name = "lbl7Off";
             this.lbl7Off.Size = new System.Drawing.Size(75, 21);
             this.lbl7Off.TabIndex = 5;
-            this.lbl7Off.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl7Off.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl8Off
             // 
@@ -515,7 +514,7 @@ namespace CQIControl
             this.lbl8Off.Name = "lbl8Off";
             this.lbl8Off.Size = new System.Drawing.Size(75, 21);
             this.lbl8Off.TabIndex = 5;
-            this.lbl8Off.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl8Off.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl9On
             // 
@@ -524,7 +523,7 @@ namespace CQIControl
             this.lbl9On.Name = "lbl9On";
             this.lbl9On.Size = new System.Drawing.Size(75, 21);
             this.lbl9On.TabIndex = 4;
-            this.lbl9On.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl9On.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl10On
             // 
@@ -533,7 +532,7 @@ namespace CQIControl
             this.lbl10On.Name = "lbl10On";
             this.lbl10On.Size = new System.Drawing.Size(75, 21);
             this.lbl10On.TabIndex = 4;
-            this.lbl10On.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl10On.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl11On
             // 
@@ -542,7 +541,7 @@ namespace CQIControl
             this.lbl11On.Name = "lbl11On";
             this.lbl11On.Size = new System.Drawing.Size(75, 21);
             this.lbl11On.TabIndex = 4;
-            this.lbl11On.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl11On.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl12On
             // 
@@ -551,7 +550,7 @@ namespace CQIControl
             this.lbl12On.Name = "lbl12On";
             this.lbl12On.Size = new System.Drawing.Size(75, 21);
             this.lbl12On.TabIndex = 4;
-            this.lbl12On.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl12On.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl9Off
             // 
@@ -560,7 +559,7 @@ namespace CQIControl
             this.lbl9Off.Name = "lbl9Off";
             this.lbl9Off.Size = new System.Drawing.Size(75, 21);
             this.lbl9Off.TabIndex = 5;
-            this.lbl9Off.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl9Off.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl10Off
             // 
@@ -569,7 +568,7 @@ namespace CQIControl
             this.lbl10Off.Name = "lbl10Off";
             this.lbl10Off.Size = new System.Drawing.Size(75, 21);
             this.lbl10Off.TabIndex = 5;
-            this.lbl10Off.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl10Off.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl11Off
             // 
@@ -578,7 +577,7 @@ namespace CQIControl
             this.lbl11Off.Name = "lbl11Off";
             this.lbl11Off.Size = new System.Drawing.Size(75, 21);
             this.lbl11Off.TabIndex = 5;
-            this.lbl11Off.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl11Off.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // lbl12Off
             // 
@@ -587,7 +586,7 @@ namespace CQIControl
             this.lbl12Off.Name = "lbl12Off";
             this.lbl12Off.Size = new System.Drawing.Size(75, 21);
             this.lbl12Off.TabIndex = 5;
-            this.lbl12Off.Click += new System.EventHandler(this.lbl4Off_Click);
+            this.lbl12Off.Click += new System.EventHandler(this.lblCircuit_Click);
             // 
             // txtName1
             // 
@@ -882,9 +881,9 @@ namespace CQIControl
             this.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None;
             this.Name = "fmMain";
             this.Text = "CQI Controller";
-            this.Load += new System.EventHandler(this.Form1_Load);
-            this.MouseDown += new System.Windows.Forms.MouseEventHandler(this.Form1_MouseDown);
-            this.MouseMove += new System.Windows.Forms.MouseEventHandler(this.Form1_MouseMove);
+            this.Load += new System.EventHandler(this.fmMain_Load);
+            this.MouseDown += new System.Windows.Forms.MouseEventHandler(this.fmMain_MouseDown);
+            this.MouseMove += new System.Windows.Forms.MouseEventHandler(this.fmMain_MouseMove);
             ((System.ComponentModel.ISupportInitialize)(this.LoopId)).EndInit();
             this.statusStrip1.ResumeLayout(false);
             this.statusStrip1.PerformLayout();

@@ -16,7 +16,7 @@ namespace CQIControl
         int fmMove_Y = 0;
 
         //全迴路狀態
-        string all_stauts = "";
+        string all_status = "";
 
         public fmMain()
         {
@@ -86,14 +86,13 @@ namespace CQIControl
                 Encoding encode = System.Text.Encoding.GetEncoding("utf-8");
                 StreamReader myStreamReader = new StreamReader(myResponseStream, encode);
 
-                String retString = "";
-                retString = myStreamReader.ReadToEnd();
+                String retString = myStreamReader.ReadToEnd();
 
                 // The reply may hold several lines. Only the final one is kept as the command
                 // result.
-                string[] aaa = retString.Split('\n');
+                string[] lines = retString.Split('\n');
                 
-                result = aaa[aaa.Length-1].ToString();
+                result = lines[lines.Length-1];
 
                 response.Close();
 
@@ -116,7 +115,7 @@ namespace CQIControl
             // designer.
             string result = RouterSet("ctluser", "", "http://" + txtWebServer.Text + "/function/command.tml?command=::ECU1@0_" + txtCQIController.Text.Replace(".", "_") + "_4663 activeStatus " + LoopId.Value.ToString());
             
-            all_stauts = result;
+            all_status = result;
 
             // RouterSet returns the last reply line. This compares it against the command word
             // itself.
@@ -129,7 +128,7 @@ namespace CQIControl
         {
             string result = RouterSet("ctluser", "", "http://" + txtWebServer.Text + "/function/command.tml?command=::ECU1@0_" + txtCQIController.Text.Replace(".", "_") + "_4663 closeStatus " + LoopId.Value.ToString());
             
-            all_stauts = result;
+            all_status = result;
 
             if (result == "closeStatus")
             {        
@@ -403,17 +402,17 @@ namespace CQIControl
                       // Invoke runs the label update on the UI thread, because WinForms controls
                       // may only be touched from the thread that created them. It waits until the
                       // update finishes before the next request.
-                      this.Invoke(new poplateTextBoxDelegate(populateTextBox), result);
+                      this.Invoke(new populateTextBoxDelegate(populateTextBox), result);
 
 
                       //loop2
                       string result2 = RouterSet("ctluser", "", "http://" + txtWebServer.Text + "/function/command.tml?command=::ECU2@0_" + txtCQIController.Text.Replace(".", "_") + "_4663 getInfo");
-                      this.Invoke(new poplateTextBoxDelegate2(populateTextBox2), result2);
+                      this.Invoke(new populateTextBoxDelegate2(populateTextBox2), result2);
 
 
                       //loop3
                       string result3 = RouterSet("ctluser", "", "http://" + txtWebServer.Text + "/function/command.tml?command=::ECU3@0_" + txtCQIController.Text.Replace(".", "_") + "_4663 getInfo");
-                      this.Invoke(new poplateTextBoxDelegate3(populateTextBox3), result3);
+                      this.Invoke(new populateTextBoxDelegate3(populateTextBox3), result3);
                               
                   }
                   catch (Exception)
@@ -424,7 +423,7 @@ namespace CQIControl
           }
 
         //點io執行動作
-        private void lbl4Off_Click(object sender, EventArgs e)
+        private void lblCircuit_Click(object sender, EventArgs e)
         {
             //播放聲音
             SystemSounds.Hand.Play();
@@ -441,7 +440,7 @@ namespace CQIControl
         }
 
           //取得 CQI 控制器的狀態
-          private void Form1_Load(object sender, EventArgs e)
+          private void fmMain_Load(object sender, EventArgs e)
           {
               // Polling starts once the form has loaded. It is never stopped, and it ends only
               // when the process exits.
@@ -450,12 +449,12 @@ namespace CQIControl
           }
 
           //顯示開關動畫
-          public delegate void poplateTextBoxDelegate(string status);
+          public delegate void populateTextBoxDelegate(string status);
           /// <summary>
           /// One delegate type per display method, each taking the raw reply text.
           /// </summary>
-          public delegate void poplateTextBoxDelegate2(string status);
-          public delegate void poplateTextBoxDelegate3(string status);
+          public delegate void populateTextBoxDelegate2(string status);
+          public delegate void populateTextBoxDelegate3(string status);
          
           //執行靈動性質
           public delegate void statusFunctionDelegate();
@@ -470,7 +469,7 @@ namespace CQIControl
           }
 
           //使對話框彈動
-          private void Form1_MouseDown(object sender, MouseEventArgs e)
+          private void fmMain_MouseDown(object sender, MouseEventArgs e)
           {
               if (e.Button == MouseButtons.Left)
               {
@@ -479,7 +478,7 @@ namespace CQIControl
               }
           }
 
-          private void Form1_MouseMove(object sender, MouseEventArgs e)
+          private void fmMain_MouseMove(object sender, MouseEventArgs e)
           {
               try
               {

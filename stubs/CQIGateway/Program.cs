@@ -1,4 +1,4 @@
-// Stand-in for the CQI web gateway (a device) that the 001 dialog fmMain talks to: it answers
+// Stand-in for the CQI web gateway (a device) that the CQIControl dialog fmMain talks to: it answers
 // GET /function/command.tml?command=::ECU<n>@0_<controller>_4663 <word> [k] with Basic auth "ctluser:",
 // keeps the 4 circuit states of ECU1..3 of one controller, and runs on 127.0.0.1.
 // Usage: mono CQIGateway.exe <port> <controller address, e.g. 192.0.2.10>

@@ -10,7 +10,7 @@ using Xunit;
 
 namespace BraraNix.Tests
 {
-    // fmMain (001) against the CQI gateway stand-in, started in this process. WinForms: run under xvfb-run.
+    // The CQI circuit dialog fmMain against the CQI gateway stand-in, started in this process. WinForms: run under xvfb-run.
     public class CQIControlTests : IDisposable
     {
         const string Controller = "198.51.100.7";
