@@ -16,12 +16,10 @@ public class CustomLabel : Label
             // The text's vertical centre sits 30 px above the bottom edge. For example, with
             // Height 100 and a text height of 20, the top is 100 - 30 - 10 = 60.
             SizeF strSize = e.Graphics.MeasureString(Text, Font);
-            // Vertically cenetr within 60 px
+            // Vertically centre within 60 px
             Rectangle targetHeader = new Rectangle(0, (int)(Height - 30 - strSize.Height / 2), Width, (int)strSize.Height);
 
-            Brush brush = Brushes.Orange;
-
-            e.Graphics.DrawString(Text, Font, brush, targetHeader, format);
+            e.Graphics.DrawString(Text, Font, Brushes.Orange, targetHeader, format);
             format.Dispose();
         }
         else
