@@ -1,4 +1,4 @@
-// Short example for ZWave2 (003): logs a few lines through ZWaveLogging into log.txt in the
+// Short example for ZWave2: logs a few lines through ZWaveLogging into log.txt in the
 // working directory, then backs the log up into the folder given (default "backup").
 // Run with MONO_IOMAP=all: the library builds its paths with backslashes.
 using System;

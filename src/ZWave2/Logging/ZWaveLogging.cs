@@ -259,8 +259,8 @@ namespace ZWave2.Logging
 						// With "log.txt" this gives "log_.txt", which a later rollover replaces.
 						if (i > 0)
 						{
-							int extProp = logFilePath.Length - i;
-							dtFile = logFilePath.Substring(0, i) + "_" + logFilePath.Substring(i, extProp);
+							int extLength = logFilePath.Length - i;
+							dtFile = logFilePath.Substring(0, i) + "_" + logFilePath.Substring(i, extLength);
 						}
 						else
 						{
