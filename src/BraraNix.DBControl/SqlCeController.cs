@@ -117,14 +117,11 @@ namespace BraraNix.DBControl
             FilePath = Path;
             this.Password = Password;
 
-            string connectionString;
-            string f_path = Path;
-            string f_password = Password;
             // Path and password are placed in the connection string without escaping, so a
             // password containing a single quote breaks the string.
-            connectionString = string.Format("DataSource=\"{0}\"; Password='{1}'", f_path, f_password);
+            string connectionString = string.Format("DataSource=\"{0}\"; Password='{1}'", Path, Password);
 
-            if (System.IO.File.Exists(f_path) == false)
+            if (System.IO.File.Exists(Path) == false)
                 return false;
 
             // The first call creates the connection. Later calls reuse it and pick up the path and

@@ -263,9 +263,7 @@ namespace BraraNix.DBControl
         /// </summary>
         public DataTable GetPushUsers()
         {
-            DataTable dtPushUsers = GetDataTable(filePath, @"select * from PushUser");
-
-            return dtPushUsers;
+            return GetDataTable(filePath, @"select * from PushUser");
         }
 
         public bool ClearAllPushUsers()
@@ -308,9 +306,7 @@ namespace BraraNix.DBControl
         {
             DateTime dtNow = DateTime.UtcNow;
             
-            DataTable dtPushLog7Days = GetDataTable(filePath, @"select * from PushLog where utc_time > '" +  dtNow.AddDays(-7).ToString("yyyy-MM-dd HH:mm:ss") + @"' order by utc_time desc");
-
-            return dtPushLog7Days;
+            return GetDataTable(filePath, @"select * from PushLog where utc_time > '" +  dtNow.AddDays(-7).ToString("yyyy-MM-dd HH:mm:ss") + @"' order by utc_time desc");
         }
          
         /// <summary>
@@ -491,8 +487,7 @@ namespace BraraNix.DBControl
                 query.AppendFormat("{0}={1}&", Uri.EscapeDataString(Uri.UnescapeDataString(pair.Key)), Uri.EscapeDataString(Uri.UnescapeDataString(pair.Value)));
             }
             query.Remove(query.Length - 1, 1);
-            string url = string.Format("{0}?{1}", Uri.EscapeUriString(uri.GetLeftPart(UriPartial.Path)), query.ToString());
-            return url;
+            return string.Format("{0}?{1}", Uri.EscapeUriString(uri.GetLeftPart(UriPartial.Path)), query.ToString());
         }
 
         public static string UrlDecode(string input)
