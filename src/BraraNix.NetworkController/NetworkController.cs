@@ -15,7 +15,7 @@ namespace BraraNix.NetworkController
         public static Winsock socketListen4Control = new Winsock();
         public static Winsock SocketController = new Winsock();
 
-        public static bool StartWebSever(int port)
+        public static bool StartWebServer(int port)
         {
             return true;
         }

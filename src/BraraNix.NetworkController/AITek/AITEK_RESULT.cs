@@ -36,7 +36,6 @@ namespace BraraNix.NetworkController.AITek
             }
             // Stays "" when no id is shared between the two lists.
             controlID = "";
-            string cmdFilterStatus = "";
             // Command candidates are tried in order and the first one also present among contact
             // candidates wins; the outer break stops the search once found.
             foreach (var v in cmdIDList)
@@ -46,11 +45,10 @@ namespace BraraNix.NetworkController.AITek
                     if (v == v2)
                     {
                         controlID = v;
-                        cmdFilterStatus = v;
                         break;
                     }
                 }
-                if (cmdFilterStatus != "")
+                if (controlID != "")
                 {
                     break;
                 }
