@@ -75,7 +75,7 @@ namespace WindowsShell
                 .Select(Fields).Where(f => f.ContainsKey("processor")).ToList();
             // Windows lists a processor per socket, Linux per logical core.
             var sockets = logical.GroupBy(f => Int(f, "physical id")).OrderBy(g => g.Key).ToList();
-            return sockets.Select((socket, i) => (object)From(socket.First(), "CPU" + i));
+            return sockets.Select((socket, i) => From(socket.First(), "CPU" + i));
         }
 
         private static Win32_Processor From(Dictionary<string, string> cpu, string deviceId)
@@ -139,7 +139,7 @@ namespace WindowsShell
                 .Select(Path.GetFileName)
                 .Where(name => Regex.IsMatch(name, @"^COM\d+$"))
                 .OrderBy(name => int.Parse(name.Substring(3)))
-                .Select(name => (object)new Win32_SerialPort { DeviceID = name, Description = DescriptionOf(Path.Combine(dir, name + ".description")) })
+                .Select(name => new Win32_SerialPort { DeviceID = name, Description = DescriptionOf(Path.Combine(dir, name + ".description")) })
                 .ToList();
         }
 
