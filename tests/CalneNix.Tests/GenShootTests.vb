@@ -107,7 +107,7 @@ Public Class GenShootTests
         m.Start(fmModuleManager1, f, Nothing)
         ZWaveAllControllerManagers.Add(m)
         Try
-            Dim home As String = ByteArrayToHexStr(CType(m.DocumentModel.Controller, Zensys.ZWave.Devices.IDevice).HomeId)
+            Dim home As String = ByteArrayToHexStr(m.DocumentModel.Controller.HomeId)
             Button(12, "Light", "ZWAVE( ID = 5 )( UZB = " & home & " )$ON@@@@@@Light on")
             f.GenShoot("", "12|Light")
             Dim lines As List(Of String) = File.ReadAllLines(netFile).ToList

@@ -36,7 +36,7 @@ Public Class SettingsDialogsTests
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                        If f.GetType() Is GetType(Form) AndAlso f.Visible AndAlso f.AcceptButton IsNot Nothing Then
                                            texts.Add(f.Controls.OfType(Of Label)().First().Text)
-                                           CType(f.AcceptButton, Button).PerformClick()
+                                           f.AcceptButton.PerformClick()
                                        End If
                                    Next
                                End Sub
