@@ -5,7 +5,7 @@ Imports Xunit
 Imports CalneNix
 Imports BraraNix.ZWave.DeviceDB
 
-' The automation of the main screen (fmMain.3.vb) on the MainScreen fixture's buttons 3 Lamp,
+' The automation of the main screen (fmMain.Automation.vb) on the MainScreen fixture's buttons 3 Lamp,
 ' 5 Sprinkler (both on pages), 8 Fan: schedules, Z-Wave triggers and display, serial triggers and
 ' sensors on socat pseudo-terminals, hotkeys, security modes. A shot is seen in ShootLog.txt.
 <Collection("MainScreen")>
