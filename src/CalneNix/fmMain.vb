@@ -462,7 +462,7 @@ Public Class fmMain
     End Sub
 
     Private Sub btnAddLeftButton2_Click(sender As Object, e As EventArgs) Handles btnAddLeftButton2.Click
-        If cMessagebox.Show(Lan_rStr16, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.YesNo, MessageBoxIcon.Question, "", ClickSound) = cMessagebox.DialogResult.Yes Then
+        If cMessagebox.Show(Lan_rStr16, My.Application.Info.Title, cMessagebox.MessageBoxButtons.YesNo, MessageBoxIcon.Question, "", ClickSound) = cMessagebox.DialogResult.Yes Then
             AddPage()
         End If
     End Sub

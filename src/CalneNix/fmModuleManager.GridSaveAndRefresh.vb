@@ -63,7 +63,7 @@ Partial Public Class fmModuleManager
         Catch ex As Exception
             debugAP(ex)
             Dim result As cMessagebox.DialogResult
-            result = cMessagebox.Show(Lan_rStr48, My.Application.Info.Title.ToString, 0, MessageBoxIcon.Information)
+            result = cMessagebox.Show(Lan_rStr48, My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
 
         End Try
@@ -105,7 +105,7 @@ Partial Public Class fmModuleManager
         Catch ex As Exception
             debugAP(ex)
             Dim result As cMessagebox.DialogResult
-            result = cMessagebox.Show(Lan_rStr48, My.Application.Info.Title.ToString, 0, MessageBoxIcon.Information)
+            result = cMessagebox.Show(Lan_rStr48, My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
 
         End Try

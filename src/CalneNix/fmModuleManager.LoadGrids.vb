@@ -210,6 +210,6 @@ Partial Public Class fmModuleManager
         ReadRemoteData2RemoteContent()
         'Zwave
         ReadZWaveData2ZWaveContent()
-        Dim X As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show("Saved", My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", "")
+        Dim X As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show("Saved", My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", "")
     End Sub
 End Class

@@ -16,7 +16,7 @@ Partial Public Class fmModuleManager
         Dim ctlManager As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
 
         If IsNothing(ctlManager) Then
-            Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
+            Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
             Return
         End If
         ' Node IDs of 1 or less are ignored here.
@@ -43,7 +43,7 @@ Partial Public Class fmModuleManager
                 If nd.IsListening = True Then
                     ctlManager.MainForm.CalneNixGetListeningNodeStatus(nd)
                 Else
-                    Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show("The device can't get status.", My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
+                    Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show("The device can't get status.", My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
                 End If
                 Exit For
             End If
@@ -62,7 +62,7 @@ Partial Public Class fmModuleManager
         Dim ctlManager As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
 
         If IsNothing(ctlManager) Then
-            Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
+            Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
             Return
         End If
 
@@ -94,7 +94,7 @@ Partial Public Class fmModuleManager
                         ctlManager.MainForm.CalneNixGetListeningNodeStatus(nd)
                     End If
                 Else
-                    Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show("The device can't set value.", My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
+                    Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show("The device can't set value.", My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
                 End If
                 Exit For
             End If
@@ -141,7 +141,7 @@ Partial Public Class fmModuleManager
         Dim ctlManager As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
 
         If IsNothing(ctlManager) Then
-            Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
+            Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
             Return
         End If
 
@@ -245,7 +245,7 @@ Partial Public Class fmModuleManager
             ' in writing or opening is told in a message.
             System.Diagnostics.Process.Start("c:\braranix_zwave_list.csv")
         Catch ex As Exception
-            CustomMessageBox.cMessagebox.Show(ex.Message, My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
+            CustomMessageBox.cMessagebox.Show(ex.Message, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
         End Try
     End Sub
 
@@ -311,7 +311,7 @@ Partial Public Class fmModuleManager
             writeCSV(DataGridView1, "c:\braranix_irball_list.csv")
             System.Diagnostics.Process.Start("c:\braranix_irball_list.csv")
         Catch ex As Exception
-            CustomMessageBox.cMessagebox.Show(ex.Message, My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
+            CustomMessageBox.cMessagebox.Show(ex.Message, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
         End Try
     End Sub
 
@@ -464,7 +464,7 @@ Partial Public Class fmModuleManager
             writeCSV(dgSerialDevice, "c:\braranix_serialdevice_list.csv")
             System.Diagnostics.Process.Start("c:\braranix_serialdevice_list.csv")
         Catch ex As Exception
-            CustomMessageBox.cMessagebox.Show(ex.Message, My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
+            CustomMessageBox.cMessagebox.Show(ex.Message, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
         End Try
     End Sub
 
@@ -498,11 +498,11 @@ Partial Public Class fmModuleManager
                 Continue For
             End If
 
-            If IsNothing(CType(ZWaveAllControllerManagers(i).DocumentModel.Controller, Zensys.ZWave.Devices.IDevice).HomeId) Then
+            If IsNothing(ZWaveAllControllerManagers(i).DocumentModel.Controller.HomeId) Then
                 Continue For
             End If
 
-            Dim controllerHomeID As String = ByteArrayToHexStr(CType(ZWaveAllControllerManagers(i).DocumentModel.Controller, Zensys.ZWave.Devices.IDevice).HomeId)
+            Dim controllerHomeID As String = ByteArrayToHexStr(ZWaveAllControllerManagers(i).DocumentModel.Controller.HomeId)
             cboController.Items.Add(controllerHomeID)
             If controllerHomeID = defaultHomeID Then
                 selectedHomeID = cboController.Items.Count - 1
@@ -544,11 +544,11 @@ Partial Public Class fmModuleManager
                 Continue For
             End If
 
-            If IsNothing(CType(Controller.DocumentModel.Controller, Zensys.ZWave.Devices.IDevice).HomeId) Then
+            If IsNothing(Controller.DocumentModel.Controller.HomeId) Then
                 Continue For
             End If
 
-            Dim controllerHomeID As String = ByteArrayToHexStr(CType(Controller.DocumentModel.Controller, Zensys.ZWave.Devices.IDevice).HomeId)
+            Dim controllerHomeID As String = ByteArrayToHexStr(Controller.DocumentModel.Controller.HomeId)
             If controllerHomeID = homeid Then
                 Return Controller
             End If

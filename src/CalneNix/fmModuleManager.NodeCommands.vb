@@ -101,7 +101,7 @@ Partial Public Class fmModuleManager
         Dim zwaveName = cboController.Text
         Dim Zwave As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(zwaveName)
         If IsNothing(Zwave) Then
-            Dim rs = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title.ToString,
+            Dim rs = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title,
                                                        CustomMessageBox.cMessagebox.MessageBoxButtons.OK,
                                                        MessageBoxIcon.Information)
             Return
@@ -160,7 +160,7 @@ Partial Public Class fmModuleManager
         Dim zwaveName = cboController.Text
         Dim Zwave As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(zwaveName)
         If IsNothing(Zwave) Then
-            Dim rs2 = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title.ToString,
+            Dim rs2 = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title,
                                                        CustomMessageBox.cMessagebox.MessageBoxButtons.OK,
                                                        MessageBoxIcon.Information)
             Return
@@ -376,7 +376,7 @@ Partial Public Class fmModuleManager
         Dim zwaveName = cboController.Text
         Dim Zwave As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(zwaveName)
         If IsNothing(Zwave) Then
-            Dim rs = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title.ToString,
+            Dim rs = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title,
                                                        CustomMessageBox.cMessagebox.MessageBoxButtons.OK,
                                                        MessageBoxIcon.Information)
             Return
@@ -577,7 +577,7 @@ Partial Public Class fmModuleManager
 
         Dim Zwave As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
         If IsNothing(Zwave) Then
-            Dim rs = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title.ToString,
+            Dim rs = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title,
                                                        CustomMessageBox.cMessagebox.MessageBoxButtons.OK,
                                                        MessageBoxIcon.Information)
             Return
@@ -618,7 +618,7 @@ Partial Public Class fmModuleManager
                         Zwave.MainForm.CalneNixGetListeningNodeStatus(d)
                     End If
                 Else
-                    Dim rs = CustomMessageBox.cMessagebox.Show("The device can't set status.", My.Application.Info.Title.ToString, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Dim rs = CustomMessageBox.cMessagebox.Show("The device can't set status.", My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
                 Exit For
@@ -630,7 +630,7 @@ Partial Public Class fmModuleManager
 
         Dim Zwave As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
         If IsNothing(Zwave) Then
-            Dim rs = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title.ToString,
+            Dim rs = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title,
                                                        CustomMessageBox.cMessagebox.MessageBoxButtons.OK,
                                                        MessageBoxIcon.Information)
             Return
@@ -667,7 +667,7 @@ Partial Public Class fmModuleManager
                         Zwave.MainForm.CalneNixGetListeningNodeStatus(d)
                     End If
                 Else
-                    Dim rs = CustomMessageBox.cMessagebox.Show("The device can't set status.", My.Application.Info.Title.ToString, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Dim rs = CustomMessageBox.cMessagebox.Show("The device can't set status.", My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
                 Exit For

@@ -43,7 +43,7 @@ Partial Public Class fmModuleManager
                         ' value is divided by 100 into a Single, so decimals are kept.
                         Dim rr = Split(r(1), " ")
                         'TEMPERATURE_DEGREES_CELSIUS
-                        Dim bytedata As Single = CInt(Int32.Parse(rr(0), System.Globalization.NumberStyles.HexNumber) * 256 + Int32.Parse(rr(1), System.Globalization.NumberStyles.HexNumber)) / 100
+                        Dim bytedata As Single = (Int32.Parse(rr(0), System.Globalization.NumberStyles.HexNumber) * 256 + Int32.Parse(rr(1), System.Globalization.NumberStyles.HexNumber)) / 100
                         ' Each sensor loop rescans the whole log on its own. Parts are appended in
                         ' the order P, T, H, L and joined with commas.
                         If nodeStatus <> "" Then
