@@ -32,10 +32,8 @@ Partial Public Class fmModuleManager
             Dim Col As Integer
             Dim Row As Integer
             Dim lineText As String
-            Dim s As String
             Col = 0
             Row = 0
-            s = ""
             For Row = 0 To DataGridView1.Rows.Count - 1
                 For Col = 0 To DataGridView1.Columns.Count - 1
                     If Not TypeOf (DataGridView1.Item(Col, Row).Value) Is System.DBNull Then 'check if cell value is not empyt
@@ -55,15 +53,13 @@ Partial Public Class fmModuleManager
                         textTosave &= lineText & ","
                     End If
                 Next
-                s = ""
             Next
             File.WriteAllText(fName, textTosave)
             Return True
 
         Catch ex As Exception
             debugAP(ex)
-            Dim result As cMessagebox.DialogResult
-            result = cMessagebox.Show(Lan_rStr48, My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
+            cMessagebox.Show(Lan_rStr48, My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
 
         End Try
@@ -72,13 +68,11 @@ Partial Public Class fmModuleManager
     Private Sub SaveSerialDeviceGridDataInFile(ByRef fName As String)
         Try
 
-            Dim text4 As String
             Dim text3 As String
             Dim textTosave As String
             Dim col As Integer
             Dim row As Integer
             textTosave = ""
-            text4 = ""
             row = 0
             col = 0
 
@@ -99,13 +93,11 @@ Partial Public Class fmModuleManager
                         textTosave &= text3 & ","
                     End If
                 Next
-                text4 = ""
             Next
             File.WriteAllText(fName, textTosave)
         Catch ex As Exception
             debugAP(ex)
-            Dim result As cMessagebox.DialogResult
-            result = cMessagebox.Show(Lan_rStr48, My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
+            cMessagebox.Show(Lan_rStr48, My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
 
         End Try

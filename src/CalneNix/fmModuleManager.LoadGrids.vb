@@ -22,8 +22,6 @@ Partial Public Class fmModuleManager
     ''' </summary>
     Public Sub LoadIRRemote()
         Try
-            Dim dataItem = ""
-            dataItem = IncSubClassPath
             Dim data = ""
             ' A missing file is seeded with one sample remote so the grid is never empty on first
             ' run.
@@ -168,8 +166,6 @@ Partial Public Class fmModuleManager
         Me.Parent = fmMain1
         Me.StartPosition = FormStartPosition.CenterParent
         ReadHomeIDName()
-        Dim sAvailablePorts() As String
-        sAvailablePorts = SerialPort.GetPortNames()
         ' This setting is shared, so it turns off cross-thread checks for every form in the
         ' process.
         Form.CheckForIllegalCrossThreadCalls = False
@@ -210,6 +206,6 @@ Partial Public Class fmModuleManager
         ReadRemoteData2RemoteContent()
         'Zwave
         ReadZWaveData2ZWaveContent()
-        Dim X As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show("Saved", My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", "")
+        CustomMessageBox.cMessagebox.Show("Saved", My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", "")
     End Sub
 End Class

@@ -16,7 +16,7 @@ Partial Public Class fmModuleManager
         Dim ctlManager As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
 
         If IsNothing(ctlManager) Then
-            Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
+            CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
             Return
         End If
         ' Node IDs of 1 or less are ignored here.
@@ -32,7 +32,6 @@ Partial Public Class fmModuleManager
             ' "id_1_" is not a substring of "id_12_". The match is tested on the full path, and
             ' only the first hit is used.
             If xmlFile.Contains("id_" & NumericUpDown1.Value.ToString & "_") Then
-                Dim myStringArray() As String = Split(xmlFile, "_")
                 myDeviceInFile = XMLHandle.DeserializeFromXml(Of ZDevice)(xmlFile)
                 Exit For
             End If
@@ -43,7 +42,7 @@ Partial Public Class fmModuleManager
                 If nd.IsListening = True Then
                     ctlManager.MainForm.CalneNixGetListeningNodeStatus(nd)
                 Else
-                    Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show("The device can't get status.", My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
+                    CustomMessageBox.cMessagebox.Show("The device can't get status.", My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
                 End If
                 Exit For
             End If
@@ -62,7 +61,7 @@ Partial Public Class fmModuleManager
         Dim ctlManager As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
 
         If IsNothing(ctlManager) Then
-            Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
+            CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
             Return
         End If
 
@@ -70,7 +69,6 @@ Partial Public Class fmModuleManager
         Dim myDeviceInFile As ZDevice = Nothing
         For Each xmlFile In files
             If xmlFile.Contains("id_" & NumericUpDown1.Value.ToString & "_") Then
-                Dim myStringArray() As String = Split(xmlFile, "_")
                 myDeviceInFile = XMLHandle.DeserializeFromXml(Of ZDevice)(xmlFile)
                 Exit For
             End If
@@ -94,7 +92,7 @@ Partial Public Class fmModuleManager
                         ctlManager.MainForm.CalneNixGetListeningNodeStatus(nd)
                     End If
                 Else
-                    Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show("The device can't set value.", My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
+                    CustomMessageBox.cMessagebox.Show("The device can't set value.", My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
                 End If
                 Exit For
             End If
@@ -116,7 +114,6 @@ Partial Public Class fmModuleManager
             Dim files() As String = System.IO.Directory.GetFiles(ZWaveDeviceDataPath, "*" & cboController.Text & "*")
             For Each xmlFile In files
                 If xmlFile.Contains("id_" & gridZ2.Rows(e.RowIndex).Cells(0).Value.ToString & "_") Then
-                    Dim myStringArray() As String = Split(xmlFile, "_")
                     Dim myDeviceInFile As ZDevice = XMLHandle.DeserializeFromXml(Of ZDevice)(xmlFile)
                     myDeviceInFile.Name = gridZ2.Rows(e.RowIndex).Cells(2).Value
                     myDeviceInFile.Location = gridZ2.Rows(e.RowIndex).Cells(3).Value
@@ -141,7 +138,7 @@ Partial Public Class fmModuleManager
         Dim ctlManager As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
 
         If IsNothing(ctlManager) Then
-            Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
+            CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
             Return
         End If
 

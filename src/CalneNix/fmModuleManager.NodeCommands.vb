@@ -17,16 +17,14 @@ Partial Public Class fmModuleManager
 
         If IsNothing(Zwave) Then Return Nothing
 
-        Dim tempZwaveDevice As ZDevice = Nothing
         Dim tempZs As String()
 
         tempZs = IO.Directory.GetFiles(ZWaveDeviceDataPath, "*id_" + NodeId.ToString + "_*" + ByteArrayToHexStr(Zwave.DocumentModel.Controller.HomeId) + "*")
         For Each tempZ In tempZs
-            Dim tempZwaveDevice2 = XMLHandle.DeserializeFromXml(Of ZDevice)(tempZ)
-            Return tempZwaveDevice2
+            Return XMLHandle.DeserializeFromXml(Of ZDevice)(tempZ)
         Next
 
-        Return tempZwaveDevice
+        Return Nothing
     End Function
 
 
@@ -101,7 +99,7 @@ Partial Public Class fmModuleManager
         Dim zwaveName = cboController.Text
         Dim Zwave As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(zwaveName)
         If IsNothing(Zwave) Then
-            Dim rs = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title,
+            CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title,
                                                        CustomMessageBox.cMessagebox.MessageBoxButtons.OK,
                                                        MessageBoxIcon.Information)
             Return
@@ -160,7 +158,7 @@ Partial Public Class fmModuleManager
         Dim zwaveName = cboController.Text
         Dim Zwave As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(zwaveName)
         If IsNothing(Zwave) Then
-            Dim rs2 = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title,
+            CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title,
                                                        CustomMessageBox.cMessagebox.MessageBoxButtons.OK,
                                                        MessageBoxIcon.Information)
             Return
@@ -314,8 +312,6 @@ Partial Public Class fmModuleManager
 
         'SubClass1 裡面的 本模組刪除
         Dim subClass1All2() = File.ReadAllLines(SubClass1TabPath, System.Text.Encoding.UTF8)
-        Dim i2 = -1
-        Dim StrObject = ""
         For i = 0 To subClass1All2.Length - 1
             Dim d() As String = Split(subClass1All2(i), ",")
             Dim dd() As String = Split(subClass1All2(i), ",")
@@ -376,7 +372,7 @@ Partial Public Class fmModuleManager
         Dim zwaveName = cboController.Text
         Dim Zwave As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(zwaveName)
         If IsNothing(Zwave) Then
-            Dim rs = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title,
+            CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title,
                                                        CustomMessageBox.cMessagebox.MessageBoxButtons.OK,
                                                        MessageBoxIcon.Information)
             Return
@@ -527,8 +523,6 @@ Partial Public Class fmModuleManager
 
         'SubClass1 裡面的 模組刪除
         Dim subClass1All22() = File.ReadAllLines(SubClass1TabPath, System.Text.Encoding.UTF8)
-        Dim i22 = -1
-        Dim StrObject2 = ""
         For i = 0 To subClass1All22.Length - 1
             Dim d() As String = Split(subClass1All22(i), ",")
             Dim dd() As String = Split(subClass1All22(i), ",")
@@ -577,7 +571,7 @@ Partial Public Class fmModuleManager
 
         Dim Zwave As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
         If IsNothing(Zwave) Then
-            Dim rs = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title,
+            CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title,
                                                        CustomMessageBox.cMessagebox.MessageBoxButtons.OK,
                                                        MessageBoxIcon.Information)
             Return
@@ -588,7 +582,6 @@ Partial Public Class fmModuleManager
         Dim tempZwaveDevice As ZDevice
         For Each z In stra
             If z.Contains("id_" & NumericUpDown1.Value.ToString & "_") Then
-                Dim ta() = Split(z, "_")
                 tempZwaveDevice = XMLHandle.DeserializeFromXml(Of ZDevice)(z)
                 debugAP("2 : tempZ:" & z)
                 Exit For
@@ -618,7 +611,7 @@ Partial Public Class fmModuleManager
                         Zwave.MainForm.CalneNixGetListeningNodeStatus(d)
                     End If
                 Else
-                    Dim rs = CustomMessageBox.cMessagebox.Show("The device can't set status.", My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    CustomMessageBox.cMessagebox.Show("The device can't set status.", My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
                 Exit For
@@ -630,7 +623,7 @@ Partial Public Class fmModuleManager
 
         Dim Zwave As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
         If IsNothing(Zwave) Then
-            Dim rs = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title,
+            CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title,
                                                        CustomMessageBox.cMessagebox.MessageBoxButtons.OK,
                                                        MessageBoxIcon.Information)
             Return
@@ -641,7 +634,6 @@ Partial Public Class fmModuleManager
         Dim tempZwaveDevice As ZDevice
         For Each z In stra
             If z.Contains("id_" & NumericUpDown1.Value.ToString & "_") Then
-                Dim ta() = Split(z, "_")
                 tempZwaveDevice = XMLHandle.DeserializeFromXml(Of ZDevice)(z)
                 Exit For
             End If
@@ -667,7 +659,7 @@ Partial Public Class fmModuleManager
                         Zwave.MainForm.CalneNixGetListeningNodeStatus(d)
                     End If
                 Else
-                    Dim rs = CustomMessageBox.cMessagebox.Show("The device can't set status.", My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    CustomMessageBox.cMessagebox.Show("The device can't set status.", My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
                 Exit For
