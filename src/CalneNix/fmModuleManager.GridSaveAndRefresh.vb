@@ -68,7 +68,7 @@ Partial Public Class fmModuleManager
     Private Sub SaveSerialDeviceGridDataInFile(ByRef fName As String)
         Try
 
-            Dim text3 As String
+            Dim cellText As String
             Dim textTosave As String
             Dim col As Integer
             Dim row As Integer
@@ -80,17 +80,17 @@ Partial Public Class fmModuleManager
             For row = 0 To dgSerialDevice.Rows.Count - 1
                 For col = 0 To dgSerialDevice.Columns.Count - 1
                     If Not TypeOf (dgSerialDevice.Item(col, row).Value) Is System.DBNull Then
-                        text3 = dgSerialDevice.Item(col, row).Value
+                        cellText = dgSerialDevice.Item(col, row).Value
                     Else
-                        text3 = ""
+                        cellText = ""
                     End If
                     ' The last column closes the line instead of adding a comma. For example,
                     ' three columns "a", "b", "c" become "a,b,c". An empty grid writes an empty
                     ' file.
                     If col = dgSerialDevice.Columns.Count - 1 Then
-                        textTosave &= (text3 & vbNewLine)
+                        textTosave &= (cellText & vbNewLine)
                     Else
-                        textTosave &= text3 & ","
+                        textTosave &= cellText & ","
                     End If
                 Next
             Next
@@ -200,16 +200,16 @@ Partial Public Class fmModuleManager
                             Else
 
                                 If gridZ2.Rows(gridZ2.RowCount - 1).Cells(2).Value Is Nothing Then
-                                    Dim pngfiles() As String = Directory.GetFiles(ZWaveDeviceDataPath, "*" & cboController.Text & "*")
+                                    Dim deviceFiles() As String = Directory.GetFiles(ZWaveDeviceDataPath, "*" & cboController.Text & "*")
 
-                                    For Each pn As String In pngfiles
+                                    For Each deviceFile As String In deviceFiles
                                         ' A file matches when its name contains "id_<node id>_"
                                         ' and the controller text. Only the first match with more
                                         ' than four "_" parts is loaded.
-                                        If pn.Contains("id_" & r.Cells(0).Value.ToString & "_") And pn.Contains(cboController.Text) Then
-                                            Dim cSp() As String = Split(pn, "_")
-                                            If cSp.Length > 4 Then
-                                                Dim g As ZDevice = DeviceDB.XMLHandle.DeserializeFromXml(Of DeviceDB.ZDevice)(pn)
+                                        If deviceFile.Contains("id_" & r.Cells(0).Value.ToString & "_") And deviceFile.Contains(cboController.Text) Then
+                                            Dim parts() As String = Split(deviceFile, "_")
+                                            If parts.Length > 4 Then
+                                                Dim g As ZDevice = DeviceDB.XMLHandle.DeserializeFromXml(Of DeviceDB.ZDevice)(deviceFile)
                                                 gridZ2.Rows(gridZ2.RowCount - 1).Cells(1).Value = g.SN.ToString
                                                 gridZ2.Rows(gridZ2.RowCount - 1).Cells(2).Value = g.Name.ToString
                                                 gridZ2.Rows(gridZ2.RowCount - 1).Cells(3).Value = g.Location.ToString
@@ -233,47 +233,47 @@ Partial Public Class fmModuleManager
                         Next
                     Else
 
-                        Dim logintag As Integer
-                        logintag = -1
+                        Dim rowIndex As Integer
+                        rowIndex = -1
                         For Each r As DataGridViewRow In controlMgr.NodeForm.nodeGridViewControl.nodesGridView.Rows
-                            logintag += 1
+                            rowIndex += 1
                             ' Row 0 is the controller entry filled in when the table is built, so
                             ' it gets no status poll.
-                            If logintag > 0 Then
+                            If rowIndex > 0 Then
 
                                 ' If node ids no longer match by position, the grid is cleared. On
                                 ' the next tick the row counts differ, so the table is rebuilt.
-                                If gridZ2.Rows(logintag).Cells(0).Value <> r.Cells(0).Value.ToString Then
+                                If gridZ2.Rows(rowIndex).Cells(0).Value <> r.Cells(0).Value.ToString Then
                                     gridZ2.Rows.Clear()
                                     Exit For
                                 End If
 
-                                Dim [stOP] As String = ""
+                                Dim model As String = ""
                                 Dim insVendorId As Manufactuarers
-                                If Not IsNothing(gridZ2.Rows(logintag).Cells(1).Value) Then
-                                    [stOP] = gridZ2.Rows(logintag).Cells(1).Value.ToString
+                                If Not IsNothing(gridZ2.Rows(rowIndex).Cells(1).Value) Then
+                                    model = gridZ2.Rows(rowIndex).Cells(1).Value.ToString
                                 End If
-                                If Not IsNothing(gridZ2.Rows(logintag).Cells(5).Value) Then 'VendorID
+                                If Not IsNothing(gridZ2.Rows(rowIndex).Cells(5).Value) Then 'VendorID
                                     ' The cell text must be a Manufactuarers member name, or Parse
                                     ' throws and the outer catch skips the rest of this tick. If
                                     ' the cell is empty, insVendorId stays 0.
-                                    insVendorId = [Enum].Parse(GetType(Manufactuarers), gridZ2.Rows(logintag).Cells(5).Value.ToString)
+                                    insVendorId = [Enum].Parse(GetType(Manufactuarers), gridZ2.Rows(rowIndex).Cells(5).Value.ToString)
                                 End If
                                 For Each ZWDevice As Zensys.ZWave.Devices.IDeviceInfo In controlMgr.DocumentModel.Devices
-                                    If ZWDevice.Id.ToString = gridZ2.Rows(logintag).Cells(0).Value Then
+                                    If ZWDevice.Id.ToString = gridZ2.Rows(rowIndex).Cells(0).Value Then
                                         Dim device As Zensys.ZWave.Devices.IDeviceInfo = ZWDevice
                                         ' A ZE-SE8120 that is not listening shows "-" and is not
                                         ' polled.
-                                        If [stOP] = "ZE-SE8120" And device.IsListening = False Then
-                                            gridZ2.Rows(logintag).Cells(4).Value = "-"
-                                        ElseIf [stOP] <> "" And insVendorId >= 0 And device.IsListening = False Then
-                                            gridZ2.Rows(logintag).Cells(4).Value = GetNodeStatus(gridZ2.Rows(logintag).Cells(0).Value.ToString, [stOP], insVendorId, controlMgr)
-                                        ElseIf [stOP] <> "" And insVendorId >= 0 And device.IsListening = True Then
-                                            gridZ2.Rows(logintag).Cells(4).Value = GetListeningNodeStatus(gridZ2.Rows(logintag).Cells(0).Value.ToString, [stOP], insVendorId, controlMgr)
-                                        ElseIf ([stOP] = "TD-1200Z1" Or [stOP] = "ZM-7261D" Or [stOP] = "ZM-7261") And device.IsListening = True Then
-                                            gridZ2.Rows(logintag).Cells(4).Value = GetListeningNodeStatus(gridZ2.Rows(logintag).Cells(0).Value.ToString, [stOP], insVendorId, controlMgr)
-                                        ElseIf [stOP] = "" Then
-                                            gridZ2.Rows(logintag).Cells(1).Value = "Please add device again"
+                                        If model = "ZE-SE8120" And device.IsListening = False Then
+                                            gridZ2.Rows(rowIndex).Cells(4).Value = "-"
+                                        ElseIf model <> "" And insVendorId >= 0 And device.IsListening = False Then
+                                            gridZ2.Rows(rowIndex).Cells(4).Value = GetNodeStatus(gridZ2.Rows(rowIndex).Cells(0).Value.ToString, model, insVendorId, controlMgr)
+                                        ElseIf model <> "" And insVendorId >= 0 And device.IsListening = True Then
+                                            gridZ2.Rows(rowIndex).Cells(4).Value = GetListeningNodeStatus(gridZ2.Rows(rowIndex).Cells(0).Value.ToString, model, insVendorId, controlMgr)
+                                        ElseIf (model = "TD-1200Z1" Or model = "ZM-7261D" Or model = "ZM-7261") And device.IsListening = True Then
+                                            gridZ2.Rows(rowIndex).Cells(4).Value = GetListeningNodeStatus(gridZ2.Rows(rowIndex).Cells(0).Value.ToString, model, insVendorId, controlMgr)
+                                        ElseIf model = "" Then
+                                            gridZ2.Rows(rowIndex).Cells(1).Value = "Please add device again"
                                         End If
                                         Exit For
                                     End If

@@ -22,35 +22,35 @@ Partial Public Class fmModuleManager
     ''' </summary>
     Public Sub LoadIRRemote()
         Try
-            Dim data = ""
+            Dim line = ""
             ' A missing file is seeded with one sample remote so the grid is never empty on first
             ' run.
             If IO.File.Exists(RemoteTabPath) = False Then
                 System.IO.File.WriteAllText(RemoteTabPath, "[,000001,1-122-73-82-66-00-00-01,IR01Ball,\icon\CONVERT 3.ICO,IRball01,]", System.Text.Encoding.UTF8)
             End If
-            Dim read_cmd() = System.IO.File.ReadAllLines(RemoteTabPath, System.Text.Encoding.UTF8)
-            Dim data2() As String
+            Dim lines() = System.IO.File.ReadAllLines(RemoteTabPath, System.Text.Encoding.UTF8)
+            Dim fields() As String
             DataGridView1.AutoGenerateColumns = True
             ' Clearing the rows first keeps a reload from duplicating entries.
             DataGridView1.RowCount = 0
 
             ' Seven columns match the seven fields passed to Rows.Add.
             DataGridView1.ColumnCount = 7
-            For i As Integer = 0 To read_cmd.Length - 1
-                data = read_cmd(i)
-                data2 = VB.Split(data, ",")
+            For i As Integer = 0 To lines.Length - 1
+                line = lines(i)
+                fields = VB.Split(line, ",")
                 ' Errors while padding the serial are swallowed, so the line is still checked and
                 ' can still be added.
                 Try
-                    If data2.Length > 1 Then
-                        If data2(1).Length < 6 Then
-                            Dim tmprndX As String = ""
+                    If fields.Length > 1 Then
+                        If fields(1).Length < 6 Then
+                            Dim zeros As String = ""
                             ' The loop runs 6 minus the length times, so "12" becomes "000012" and
                             ' "12345" becomes "012345".
-                            For ct As Integer = 0 To 5 - data2(1).Length
-                                tmprndX &= "0"
+                            For ct As Integer = 0 To 5 - fields(1).Length
+                                zeros &= "0"
                             Next
-                            data2(1) = tmprndX & data2(1)
+                            fields(1) = zeros & fields(1)
                         End If
                     End If
                 Catch ex As Exception
@@ -59,8 +59,8 @@ Partial Public Class fmModuleManager
                 ' Only lines of exactly 7 fields that open with "[" and close with "]" become
                 ' rows, like the seed line above. VB.Split always returns at least one element, so
                 ' both indexes are valid even on an empty line.
-                If data2(0).Trim().ToLower() = "[" And data2.Length = 7 And data2(data2.Length - 1).Trim.ToLower = "]" Then
-                    DataGridView1.Rows.Add(data2) '增加白色遥控項目
+                If fields(0).Trim().ToLower() = "[" And fields.Length = 7 And fields(fields.Length - 1).Trim.ToLower = "]" Then
+                    DataGridView1.Rows.Add(fields) '增加白色遥控項目
                 End If
             Next
             DataGridView1.AutoResizeColumns()
@@ -87,13 +87,13 @@ Partial Public Class fmModuleManager
     Public Sub LoadSerialDevice()
 
         Try
-            Dim ReadLine = ""
+            Dim line = ""
             ' Creating an empty file lets ReadAllLines run on first use.
             If IO.File.Exists(SerialDevicePath) = False Then
                 System.IO.File.WriteAllText(SerialDevicePath, "", System.Text.Encoding.UTF8)
             End If
-            Dim read_data() = System.IO.File.ReadAllLines(SerialDevicePath, System.Text.Encoding.UTF8)
-            Dim data2() As String
+            Dim lines() = System.IO.File.ReadAllLines(SerialDevicePath, System.Text.Encoding.UTF8)
+            Dim fields() As String
 
             dgSerialDevice.AutoGenerateColumns = True
             dgSerialDevice.RowCount = 0
@@ -138,15 +138,15 @@ Partial Public Class fmModuleManager
 
             dgSerialDevice.Columns(7).ReadOnly = True
 
-            For i As Integer = 0 To read_data.Length - 1
-                ReadLine = read_data(i)
-                data2 = VB.Split(ReadLine, ",")
+            For i As Integer = 0 To lines.Length - 1
+                line = lines(i)
+                fields = VB.Split(line, ",")
 
                 ' Lines with fewer than 7 fields are skipped; a 7-field line leaves the guid
                 ' column blank.
-                If data2.Length >= 7 Then
+                If fields.Length >= 7 Then
 
-                    dgSerialDevice.Rows.Add(data2) '增加白色遥控項目
+                    dgSerialDevice.Rows.Add(fields) '增加白色遥控項目
                 End If
             Next
 

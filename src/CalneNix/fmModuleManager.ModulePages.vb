@@ -313,9 +313,9 @@ Partial Public Class fmModuleManager
     End Sub
 
     Private Sub txtTextChanged(sender As Object, e As EventArgs)
-        Dim ControllerManager As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
+        Dim controlMgr As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
 
-        If IsNothing(ControllerManager) Then
+        If IsNothing(controlMgr) Then
             Return
         End If
 
@@ -323,7 +323,7 @@ Partial Public Class fmModuleManager
 
         fmLivingDebug.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Both
         ' The whole log text of the controller is copied into the debug window each time.
-        fmLivingDebug.TextBox1.Text = ControllerManager.LogForm.txtLog.Text
+        fmLivingDebug.TextBox1.Text = controlMgr.LogForm.txtLog.Text
         fmLivingDebug.TextBox1.ScrollToCaret()
     End Sub
 
@@ -527,27 +527,27 @@ Partial Public Class fmModuleManager
         End If
 
         For i As Integer = 0 To ZWaveAllControllerManagers.Count - 1
-            Dim Controller As Zensys.PCController.Controllers.ControllerManager = ZWaveAllControllerManagers(i)
+            Dim manager As Zensys.PCController.Controllers.ControllerManager = ZWaveAllControllerManagers(i)
 
-            If IsNothing(Controller) Then
+            If IsNothing(manager) Then
                 Continue For
             End If
 
-            If IsNothing(Controller.DocumentModel) Then
+            If IsNothing(manager.DocumentModel) Then
                 Continue For
             End If
 
-            If IsNothing(Controller.DocumentModel.Controller) Then
+            If IsNothing(manager.DocumentModel.Controller) Then
                 Continue For
             End If
 
-            If IsNothing(Controller.DocumentModel.Controller.HomeId) Then
+            If IsNothing(manager.DocumentModel.Controller.HomeId) Then
                 Continue For
             End If
 
-            Dim controllerHomeID As String = ByteArrayToHexStr(Controller.DocumentModel.Controller.HomeId)
+            Dim controllerHomeID As String = ByteArrayToHexStr(manager.DocumentModel.Controller.HomeId)
             If controllerHomeID = homeid Then
-                Return Controller
+                Return manager
             End If
         Next
         Return Nothing

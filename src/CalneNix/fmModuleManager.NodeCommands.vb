@@ -17,11 +17,11 @@ Partial Public Class fmModuleManager
 
         If IsNothing(Zwave) Then Return Nothing
 
-        Dim tempZs As String()
+        Dim deviceFiles As String()
 
-        tempZs = IO.Directory.GetFiles(ZWaveDeviceDataPath, "*id_" + NodeId.ToString + "_*" + ByteArrayToHexStr(Zwave.DocumentModel.Controller.HomeId) + "*")
-        For Each tempZ In tempZs
-            Return XMLHandle.DeserializeFromXml(Of ZDevice)(tempZ)
+        deviceFiles = IO.Directory.GetFiles(ZWaveDeviceDataPath, "*id_" + NodeId.ToString + "_*" + ByteArrayToHexStr(Zwave.DocumentModel.Controller.HomeId) + "*")
+        For Each deviceFile In deviceFiles
+            Return XMLHandle.DeserializeFromXml(Of ZDevice)(deviceFile)
         Next
 
         Return Nothing
@@ -37,24 +37,24 @@ Partial Public Class fmModuleManager
 
         If IsNothing(Zwave) Then Return ""
 
-        Dim tempid As String = ""
+        Dim deviceType As String = ""
 
-        Dim strData = IO.Directory.GetFiles(ZWaveDeviceDataPath, "*" + ByteArrayToHexStr(Zwave.DocumentModel.Controller.HomeId) + "*")
+        Dim deviceFiles = IO.Directory.GetFiles(ZWaveDeviceDataPath, "*" + ByteArrayToHexStr(Zwave.DocumentModel.Controller.HomeId) + "*")
 
-        For Each z In strData
+        For Each z In deviceFiles
             ' The trailing "_" keeps id "1" from matching "id_12_".
             If z.Contains("id_" & id & "_") Then
                 Dim z2 = XMLHandle.DeserializeFromXml(Of ZDevice)(z)
 
-                Dim ta() = Split(z, "_")
-                If ta.Length > 4 Then
-                    tempid = ta(4)
+                Dim parts() = Split(z, "_")
+                If parts.Length > 4 Then
+                    deviceType = parts(4)
                     Exit For
                 End If
 
             End If
         Next
-        Return tempid
+        Return deviceType
     End Function
 
     Private Sub ToolStripStatusLabel9_Click(sender As Object, e As EventArgs)
@@ -173,8 +173,8 @@ Partial Public Class fmModuleManager
         Zwave.MainForm.SetControllerSIS()
 
         ' This pattern matches the names AddNode writes, which end in "_" & zwaveName & ".xml".
-        Dim strData = IO.Directory.GetFiles(ZWaveDeviceDataPath, "*_" & zwaveName & ".xml")
-        For Each z In strData
+        Dim deviceFiles = IO.Directory.GetFiles(ZWaveDeviceDataPath, "*_" & zwaveName & ".xml")
+        For Each z In deviceFiles
             File.Delete(z)
         Next
 
@@ -194,19 +194,19 @@ Partial Public Class fmModuleManager
         If File.Exists(ZTriggerPath) Then
 
             '刪除本自定義之設備
-            Dim ta() = File.ReadAllLines(ZTriggerPath, System.Text.Encoding.UTF8)
+            Dim lines() = File.ReadAllLines(ZTriggerPath, System.Text.Encoding.UTF8)
             ' Matching lines are blanked rather than removed. The blank lines are collapsed on the
             ' next read-write pass. Any line that contains the controller name as a substring is
             ' cleared.
-            For i As Integer = 0 To ta.Length - 1
+            For i As Integer = 0 To lines.Length - 1
                 '찾고
-                If ta(i).Contains(zwaveName) Then
+                If lines(i).Contains(zwaveName) Then
                     '있으면 라인 지움
-                    ta(i) = ""
+                    lines(i) = ""
                 End If
             Next
             '새로 기록
-            File.WriteAllLines(ZTriggerPath, ta, System.Text.Encoding.UTF8)
+            File.WriteAllLines(ZTriggerPath, lines, System.Text.Encoding.UTF8)
 
             Dim content = File.ReadAllText(ZTriggerPath, System.Text.Encoding.UTF8)
             ' One pass of Replace halves a run of blank lines but does not always remove it. Three
@@ -231,16 +231,16 @@ Partial Public Class fmModuleManager
         If File.Exists(ZTrigger2Path) Then
 
             '刪除本自定義之設備
-            Dim ta() = File.ReadAllLines(ZTrigger2Path, System.Text.Encoding.UTF8)
-            For i As Integer = 0 To ta.Length - 1
+            Dim lines() = File.ReadAllLines(ZTrigger2Path, System.Text.Encoding.UTF8)
+            For i As Integer = 0 To lines.Length - 1
                 '찾고
-                If ta(i).Contains(zwaveName) Then
+                If lines(i).Contains(zwaveName) Then
                     '있으면 라인 지움
-                    ta(i) = ""
+                    lines(i) = ""
                 End If
             Next
             '새로 기록
-            File.WriteAllLines(ZTrigger2Path, ta, System.Text.Encoding.UTF8)
+            File.WriteAllLines(ZTrigger2Path, lines, System.Text.Encoding.UTF8)
 
             Dim content = File.ReadAllText(ZTrigger2Path, System.Text.Encoding.UTF8)
             content = content.Replace(vbCrLf & vbCrLf, vbCrLf)
@@ -252,16 +252,16 @@ Partial Public Class fmModuleManager
         If File.Exists(ZDisplayPath) Then
 
             '刪除本自定義之設備
-            Dim ta() = File.ReadAllLines(ZDisplayPath, System.Text.Encoding.UTF8)
-            For i As Integer = 0 To ta.Length - 1
+            Dim lines() = File.ReadAllLines(ZDisplayPath, System.Text.Encoding.UTF8)
+            For i As Integer = 0 To lines.Length - 1
                 '찾고
-                If ta(i).Contains(zwaveName) Then
+                If lines(i).Contains(zwaveName) Then
                     '있으면 라인 지움
-                    ta(i) = ""
+                    lines(i) = ""
                 End If
             Next
             '새로 기록
-            File.WriteAllLines(ZDisplayPath, ta, System.Text.Encoding.UTF8)
+            File.WriteAllLines(ZDisplayPath, lines, System.Text.Encoding.UTF8)
 
             Dim content = File.ReadAllText(ZDisplayPath, System.Text.Encoding.UTF8)
             content = content.Replace(vbCrLf & vbCrLf, vbCrLf)
@@ -282,16 +282,16 @@ Partial Public Class fmModuleManager
         'ZHomeidName
         If File.Exists(ZHomeidName) Then
 
-            Dim ta() = File.ReadAllLines(ZHomeidName, System.Text.Encoding.UTF8)
-            For i As Integer = 0 To ta.Length - 1
+            Dim lines() = File.ReadAllLines(ZHomeidName, System.Text.Encoding.UTF8)
+            For i As Integer = 0 To lines.Length - 1
                 '찾고
-                If ta(i).Contains(zwaveName) Then
+                If lines(i).Contains(zwaveName) Then
                     '있으면 라인 지움
-                    ta(i) = ""
+                    lines(i) = ""
                 End If
             Next
             '새로 기록
-            File.WriteAllLines(ZHomeidName, ta, System.Text.Encoding.UTF8)
+            File.WriteAllLines(ZHomeidName, lines, System.Text.Encoding.UTF8)
 
             Dim content = File.ReadAllText(ZHomeidName, System.Text.Encoding.UTF8)
             content = content.Replace(vbCrLf & vbCrLf, vbCrLf)
@@ -311,47 +311,47 @@ Partial Public Class fmModuleManager
         InitAllComport()
 
         'SubClass1 裡面的 本模組刪除
-        Dim subClass1All2() = File.ReadAllLines(SubClass1TabPath, System.Text.Encoding.UTF8)
-        For i = 0 To subClass1All2.Length - 1
-            Dim d() As String = Split(subClass1All2(i), ",")
-            Dim dd() As String = Split(subClass1All2(i), ",")
+        Dim subClass1Lines() = File.ReadAllLines(SubClass1TabPath, System.Text.Encoding.UTF8)
+        For i = 0 To subClass1Lines.Length - 1
+            Dim oldFields() As String = Split(subClass1Lines(i), ",")
+            Dim fields() As String = Split(subClass1Lines(i), ",")
             ' Only data lines are edited: at least 11 comma fields (as the reader takes them), not
             ' commented with "//", first field "S" and last field "E". All other lines are written
             ' back unchanged.
-            If dd.Length > 10 And subClass1All2(i).StartsWith("//") = False Then
-                If dd(0).ToUpper = "S" And dd(dd.Length - 1).ToUpper = "E" Then
+            If fields.Length > 10 And subClass1Lines(i).StartsWith("//") = False Then
+                If fields(0).ToUpper = "S" And fields(fields.Length - 1).ToUpper = "E" Then
 
-                    If dd(8).Contains(zwaveName) Then
+                    If fields(8).Contains(zwaveName) Then
 
                         ' Field 8 is a ";"-separated list. Any entry that mentions this controller
                         ' is cut out and the rest are kept; the controller named in another field
                         ' leaves the line as it is.
-                        Dim tempS3() As String = Split(dd(8), ";")
-                        For i33 As Integer = 0 To tempS3.Length - 1
+                        Dim entries() As String = Split(fields(8), ";")
+                        For k As Integer = 0 To entries.Length - 1
 
-                            If tempS3(i33).Contains(zwaveName) Then
-                                dd(8) = dd(8).Replace(tempS3(i33), "")
+                            If entries(k).Contains(zwaveName) Then
+                                fields(8) = fields(8).Replace(entries(k), "")
                             End If
 
                         Next
                         ' Trimming and the ten ";;" passes tidy the list after the cuts. For
                         ' example, "a;X;b;X" becomes "a;;b;" after the cuts, then "a;;b", then
                         ' "a;b".
-                        If dd(8).EndsWith(";") Then
-                            dd(8) = dd(8).Remove(dd(8).Length - 1)
+                        If fields(8).EndsWith(";") Then
+                            fields(8) = fields(8).Remove(fields(8).Length - 1)
                         End If
-                        If dd(8).StartsWith(";") Then
-                            dd(8) = dd(8).Remove(0, 1)
+                        If fields(8).StartsWith(";") Then
+                            fields(8) = fields(8).Remove(0, 1)
                         End If
                         ' Each pass shortens every run of semicolons, so ten passes flatten any
                         ' run left by removing up to about ten adjacent entries.
-                        For i22 As Int16 = 1 To 10
-                            dd(8) = dd(8).Replace(";;", ";")
+                        For pass As Int16 = 1 To 10
+                            fields(8) = fields(8).Replace(";;", ";")
                         Next
 
                         ' This replaces the old text of field 8 wherever it appears in the line,
                         ' not only in field 8.
-                        subClass1All2(i) = subClass1All2(i).Replace(d(8), dd(8))
+                        subClass1Lines(i) = subClass1Lines(i).Replace(oldFields(8), fields(8))
 
                     End If
                 End If
@@ -359,7 +359,7 @@ Partial Public Class fmModuleManager
 
         Next
 
-        File.WriteAllLines(SubClass1TabPath, subClass1All2, System.Text.Encoding.UTF8)
+        File.WriteAllLines(SubClass1TabPath, subClass1Lines, System.Text.Encoding.UTF8)
 
         ReadSubClass12SubClass1Content(SubClass1TabPath)
 
@@ -386,8 +386,8 @@ Partial Public Class fmModuleManager
         ' trigger, display and SubClass1 cleanup below.
         If removeNodeId > 1 Then
             '刪除zdavice.xml
-            Dim strData = IO.Directory.GetFiles(ZWaveDeviceDataPath, "*" & zwaveName & "*")
-            For Each z In strData
+            Dim deviceFiles = IO.Directory.GetFiles(ZWaveDeviceDataPath, "*" & zwaveName & "*")
+            For Each z In deviceFiles
                 ' The trailing "_" keeps node 1 from matching "id_12_". Only the first matching
                 ' file is deleted.
                 If z.Contains("id_" & removeNodeId.ToString & "_") And z.Contains(zwaveName) Then
@@ -408,18 +408,18 @@ Partial Public Class fmModuleManager
 
         If File.Exists(ZTriggerPath) Then
 
-            Dim ta() = File.ReadAllLines(ZTriggerPath, System.Text.Encoding.UTF8)
-            For i As Integer = 0 To ta.Length - 1
+            Dim lines() = File.ReadAllLines(ZTriggerPath, System.Text.Encoding.UTF8)
+            For i As Integer = 0 To lines.Length - 1
 
-                Dim gd() As String = Split(ta(i), ",")
+                Dim fields() As String = Split(lines(i), ",")
 
-                If Trim(gd(0)).ToUpper = "S" And Trim(gd(gd.Length - 1)).ToUpper = "E" Then
+                If Trim(fields(0)).ToUpper = "S" And Trim(fields(fields.Length - 1)).ToUpper = "E" Then
 
                     ' The space before ")" keeps node 1 from matching "ID = 12 )". Both the node
                     ' marker and the controller name must appear in field 2.
-                    If gd(2).Contains("ID = " & removeNodeId.ToString & " )") And gd(2).Contains(zwaveName) Then
+                    If fields(2).Contains("ID = " & removeNodeId.ToString & " )") And fields(2).Contains(zwaveName) Then
 
-                        ta(i) = ""
+                        lines(i) = ""
 
                     End If
 
@@ -427,7 +427,7 @@ Partial Public Class fmModuleManager
 
             Next
 
-            File.WriteAllLines(ZTriggerPath, ta, System.Text.Encoding.UTF8)
+            File.WriteAllLines(ZTriggerPath, lines, System.Text.Encoding.UTF8)
 
             Dim content = File.ReadAllText(ZTriggerPath, System.Text.Encoding.UTF8)
             content = content.Replace(vbCrLf & vbCrLf, vbCrLf)
@@ -453,16 +453,16 @@ Partial Public Class fmModuleManager
 
         If File.Exists(ZTrigger2Path) Then
 
-            Dim ta() = File.ReadAllLines(ZTrigger2Path, System.Text.Encoding.UTF8)
-            For i As Integer = 0 To ta.Length - 1
+            Dim lines() = File.ReadAllLines(ZTrigger2Path, System.Text.Encoding.UTF8)
+            For i As Integer = 0 To lines.Length - 1
 
-                Dim gd() As String = Split(ta(i), ",")
+                Dim fields() As String = Split(lines(i), ",")
 
-                If Trim(gd(0)).ToUpper = "S" And Trim(gd(gd.Length - 1)).ToUpper = "E" Then
+                If Trim(fields(0)).ToUpper = "S" And Trim(fields(fields.Length - 1)).ToUpper = "E" Then
 
-                    If gd(2).Contains("ID = " & removeNodeId.ToString & " )") And gd(2).Contains(zwaveName) Then
+                    If fields(2).Contains("ID = " & removeNodeId.ToString & " )") And fields(2).Contains(zwaveName) Then
 
-                        ta(i) = ""
+                        lines(i) = ""
 
                     End If
 
@@ -470,7 +470,7 @@ Partial Public Class fmModuleManager
 
             Next
 
-            File.WriteAllLines(ZTrigger2Path, ta, System.Text.Encoding.UTF8)
+            File.WriteAllLines(ZTrigger2Path, lines, System.Text.Encoding.UTF8)
 
             Dim content = File.ReadAllText(ZTrigger2Path, System.Text.Encoding.UTF8)
             content = content.Replace(vbCrLf & vbCrLf, vbCrLf)
@@ -483,16 +483,16 @@ Partial Public Class fmModuleManager
 
         If File.Exists(ZDisplayPath) Then
 
-            Dim ta() = File.ReadAllLines(ZDisplayPath, System.Text.Encoding.UTF8)
-            For i As Integer = 0 To ta.Length - 1
+            Dim lines() = File.ReadAllLines(ZDisplayPath, System.Text.Encoding.UTF8)
+            For i As Integer = 0 To lines.Length - 1
 
-                Dim gd() As String = Split(ta(i), ",")
+                Dim fields() As String = Split(lines(i), ",")
 
-                If Trim(gd(0)).ToUpper = "S" And Trim(gd(gd.Length - 1)).ToUpper = "E" Then
+                If Trim(fields(0)).ToUpper = "S" And Trim(fields(fields.Length - 1)).ToUpper = "E" Then
 
-                    If gd(2).Contains("ID = " & removeNodeId.ToString & " )") And gd(2).Contains(zwaveName) Then
+                    If fields(2).Contains("ID = " & removeNodeId.ToString & " )") And fields(2).Contains(zwaveName) Then
 
-                        ta(i) = ""
+                        lines(i) = ""
 
                     End If
 
@@ -500,7 +500,7 @@ Partial Public Class fmModuleManager
 
             Next
 
-            File.WriteAllLines(ZDisplayPath, ta, System.Text.Encoding.UTF8)
+            File.WriteAllLines(ZDisplayPath, lines, System.Text.Encoding.UTF8)
 
             Dim content = File.ReadAllText(ZDisplayPath, System.Text.Encoding.UTF8)
             content = content.Replace(vbCrLf & vbCrLf, vbCrLf)
@@ -522,34 +522,34 @@ Partial Public Class fmModuleManager
         End If
 
         'SubClass1 裡面的 模組刪除
-        Dim subClass1All22() = File.ReadAllLines(SubClass1TabPath, System.Text.Encoding.UTF8)
-        For i = 0 To subClass1All22.Length - 1
-            Dim d() As String = Split(subClass1All22(i), ",")
-            Dim dd() As String = Split(subClass1All22(i), ",")
-            If dd.Length > 10 And subClass1All22(i).StartsWith("//") = False Then
+        Dim subClass1Lines() = File.ReadAllLines(SubClass1TabPath, System.Text.Encoding.UTF8)
+        For i = 0 To subClass1Lines.Length - 1
+            Dim oldFields() As String = Split(subClass1Lines(i), ",")
+            Dim fields() As String = Split(subClass1Lines(i), ",")
+            If fields.Length > 10 And subClass1Lines(i).StartsWith("//") = False Then
 
-                If dd(0).ToUpper = "S" And dd(dd.Length - 1).ToUpper = "E" Then
+                If fields(0).ToUpper = "S" And fields(fields.Length - 1).ToUpper = "E" Then
                     ' The match needs the full "ID = n )( UZB = name" marker, so lines for the
                     ' same node id on another controller are kept.
-                    If subClass1All22(i).Contains("ID = " & removeNodeId.ToString & " )( UZB = " & zwaveName) Then
+                    If subClass1Lines(i).Contains("ID = " & removeNodeId.ToString & " )( UZB = " & zwaveName) Then
 
-                        Dim tempS3() As String = Split(dd(8), ";")
-                        For i33 As Integer = 0 To tempS3.Length - 1
+                        Dim entries() As String = Split(fields(8), ";")
+                        For k As Integer = 0 To entries.Length - 1
 
-                            If tempS3(i33).Contains("ID = " & removeNodeId.ToString & " )( UZB = " & zwaveName) Then
-                                dd(8) = dd(8).Replace(tempS3(i33), "")
+                            If entries(k).Contains("ID = " & removeNodeId.ToString & " )( UZB = " & zwaveName) Then
+                                fields(8) = fields(8).Replace(entries(k), "")
                             End If
 
                         Next
-                        If dd(8).EndsWith(";") Then
-                            dd(8) = dd(8).Remove(dd(8).Length - 1)
+                        If fields(8).EndsWith(";") Then
+                            fields(8) = fields(8).Remove(fields(8).Length - 1)
                         End If
-                        If dd(8).StartsWith(";") Then
-                            dd(8) = dd(8).Remove(0, 1)
+                        If fields(8).StartsWith(";") Then
+                            fields(8) = fields(8).Remove(0, 1)
                         End If
-                        dd(8) = dd(8).Replace(";;", ";")
+                        fields(8) = fields(8).Replace(";;", ";")
 
-                        subClass1All22(i) = subClass1All22(i).Replace(d(8), dd(8))
+                        subClass1Lines(i) = subClass1Lines(i).Replace(oldFields(8), fields(8))
 
 
                     End If
@@ -558,7 +558,7 @@ Partial Public Class fmModuleManager
 
         Next
 
-        File.WriteAllLines(SubClass1TabPath, subClass1All22, System.Text.Encoding.UTF8)
+        File.WriteAllLines(SubClass1TabPath, subClass1Lines, System.Text.Encoding.UTF8)
 
         ReadSubClass12SubClass1Content(SubClass1TabPath)
 
@@ -578,18 +578,18 @@ Partial Public Class fmModuleManager
         End If
 
         debugAP("1 : zwave:" & cboController.Text)
-        Dim stra = IO.Directory.GetFiles(ZWaveDeviceDataPath, "*" + cboController.Text + "*")
-        Dim tempZwaveDevice As ZDevice
-        For Each z In stra
+        Dim deviceFiles = IO.Directory.GetFiles(ZWaveDeviceDataPath, "*" + cboController.Text + "*")
+        Dim storedDevice As ZDevice
+        For Each z In deviceFiles
             If z.Contains("id_" & NumericUpDown1.Value.ToString & "_") Then
-                tempZwaveDevice = XMLHandle.DeserializeFromXml(Of ZDevice)(z)
+                storedDevice = XMLHandle.DeserializeFromXml(Of ZDevice)(z)
                 debugAP("2 : tempZ:" & z)
                 Exit For
             End If
         Next
 
         ' Without a stored device file for the selected node, no command is sent.
-        If tempZwaveDevice Is Nothing Then Exit Sub
+        If storedDevice Is Nothing Then Exit Sub
 
 
         For Each d As IDeviceInfo In Zwave.DocumentModel.Devices
@@ -597,9 +597,9 @@ Partial Public Class fmModuleManager
 
                 ' Devices that are not listening (except SN "ZE-SE8120"), and SN "ZSS-1003", get a
                 ' message instead of a command.
-                If (d.IsListening Or tempZwaveDevice.SN = "ZE-SE8120") And tempZwaveDevice.SN <> "ZSS-1003" Then
+                If (d.IsListening Or storedDevice.SN = "ZE-SE8120") And storedDevice.SN <> "ZSS-1003" Then
 
-                    If tempZwaveDevice.SN = "ZE-SE8120" Then
+                    If storedDevice.SN = "ZE-SE8120" Then
                         ' CByte raises OverflowException if the selected value is above 255.
                         Zwave.MainForm.CalneNixSetNodeOnOff(True, CByte(NumericUpDown1.Value))
                         Application.DoEvents()
@@ -630,25 +630,25 @@ Partial Public Class fmModuleManager
         End If
 
 
-        Dim stra = IO.Directory.GetFiles(ZWaveDeviceDataPath, "*" + cboController.Text + "*")
-        Dim tempZwaveDevice As ZDevice
-        For Each z In stra
+        Dim deviceFiles = IO.Directory.GetFiles(ZWaveDeviceDataPath, "*" + cboController.Text + "*")
+        Dim storedDevice As ZDevice
+        For Each z In deviceFiles
             If z.Contains("id_" & NumericUpDown1.Value.ToString & "_") Then
-                tempZwaveDevice = XMLHandle.DeserializeFromXml(Of ZDevice)(z)
+                storedDevice = XMLHandle.DeserializeFromXml(Of ZDevice)(z)
                 Exit For
             End If
         Next
 
-        If tempZwaveDevice Is Nothing Then Exit Sub
+        If storedDevice Is Nothing Then Exit Sub
 
 
         For Each d As IDeviceInfo In Zwave.DocumentModel.Devices
             If d.Id.ToString = NumericUpDown1.Value.ToString Then
 
                 ' Here only IsListening (or SN "ZE-SE8120") is checked, and no SN is turned away.
-                If d.IsListening Or tempZwaveDevice.SN = "ZE-SE8120" Then
+                If d.IsListening Or storedDevice.SN = "ZE-SE8120" Then
 
-                    If tempZwaveDevice.SN = "ZE-SE8120" Then
+                    If storedDevice.SN = "ZE-SE8120" Then
                         Zwave.MainForm.CalneNixSetNodeOnOff(False, CByte(NumericUpDown1.Value))
                         ' The Module3.Delay(1000) call sits between the command and the status
                         ' read.
