@@ -174,7 +174,7 @@ Partial Class fmMain
         If Not m.Success Then Return ""
         Dim id As String = m.Groups(1).Value
         Dim ctl As Zensys.PCController.Controllers.ControllerManager = fmModuleManager1.GetZWaveControllerByHomeID(m.Groups(2).Value)
-        Dim zd As ZDevice = fmModuleManager1.GetZDevices(CByte(id), ctl)
+        Dim zd As ZDevice = fmModuleManager1.GetZDevice(CByte(id), ctl)
         If IsNothing(zd) Then Return ""
         model = zd.SN
         listening = ctl.DocumentModel.Devices.Any(Function(d) d.Id.ToString = id AndAlso d.IsListening)

@@ -7,7 +7,7 @@ Partial Public Class fmModuleManager
 
     Private WithEvents Column1 As DataGridViewButtonColumn = New DataGridViewButtonColumn()
 
-    Private isDebugAct As Boolean = False
+    Private logHandlerAttached As Boolean = False
     Private wattLastTime As String = "-1"
 
     Public Sub New()

@@ -171,9 +171,9 @@ Partial Public Class fmModuleManager
             End If
             If Not IsNothing(controlMgr) Then
                 ' The flag makes sure the log handler is attached only once, not on every tick.
-                If Not isDebugAct Then
-                    isDebugAct = True
-                    AddHandler controlMgr.LogForm.txtLog.TextChanged, AddressOf txtTextChanged
+                If Not logHandlerAttached Then
+                    logHandlerAttached = True
+                    AddHandler controlMgr.LogForm.txtLog.TextChanged, AddressOf ControllerLog_TextChanged
                 End If
 
                 If Not IsNothing(controlMgr.NodeForm) And Me.Visible Then

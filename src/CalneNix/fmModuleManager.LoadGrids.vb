@@ -196,7 +196,7 @@ Partial Public Class fmModuleManager
     End Sub
 
 
-    Private Sub ToolStripStatusLabel2_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveIRRemote(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
         ' The grid is written to the file first and reloaded from it, so the grid shows exactly
         ' what was saved, including padded serials. The remote and Z-Wave content are refreshed

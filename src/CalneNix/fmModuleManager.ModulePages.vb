@@ -12,7 +12,7 @@ Partial Public Class fmModuleManager
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub GetNodeStatus(sender As Object, e As EventArgs) Handles btnGetNodeStatus.Click
+    Private Sub btnGetNodeStatus_Click(sender As Object, e As EventArgs) Handles btnGetNodeStatus.Click
         Dim ctlManager As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
 
         If IsNothing(ctlManager) Then
@@ -194,7 +194,7 @@ Partial Public Class fmModuleManager
 #Region "IR Datagridview"
 
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
-        ToolStripStatusLabel2_Click(Nothing, Nothing)
+        SaveIRRemote(Nothing, Nothing)
     End Sub
 
     Private Sub btnReload_Click(sender As Object, e As EventArgs) Handles btnReload.Click
@@ -312,7 +312,7 @@ Partial Public Class fmModuleManager
         End Try
     End Sub
 
-    Private Sub txtTextChanged(sender As Object, e As EventArgs)
+    Private Sub ControllerLog_TextChanged(sender As Object, e As EventArgs)
         Dim controlMgr As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
 
         If IsNothing(controlMgr) Then
@@ -327,7 +327,7 @@ Partial Public Class fmModuleManager
         fmLivingDebug.TextBox1.ScrollToCaret()
     End Sub
 
-    ''' <summary>Shows the controller log window that txtTextChanged keeps filled, above this form.</summary>
+    ''' <summary>Shows the controller log window that ControllerLog_TextChanged keeps filled, above this form.</summary>
     Private Sub btnLog_Click(sender As Object, e As EventArgs) Handles btnLog.Click
         fmLivingDebug.Owner = Me
         fmLivingDebug.Show()

@@ -13,7 +13,7 @@ Partial Public Class fmModuleManager
     ''' "id_&lt;node&gt;_" and the hex home id in the file name. The result is Nothing when there is
     ''' no controller or no file matches. Only the first file found is read.
     ''' </summary>
-    Function GetZDevices(ByVal NodeId As Byte, ByVal Zwave As Zensys.PCController.Controllers.ControllerManager) As ZDevice
+    Function GetZDevice(ByVal NodeId As Byte, ByVal Zwave As Zensys.PCController.Controllers.ControllerManager) As ZDevice
 
         If IsNothing(Zwave) Then Return Nothing
 
