@@ -1,4 +1,3 @@
-Imports System.IO.Ports
 Imports CustomMessageBox
 Imports VB = Microsoft.VisualBasic
 
