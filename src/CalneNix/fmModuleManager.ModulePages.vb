@@ -12,11 +12,11 @@ Partial Public Class fmModuleManager
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub GetNodeStatus(sender As Object, e As EventArgs) Handles btnGetNodeStatus.Click
+    Private Sub btnGetNodeStatus_Click(sender As Object, e As EventArgs) Handles btnGetNodeStatus.Click
         Dim ctlManager As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
 
         If IsNothing(ctlManager) Then
-            Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
+            CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
             Return
         End If
         ' Node IDs of 1 or less are ignored here.
@@ -32,7 +32,6 @@ Partial Public Class fmModuleManager
             ' "id_1_" is not a substring of "id_12_". The match is tested on the full path, and
             ' only the first hit is used.
             If xmlFile.Contains("id_" & NumericUpDown1.Value.ToString & "_") Then
-                Dim myStringArray() As String = Split(xmlFile, "_")
                 myDeviceInFile = XMLHandle.DeserializeFromXml(Of ZDevice)(xmlFile)
                 Exit For
             End If
@@ -43,7 +42,7 @@ Partial Public Class fmModuleManager
                 If nd.IsListening = True Then
                     ctlManager.MainForm.CalneNixGetListeningNodeStatus(nd)
                 Else
-                    Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show("The device can't get status.", My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
+                    CustomMessageBox.cMessagebox.Show("The device can't get status.", My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
                 End If
                 Exit For
             End If
@@ -62,7 +61,7 @@ Partial Public Class fmModuleManager
         Dim ctlManager As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
 
         If IsNothing(ctlManager) Then
-            Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
+            CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
             Return
         End If
 
@@ -70,7 +69,6 @@ Partial Public Class fmModuleManager
         Dim myDeviceInFile As ZDevice = Nothing
         For Each xmlFile In files
             If xmlFile.Contains("id_" & NumericUpDown1.Value.ToString & "_") Then
-                Dim myStringArray() As String = Split(xmlFile, "_")
                 myDeviceInFile = XMLHandle.DeserializeFromXml(Of ZDevice)(xmlFile)
                 Exit For
             End If
@@ -94,7 +92,7 @@ Partial Public Class fmModuleManager
                         ctlManager.MainForm.CalneNixGetListeningNodeStatus(nd)
                     End If
                 Else
-                    Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show("The device can't set value.", My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
+                    CustomMessageBox.cMessagebox.Show("The device can't set value.", My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
                 End If
                 Exit For
             End If
@@ -116,7 +114,6 @@ Partial Public Class fmModuleManager
             Dim files() As String = System.IO.Directory.GetFiles(ZWaveDeviceDataPath, "*" & cboController.Text & "*")
             For Each xmlFile In files
                 If xmlFile.Contains("id_" & gridZ2.Rows(e.RowIndex).Cells(0).Value.ToString & "_") Then
-                    Dim myStringArray() As String = Split(xmlFile, "_")
                     Dim myDeviceInFile As ZDevice = XMLHandle.DeserializeFromXml(Of ZDevice)(xmlFile)
                     myDeviceInFile.Name = gridZ2.Rows(e.RowIndex).Cells(2).Value
                     myDeviceInFile.Location = gridZ2.Rows(e.RowIndex).Cells(3).Value
@@ -141,7 +138,7 @@ Partial Public Class fmModuleManager
         Dim ctlManager As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
 
         If IsNothing(ctlManager) Then
-            Dim rs As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
+            CustomMessageBox.cMessagebox.Show(Lan_rStr60, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
             Return
         End If
 
@@ -197,7 +194,7 @@ Partial Public Class fmModuleManager
 #Region "IR Datagridview"
 
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
-        ToolStripStatusLabel2_Click(Nothing, Nothing)
+        SaveIRRemote(Nothing, Nothing)
     End Sub
 
     Private Sub btnReload_Click(sender As Object, e As EventArgs) Handles btnReload.Click
@@ -245,7 +242,7 @@ Partial Public Class fmModuleManager
             ' in writing or opening is told in a message.
             System.Diagnostics.Process.Start("c:\braranix_zwave_list.csv")
         Catch ex As Exception
-            CustomMessageBox.cMessagebox.Show(ex.Message, My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
+            CustomMessageBox.cMessagebox.Show(ex.Message, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
         End Try
     End Sub
 
@@ -311,14 +308,14 @@ Partial Public Class fmModuleManager
             writeCSV(DataGridView1, "c:\braranix_irball_list.csv")
             System.Diagnostics.Process.Start("c:\braranix_irball_list.csv")
         Catch ex As Exception
-            CustomMessageBox.cMessagebox.Show(ex.Message, My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
+            CustomMessageBox.cMessagebox.Show(ex.Message, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
         End Try
     End Sub
 
-    Private Sub txtTextChanged(sender As Object, e As EventArgs)
-        Dim ControllerManager As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
+    Private Sub ControllerLog_TextChanged(sender As Object, e As EventArgs)
+        Dim controlMgr As Zensys.PCController.Controllers.ControllerManager = GetZWaveControllerByHomeID(cboController.Text)
 
-        If IsNothing(ControllerManager) Then
+        If IsNothing(controlMgr) Then
             Return
         End If
 
@@ -326,11 +323,11 @@ Partial Public Class fmModuleManager
 
         fmLivingDebug.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Both
         ' The whole log text of the controller is copied into the debug window each time.
-        fmLivingDebug.TextBox1.Text = ControllerManager.LogForm.txtLog.Text
+        fmLivingDebug.TextBox1.Text = controlMgr.LogForm.txtLog.Text
         fmLivingDebug.TextBox1.ScrollToCaret()
     End Sub
 
-    ''' <summary>Shows the controller log window that txtTextChanged keeps filled, above this form.</summary>
+    ''' <summary>Shows the controller log window that ControllerLog_TextChanged keeps filled, above this form.</summary>
     Private Sub btnLog_Click(sender As Object, e As EventArgs) Handles btnLog.Click
         fmLivingDebug.Owner = Me
         fmLivingDebug.Show()
@@ -464,7 +461,7 @@ Partial Public Class fmModuleManager
             writeCSV(dgSerialDevice, "c:\braranix_serialdevice_list.csv")
             System.Diagnostics.Process.Start("c:\braranix_serialdevice_list.csv")
         Catch ex As Exception
-            CustomMessageBox.cMessagebox.Show(ex.Message, My.Application.Info.Title.ToString, CType(0, CustomMessageBox.cMessagebox.MessageBoxButtons), System.Windows.Forms.MessageBoxIcon.Information, "", "")
+            CustomMessageBox.cMessagebox.Show(ex.Message, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, "", "")
         End Try
     End Sub
 
@@ -498,11 +495,11 @@ Partial Public Class fmModuleManager
                 Continue For
             End If
 
-            If IsNothing(CType(ZWaveAllControllerManagers(i).DocumentModel.Controller, Zensys.ZWave.Devices.IDevice).HomeId) Then
+            If IsNothing(ZWaveAllControllerManagers(i).DocumentModel.Controller.HomeId) Then
                 Continue For
             End If
 
-            Dim controllerHomeID As String = ByteArrayToHexStr(CType(ZWaveAllControllerManagers(i).DocumentModel.Controller, Zensys.ZWave.Devices.IDevice).HomeId)
+            Dim controllerHomeID As String = ByteArrayToHexStr(ZWaveAllControllerManagers(i).DocumentModel.Controller.HomeId)
             cboController.Items.Add(controllerHomeID)
             If controllerHomeID = defaultHomeID Then
                 selectedHomeID = cboController.Items.Count - 1
@@ -530,27 +527,27 @@ Partial Public Class fmModuleManager
         End If
 
         For i As Integer = 0 To ZWaveAllControllerManagers.Count - 1
-            Dim Controller As Zensys.PCController.Controllers.ControllerManager = ZWaveAllControllerManagers(i)
+            Dim manager As Zensys.PCController.Controllers.ControllerManager = ZWaveAllControllerManagers(i)
 
-            If IsNothing(Controller) Then
+            If IsNothing(manager) Then
                 Continue For
             End If
 
-            If IsNothing(Controller.DocumentModel) Then
+            If IsNothing(manager.DocumentModel) Then
                 Continue For
             End If
 
-            If IsNothing(Controller.DocumentModel.Controller) Then
+            If IsNothing(manager.DocumentModel.Controller) Then
                 Continue For
             End If
 
-            If IsNothing(CType(Controller.DocumentModel.Controller, Zensys.ZWave.Devices.IDevice).HomeId) Then
+            If IsNothing(manager.DocumentModel.Controller.HomeId) Then
                 Continue For
             End If
 
-            Dim controllerHomeID As String = ByteArrayToHexStr(CType(Controller.DocumentModel.Controller, Zensys.ZWave.Devices.IDevice).HomeId)
+            Dim controllerHomeID As String = ByteArrayToHexStr(manager.DocumentModel.Controller.HomeId)
             If controllerHomeID = homeid Then
-                Return Controller
+                Return manager
             End If
         Next
         Return Nothing
