@@ -1,5 +1,5 @@
 Public Class AskUpgrade
-    Private Sub AskAlarmDuration_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub AskUpgrade_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MyFormLanguage()
 
     End Sub

@@ -61,7 +61,7 @@ Public Class fmChangePW
         Me.DialogResult = DialogResult.Cancel
     End Sub
 
-    Private Sub fmZWaveFreqSel_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub fmChangePW_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.StartPosition = FormStartPosition.CenterScreen
     End Sub
 

@@ -110,7 +110,7 @@ Public Class fmLeftButtonEdit
     End Sub
 
 
-    Private Sub fmButtonEdit_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub fmLeftButtonEdit_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Label10_Click turns TopMost off for the input box, and each activation turns it back on.
         TopMost = True
         BringToFront()
@@ -121,7 +121,7 @@ Public Class fmLeftButtonEdit
     ''' If no button is selected, the layout is reloaded from IncSubClassPath and the dialog hides
     ''' without being filled.
     ''' </summary>
-    Private Sub fmButtonEdit_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub fmLeftButtonEdit_Load(sender As Object, e As EventArgs) Handles Me.Load
         If IsNothing(LeftlblAfterEdit) Then
             fmMain1.ListBox1.Items.Insert(0, "內部錯誤，重新載入")
             ReadInc2IncContent(IncSubClassPath)
@@ -825,11 +825,11 @@ Public Class fmLeftButtonEdit
     ''' Every close is cancelled, so this instance lives on and is reused. Each action ends with
     ''' DialogResult and Hide instead.
     ''' </summary>
-    Private Sub fmButtonEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub fmLeftButtonEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         e.Cancel = True
     End Sub
 
-    Private Sub fmButtonEdit_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+    Private Sub fmLeftButtonEdit_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         If Visible = True Then
         Else
         End If

@@ -36,7 +36,7 @@ Public Class fmSerialSet4In1Value_GY_39
     ''' This runs after InitializeComponent, so these ranges replace the designer ones (temperature
     ''' max 255 becomes 200, lux max 1000 becomes 2000, Pa decimals 2 become 0).
     ''' </summary>
-    Private Sub fmDelayfSel_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub fmSerialSet4In1Value_GY_39_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         nudHumidity.Minimum = 0
         nudHumidity.Maximum = 100
         nudTemperature.Minimum = -40

@@ -26,7 +26,7 @@ Public Class fmSerialSetCOValue_CJ_200B_CO
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
-    Private Sub fmDelayfSel_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub fmSerialSetCOValue_CJ_200B_CO_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Replaces the designer Maximum of 25500; the wrap-around below uses these bounds.
         nudCO.Minimum = 0
         nudCO.Maximum = 20000

@@ -32,7 +32,7 @@ Public Class fmSerialSetValue_DL_S24G_102_R24VD1
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
-    Private Sub fmDelayfSel_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub fmSerialSetValue_DL_S24G_102_R24VD1_Load(sender As Object, e As EventArgs) Handles Me.Load
     End Sub
 
     Private Sub Label2_MouseUp(sender As Object, e As MouseEventArgs)

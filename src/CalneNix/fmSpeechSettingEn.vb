@@ -63,7 +63,7 @@ Public Class fmSpeechSettingEn
 
     End Sub
 
-    Private Sub fmSpeechSetting_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub fmSpeechSettingEn_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ReadTTSSetting(MyLangSetting)
         txtCancel.Text = SR_Cancel
         txtMachineName.Text = SR_MachineName

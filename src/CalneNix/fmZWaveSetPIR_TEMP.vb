@@ -29,7 +29,7 @@ Public Class fmZWaveSetPIR_TEMP
         DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
-    Private Sub fmDelayfSel_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub fmZWaveSetPIR_TEMP_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         NumericUpDown1.DecimalPlaces = 0
         NumericUpDown1.Increment = 1
     End Sub
