@@ -19,12 +19,12 @@ Public Class AskAlarmDuration
 
             cb.UseVisualStyleBackColor = True
 
-            Dim bmd As DayOfWeek = CType(i, DayOfWeek)
+            Dim day As DayOfWeek = CType(i, DayOfWeek)
             ' Tag holds the DayOfWeek index as text, so a checkbox maps back to its character
             ' position in weekday.
             cb.Tag = i.ToString
             ' Day names follow the current UI culture, not MyLangSetting.
-            cb.Text = Globalization.CultureInfo.CurrentUICulture.DateTimeFormat.GetDayName(bmd)
+            cb.Text = Globalization.CultureInfo.CurrentUICulture.DateTimeFormat.GetDayName(day)
 
             Me.flowWeekdays.Controls.Add(cb)
 

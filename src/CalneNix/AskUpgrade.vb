@@ -12,8 +12,8 @@ Public Class AskUpgrade
         MaterialLabel1.Text = desc
     End Sub
 
-    Public Sub SetProductSN(ByVal desc As String)
-        MaterialSingleLineTextField1.Text = desc
+    Public Sub SetProductSN(ByVal sn As String)
+        MaterialSingleLineTextField1.Text = sn
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click

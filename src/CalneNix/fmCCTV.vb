@@ -113,7 +113,7 @@ Public Class fmCCTV
         AddHandler ComboUrl.GotFocus, AddressOf ComboUrl_GotFocus
         AddHandler ComboUrl.LostFocus, AddressOf ComboUrl_LostFocus
         ' Picking a saved address opens it at once.
-        AddHandler ComboUrl.SelectedIndexChanged, AddressOf Navigate1
+        AddHandler ComboUrl.SelectedIndexChanged, AddressOf ComboUrl_SelectedIndexChanged
         AddHandler ComboUrl.KeyDown, AddressOf ComboUrlKeyDown
         AddHandler EnterUrl.Click, AddressOf EnterUrl_Click
         AddHandler SaveUrlBtn.Click, AddressOf SaveUrlBtn_Click
@@ -207,7 +207,7 @@ Public Class fmCCTV
         Return Array.FindAll(IO.File.ReadAllLines(UrlPath, Encoding.UTF8), Function(u) u.Replace("http://", "").TrimEnd("/"c) <> chosen)
     End Function
 
-    Sub Navigate1(sender As Object, e As EventArgs)
+    Sub ComboUrl_SelectedIndexChanged(sender As Object, e As EventArgs)
         On Error Resume Next
         Navigate(ComboUrl.Text)
     End Sub

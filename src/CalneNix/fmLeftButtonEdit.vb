@@ -247,19 +247,19 @@ Public Class fmLeftButtonEdit
         If mResult = cMessagebox.DialogResult.Yes Then
 
             fmMain1.TimerPBar.Enabled = True
-            Dim lits As String() = System.IO.File.ReadAllLines(IncSubClassPath, System.Text.Encoding.UTF8)
+            Dim incLines As String() = System.IO.File.ReadAllLines(IncSubClassPath, System.Text.Encoding.UTF8)
             Dim slines As String() = System.IO.File.ReadAllLines(SubClass1Path, System.Text.Encoding.UTF8)
 
 
             ' Only lines with more than five comma fields are layout entries. Field 2 is the page
             ' name, and field 8 lists "$"-separated key=value items.
-            For i = 0 To lits.Length - 1
-                Dim arString() As String = Split(lits(i), ",")
+            For i = 0 To incLines.Length - 1
+                Dim arString() As String = Split(incLines(i), ",")
                 If arString.Length > 5 Then
 
                     If NowINCSubClass = arString(2) Then
                         Dim iDex As Integer = i
-                        Dim arString2() As String = Split(lits(i), ",")
+                        Dim arString2() As String = Split(incLines(i), ",")
 
                         Dim cstArr() As String = Split(arString2(8), "$")
 
@@ -282,15 +282,15 @@ Public Class fmLeftButtonEdit
 
                         ' The panel, button and caption are found by a Name equal to the page
                         ' name. Only the first match of each is taken off fmMain1 and disposed.
-                        For Each pnlCurPAnel As Panel In PagePanel
-                            If IsNothing(pnlCurPAnel) Then
+                        For Each pnlCurPanel As Panel In PagePanel
+                            If IsNothing(pnlCurPanel) Then
                                 Continue For
                             Else
-                                If pnlCurPAnel.Name = NowINCSubClass Then
-                                    pnlCurPAnel.Visible = False
-                                    fmMain1.Controls.Remove(pnlCurPAnel)
-                                    pnlCurPAnel.Dispose()
-                                    pnlCurPAnel = Nothing
+                                If pnlCurPanel.Name = NowINCSubClass Then
+                                    pnlCurPanel.Visible = False
+                                    fmMain1.Controls.Remove(pnlCurPanel)
+                                    pnlCurPanel.Dispose()
+                                    pnlCurPanel = Nothing
                                     Exit For
                                 End If
 
@@ -329,7 +329,7 @@ Public Class fmLeftButtonEdit
 
                         ' The line is blanked rather than removed, so indexes stay aligned while
                         ' the loop runs. The empty lines are collapsed after writing.
-                        lits(i) = ""
+                        incLines(i) = ""
                         Exit For
                     End If
 
@@ -339,7 +339,7 @@ Public Class fmLeftButtonEdit
 
             ' Both files are rewritten in full as UTF-8, SubClass1Path first.
             System.IO.File.WriteAllLines(SubClass1Path, slines, System.Text.Encoding.UTF8)
-            System.IO.File.WriteAllLines(IncSubClassPath, lits, System.Text.Encoding.UTF8)
+            System.IO.File.WriteAllLines(IncSubClassPath, incLines, System.Text.Encoding.UTF8)
             myStr2 = System.IO.File.ReadAllText(IncSubClassPath, System.Text.Encoding.UTF8)
             ' Each CRLF CRLF pair is collapsed into one CRLF, dropping the blank line left by a
             ' removed entry. For example, "A\r\n\r\nB" becomes "A\r\nB".
@@ -774,18 +774,18 @@ Public Class fmLeftButtonEdit
                             End If
                         Next
 
-                        For idkkl As Integer = 0 To IncContent.Length - 1
-                            If IsNothing(IncContent(idkkl)) Then
+                        For pageIndex As Integer = 0 To IncContent.Length - 1
+                            If IsNothing(IncContent(pageIndex)) Then
                             Else
-                                If IncContent(idkkl).cName = NowINCSubClass Then
+                                If IncContent(pageIndex).cName = NowINCSubClass Then
                                     ' IncContent takes the stored values, already divided by frmRatio,
                                     ' not the on-screen pixels.
-                                    IncContent(idkkl).cName = TitleLabel.Text
-                                    IncContent(idkkl).bkImage = arString(9)
-                                    IncContent(idkkl).cHeight = arString(6)
-                                    IncContent(idkkl).cLeft = arString(3)
-                                    IncContent(idkkl).cTop = arString(4)
-                                    IncContent(idkkl).cWidth = arString(5)
+                                    IncContent(pageIndex).cName = TitleLabel.Text
+                                    IncContent(pageIndex).bkImage = arString(9)
+                                    IncContent(pageIndex).cHeight = arString(6)
+                                    IncContent(pageIndex).cLeft = arString(3)
+                                    IncContent(pageIndex).cTop = arString(4)
+                                    IncContent(pageIndex).cWidth = arString(5)
                                     Exit For
                                 End If
                             End If

@@ -382,11 +382,11 @@ Public Class fmLogin
                 ZWaveAllControllerManagers.Add(ZWaveMainControllerManager)
                 ZWaveMainControllerManager.boolZWaveRetry = 2
 
-                Dim tt1 As Short = 4
+                Dim controllerCount As Short = 4
 
-                tt1 = 6
+                controllerCount = 6
 
-                For i As Integer = 1 To tt1 - 1
+                For i As Integer = 1 To controllerCount - 1
                     Dim temp As New Zensys.PCController.Controllers.ControllerManager
                     temp.boolZWaveRetry = 2
                     ZWaveAllControllerManagers.Add(temp)
