@@ -285,7 +285,7 @@ Public Class fmButtonEdit
         If answer <> DialogResult.OK Then Exit Sub
         Dim title As String = fmInputbox.txtResult.Text.Trim
         If TitleError(title) <> "" Then
-            cMessagebox.Show(TitleError(title), My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", ClickSound)
+            cMessagebox.Show(TitleError(title), My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", ClickSound)
             Exit Sub
         End If
         EditLabel.Text = title
@@ -538,7 +538,7 @@ Public Class fmButtonEdit
         Dim item As String = g.SN & "=" & IconPath & "=" & row(1) & "=" & row(2) & "=" & row(3) & "=" & row(4)
         If lines.Any(Function(l) Not IsNothing(l.Value) AndAlso l.Value.Any(Function(v) v.Contains(Separator(l.Key)) Or v.Contains(vbLf))) Or row.Any(Function(v) v.Contains(",")) Or
            IconPath.IndexOfAny(",$=".ToCharArray) >= 0 Or {txtZValue1, txtZDesc1, txtZValue2, txtZDesc2, txtZValue3, txtZDesc3}.Any(Function(t) t.Text.Contains("#")) Then
-            cMessagebox.Show(Lan_rStr13, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", ClickSound)
+            cMessagebox.Show(Lan_rStr13, My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", ClickSound)
             Return False
         End If
         WriteButtonLine(SubClass1Path, g.SN, row)
@@ -570,7 +570,7 @@ Public Class fmButtonEdit
     End Sub
 
     Private Sub btnButtonDelete_Click(sender As Object, e As EventArgs) Handles btnButtonDelete.Click
-        If cMessagebox.Show(Lan_rStr15, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk, "", ClickSound) = cMessagebox.DialogResult.Yes Then DeleteButton()
+        If cMessagebox.Show(Lan_rStr15, My.Application.Info.Title, cMessagebox.MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk, "", ClickSound) = cMessagebox.DialogResult.Yes Then DeleteButton()
     End Sub
 
     ''' <summary>

@@ -48,12 +48,12 @@ Public Class fmChangePW
         ' the new one. A blank or whitespace-only new password fails. On failure DialogResult
         ' stays unset, so the dialog remains open.
         If txtOldPW.Text = _AdvPW And txtNewPW.Text = txtConfirmPW.Text And txtConfirmPW.Text.Trim <> "" Then
-            Dim Result = CustomMessageBox.cMessagebox.Show("Succeed", My.Application.Info.Title.ToString(), CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", "")
+            CustomMessageBox.cMessagebox.Show("Succeed", My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", "")
             ' Returned untrimmed, so " 12" keeps its leading space.
             _NewPW = txtConfirmPW.Text
             Me.DialogResult = DialogResult.OK
         Else
-            Dim Result = CustomMessageBox.cMessagebox.Show("Failed", My.Application.Info.Title.ToString(), CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Error, "", "")
+            CustomMessageBox.cMessagebox.Show("Failed", My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Error, "", "")
         End If
     End Sub
 

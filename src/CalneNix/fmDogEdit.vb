@@ -64,7 +64,7 @@ Public Class fmDogEdit
             If System.IO.File.Exists(DogApPath) Then
                 Process.Start(DogApPath)
             Else
-                cMessagebox.Show(Lan_rStr59, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", ClickSound)
+                cMessagebox.Show(Lan_rStr59, My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", ClickSound)
             End If
         End If
         DialogResult = DialogResult.OK

@@ -234,7 +234,7 @@ Public Class fmLeftButtonEdit
 
         ' A count of 1 means this is the last live button, and nothing is changed.
         If cnt = 1 Then
-            Dim Result As cMessagebox.DialogResult = cMessagebox.Show("You can't delete the last one", My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.OK,
+            cMessagebox.Show("You can't delete the last one", My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK,
                                     System.Windows.Forms.MessageBoxIcon.Information, "", ClickSound)
             Exit Sub
         End If
@@ -243,7 +243,7 @@ Public Class fmLeftButtonEdit
         Dim myStr2 As String
         Dim myInt As Integer
 
-        mResult = CustomMessageBox.cMessagebox.Show(Lan_rStr22, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Asterisk, "", ClickSound)
+        mResult = CustomMessageBox.cMessagebox.Show(Lan_rStr22, My.Application.Info.Title, cMessagebox.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Asterisk, "", ClickSound)
         If mResult = cMessagebox.DialogResult.Yes Then
 
             fmMain1.TimerPBar.Enabled = True
@@ -522,11 +522,9 @@ Public Class fmLeftButtonEdit
             NewInputText = fmInputbox.txtResult.Text.Trim
         End If
 
-        Dim iResult As cMessagebox.DialogResult
-
         ' A cancelled input box leaves NewInputText empty and also takes this branch.
         If NewInputText.Trim() = "" Then
-            iResult = CustomMessageBox.cMessagebox.Show(Lan_rStr23, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.OK,
+            CustomMessageBox.cMessagebox.Show(Lan_rStr23, My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK,
                 System.Windows.Forms.MessageBoxIcon.Information, "", ClickSound)
 
             Exit Sub
@@ -534,7 +532,7 @@ Public Class fmLeftButtonEdit
 
         ' A non-zero result from fmMain1.StrCheckChr rejects the title.
         If fmMain1.StrCheckChr(NewInputText) <> 0 Then
-            iResult = CustomMessageBox.cMessagebox.Show(Lan_rStr13, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.OK,
+            CustomMessageBox.cMessagebox.Show(Lan_rStr13, My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK,
                 System.Windows.Forms.MessageBoxIcon.Information, "", ClickSound)
 
             Exit Sub
@@ -733,7 +731,7 @@ Public Class fmLeftButtonEdit
 
                         End If
 
-                        curStr = arString(2).ToString
+                        curStr = arString(2)
 
                         ' The fields are rejoined with a leading comma, which Remove(0, 1) drops:
                         ' fields A, B, C give ",A,B,C" and then "A,B,C".

@@ -329,7 +329,7 @@ Public Class fmLogin
             Else
                 LPbar.Visible = False
                 LPbar.Value = 0
-                Dim answer = cMessagebox.Show(Lan_rStr1, My.Application.Info.Title.ToString, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Error, "", "")
+                cMessagebox.Show(Lan_rStr1, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Error, "", "")
                 txtPW.Text = ""
                 Exit Sub
 

@@ -10,8 +10,7 @@ Public Class fmPushNotiHistory
         Call MyFormLanguage()
     End Sub
     Private Sub LoadData()
-        Dim dt As New DataTable
-        dt = webDB.GetPushLog7Days
+        Dim dt As DataTable = webDB.GetPushLog7Days
 
         dt.Columns.Add("SN", Type.GetType("System.Int32"))
         For i = 0 To dt.Rows.Count - 1
@@ -52,7 +51,7 @@ Public Class fmPushNotiHistory
 
     Private Sub btnClearPushLog_Click(sender As Object, e As EventArgs) Handles btnClearPushLog.Click
         Dim mbres As cMessagebox.DialogResult
-        mbres = cMessagebox.Show(Lan_rStr2016011_003, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.YesNo, MessageBoxIcon.Information, "", ClickSound)
+        mbres = cMessagebox.Show(Lan_rStr2016011_003, My.Application.Info.Title, cMessagebox.MessageBoxButtons.YesNo, MessageBoxIcon.Information, "", ClickSound)
 
         If mbres = cMessagebox.DialogResult.No Then Exit Sub
 
@@ -64,7 +63,7 @@ Public Class fmPushNotiHistory
 
     Private Sub btnClearAllUser_Click(sender As Object, e As EventArgs) Handles tsBtnRemoveAllUserNoti.Click
         Dim mbres As cMessagebox.DialogResult
-        mbres = cMessagebox.Show(Lan_rStr2016011_004, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.YesNo, MessageBoxIcon.Information, "", ClickSound)
+        mbres = cMessagebox.Show(Lan_rStr2016011_004, My.Application.Info.Title, cMessagebox.MessageBoxButtons.YesNo, MessageBoxIcon.Information, "", ClickSound)
 
         If mbres = cMessagebox.DialogResult.No Then Exit Sub
 

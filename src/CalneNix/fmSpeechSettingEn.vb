@@ -78,7 +78,7 @@ Public Class fmSpeechSettingEn
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\" & VendorName & "\Setting", "SR_Timeout", SR_Timeout.ToString, Microsoft.Win32.RegistryValueKind.String)
         End If
         lblTimeout.Text = SR_Timeout
-        TrackBar1.Value = Int32.Parse(SR_Timeout)
+        TrackBar1.Value = SR_Timeout
 
     End Sub
 

@@ -140,7 +140,7 @@ Public Class frmSch
         ' Reloads Schedule from the file just written so the in-memory list matches what was
         ' saved.
         ReadSchTAB2Schedule()
-        Dim mypre = CustomMessageBox.cMessagebox.Show(Lan_rStr28, My.Application.Info.Title.ToString, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Asterisk, "", "")
+        CustomMessageBox.cMessagebox.Show(Lan_rStr28, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Asterisk, "", "")
 
     End Sub
 
