@@ -638,7 +638,7 @@ Public Class fmLeftButtonEdit
                             If lblSubClass1(i) Is Nothing Then
                             ElseIf lblSubClass1(i).Name = fmMain1.NowSubClass Then
                                 lblSubClass1(i).Top = Val(sender.text)
-                                lblSubClassText(i).Top = lblSubClass1(i).Top + lblSubClass1(i).Height + 1 * frmRatio * 1
+                                lblSubClassText(i).Top = lblSubClass1(i).Top + lblSubClass1(i).Height + 1 * frmRatio
                                 sender.enabled = True
                                 sender.focus()
                                 Exit Sub
@@ -866,7 +866,7 @@ Public Class fmLeftButtonEdit
                 LeftlblAfterEdit.Left += 1
             End If
 
-            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
             LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
 
@@ -904,7 +904,7 @@ Public Class fmLeftButtonEdit
                 LeftlblAfterEdit.Left -= 1
             End If
 
-            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
             LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
 
@@ -938,7 +938,7 @@ Public Class fmLeftButtonEdit
                 LeftlblAfterEdit.Top += 1
             End If
 
-            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
             LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
 
@@ -972,7 +972,7 @@ Public Class fmLeftButtonEdit
                 LeftlblAfterEdit.Top -= 1
             End If
 
-            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
             LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
 
@@ -1016,7 +1016,7 @@ Public Class fmLeftButtonEdit
             End If
 
 
-            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
             LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
 
@@ -1051,7 +1051,7 @@ Public Class fmLeftButtonEdit
                 LeftlblAfterEdit.Width -= 1
             End If
 
-            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
             LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
 
@@ -1087,7 +1087,7 @@ Public Class fmLeftButtonEdit
                 LeftlblAfterEdit.Height += 1
             End If
 
-            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
             LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
 
@@ -1124,7 +1124,7 @@ Public Class fmLeftButtonEdit
             End If
 
 
-            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
             LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
 
@@ -1154,7 +1154,7 @@ Public Class fmLeftButtonEdit
             LeftlblAfterEdit.Height = Val(sender.text)
         End If
         ' The caption is kept 1 * frmRatio pixels below the button and centred under it.
-        LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+        LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
         LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
     End Sub
