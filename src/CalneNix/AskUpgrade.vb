@@ -1,5 +1,5 @@
 Public Class AskUpgrade
-    Private Sub AskAlarmDuration_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub AskUpgrade_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MyFormLanguage()
 
     End Sub
@@ -12,8 +12,8 @@ Public Class AskUpgrade
         MaterialLabel1.Text = desc
     End Sub
 
-    Public Sub SetProductSN(ByVal desc As String)
-        MaterialSingleLineTextField1.Text = desc
+    Public Sub SetProductSN(ByVal sn As String)
+        MaterialSingleLineTextField1.Text = sn
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click

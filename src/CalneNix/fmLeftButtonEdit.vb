@@ -110,7 +110,7 @@ Public Class fmLeftButtonEdit
     End Sub
 
 
-    Private Sub fmButtonEdit_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub fmLeftButtonEdit_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Label10_Click turns TopMost off for the input box, and each activation turns it back on.
         TopMost = True
         BringToFront()
@@ -121,7 +121,7 @@ Public Class fmLeftButtonEdit
     ''' If no button is selected, the layout is reloaded from IncSubClassPath and the dialog hides
     ''' without being filled.
     ''' </summary>
-    Private Sub fmButtonEdit_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub fmLeftButtonEdit_Load(sender As Object, e As EventArgs) Handles Me.Load
         If IsNothing(LeftlblAfterEdit) Then
             fmMain1.ListBox1.Items.Insert(0, "內部錯誤，重新載入")
             ReadInc2IncContent(IncSubClassPath)
@@ -234,7 +234,7 @@ Public Class fmLeftButtonEdit
 
         ' A count of 1 means this is the last live button, and nothing is changed.
         If cnt = 1 Then
-            Dim Result As cMessagebox.DialogResult = cMessagebox.Show("You can't delete the last one", My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.OK,
+            cMessagebox.Show("You can't delete the last one", My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK,
                                     System.Windows.Forms.MessageBoxIcon.Information, "", ClickSound)
             Exit Sub
         End If
@@ -243,23 +243,23 @@ Public Class fmLeftButtonEdit
         Dim myStr2 As String
         Dim myInt As Integer
 
-        mResult = CustomMessageBox.cMessagebox.Show(Lan_rStr22, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Asterisk, "", ClickSound)
+        mResult = CustomMessageBox.cMessagebox.Show(Lan_rStr22, My.Application.Info.Title, cMessagebox.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Asterisk, "", ClickSound)
         If mResult = cMessagebox.DialogResult.Yes Then
 
             fmMain1.TimerPBar.Enabled = True
-            Dim lits As String() = System.IO.File.ReadAllLines(IncSubClassPath, System.Text.Encoding.UTF8)
+            Dim incLines As String() = System.IO.File.ReadAllLines(IncSubClassPath, System.Text.Encoding.UTF8)
             Dim slines As String() = System.IO.File.ReadAllLines(SubClass1Path, System.Text.Encoding.UTF8)
 
 
             ' Only lines with more than five comma fields are layout entries. Field 2 is the page
             ' name, and field 8 lists "$"-separated key=value items.
-            For i = 0 To lits.Length - 1
-                Dim arString() As String = Split(lits(i), ",")
+            For i = 0 To incLines.Length - 1
+                Dim arString() As String = Split(incLines(i), ",")
                 If arString.Length > 5 Then
 
                     If NowINCSubClass = arString(2) Then
                         Dim iDex As Integer = i
-                        Dim arString2() As String = Split(lits(i), ",")
+                        Dim arString2() As String = Split(incLines(i), ",")
 
                         Dim cstArr() As String = Split(arString2(8), "$")
 
@@ -282,15 +282,15 @@ Public Class fmLeftButtonEdit
 
                         ' The panel, button and caption are found by a Name equal to the page
                         ' name. Only the first match of each is taken off fmMain1 and disposed.
-                        For Each pnlCurPAnel As Panel In PagePanel
-                            If IsNothing(pnlCurPAnel) Then
+                        For Each pnlCurPanel As Panel In PagePanel
+                            If IsNothing(pnlCurPanel) Then
                                 Continue For
                             Else
-                                If pnlCurPAnel.Name = NowINCSubClass Then
-                                    pnlCurPAnel.Visible = False
-                                    fmMain1.Controls.Remove(pnlCurPAnel)
-                                    pnlCurPAnel.Dispose()
-                                    pnlCurPAnel = Nothing
+                                If pnlCurPanel.Name = NowINCSubClass Then
+                                    pnlCurPanel.Visible = False
+                                    fmMain1.Controls.Remove(pnlCurPanel)
+                                    pnlCurPanel.Dispose()
+                                    pnlCurPanel = Nothing
                                     Exit For
                                 End If
 
@@ -329,7 +329,7 @@ Public Class fmLeftButtonEdit
 
                         ' The line is blanked rather than removed, so indexes stay aligned while
                         ' the loop runs. The empty lines are collapsed after writing.
-                        lits(i) = ""
+                        incLines(i) = ""
                         Exit For
                     End If
 
@@ -339,7 +339,7 @@ Public Class fmLeftButtonEdit
 
             ' Both files are rewritten in full as UTF-8, SubClass1Path first.
             System.IO.File.WriteAllLines(SubClass1Path, slines, System.Text.Encoding.UTF8)
-            System.IO.File.WriteAllLines(IncSubClassPath, lits, System.Text.Encoding.UTF8)
+            System.IO.File.WriteAllLines(IncSubClassPath, incLines, System.Text.Encoding.UTF8)
             myStr2 = System.IO.File.ReadAllText(IncSubClassPath, System.Text.Encoding.UTF8)
             ' Each CRLF CRLF pair is collapsed into one CRLF, dropping the blank line left by a
             ' removed entry. For example, "A\r\n\r\nB" becomes "A\r\nB".
@@ -522,11 +522,9 @@ Public Class fmLeftButtonEdit
             NewInputText = fmInputbox.txtResult.Text.Trim
         End If
 
-        Dim iResult As cMessagebox.DialogResult
-
         ' A cancelled input box leaves NewInputText empty and also takes this branch.
         If NewInputText.Trim() = "" Then
-            iResult = CustomMessageBox.cMessagebox.Show(Lan_rStr23, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.OK,
+            CustomMessageBox.cMessagebox.Show(Lan_rStr23, My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK,
                 System.Windows.Forms.MessageBoxIcon.Information, "", ClickSound)
 
             Exit Sub
@@ -534,7 +532,7 @@ Public Class fmLeftButtonEdit
 
         ' A non-zero result from fmMain1.StrCheckChr rejects the title.
         If fmMain1.StrCheckChr(NewInputText) <> 0 Then
-            iResult = CustomMessageBox.cMessagebox.Show(Lan_rStr13, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.OK,
+            CustomMessageBox.cMessagebox.Show(Lan_rStr13, My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK,
                 System.Windows.Forms.MessageBoxIcon.Information, "", ClickSound)
 
             Exit Sub
@@ -640,7 +638,7 @@ Public Class fmLeftButtonEdit
                             If lblSubClass1(i) Is Nothing Then
                             ElseIf lblSubClass1(i).Name = fmMain1.NowSubClass Then
                                 lblSubClass1(i).Top = Val(sender.text)
-                                lblSubClassText(i).Top = lblSubClass1(i).Top + lblSubClass1(i).Height + 1 * frmRatio * 1
+                                lblSubClassText(i).Top = lblSubClass1(i).Top + lblSubClass1(i).Height + 1 * frmRatio
                                 sender.enabled = True
                                 sender.focus()
                                 Exit Sub
@@ -733,7 +731,7 @@ Public Class fmLeftButtonEdit
 
                         End If
 
-                        curStr = arString(2).ToString
+                        curStr = arString(2)
 
                         ' The fields are rejoined with a leading comma, which Remove(0, 1) drops:
                         ' fields A, B, C give ",A,B,C" and then "A,B,C".
@@ -774,18 +772,18 @@ Public Class fmLeftButtonEdit
                             End If
                         Next
 
-                        For idkkl As Integer = 0 To IncContent.Length - 1
-                            If IsNothing(IncContent(idkkl)) Then
+                        For pageIndex As Integer = 0 To IncContent.Length - 1
+                            If IsNothing(IncContent(pageIndex)) Then
                             Else
-                                If IncContent(idkkl).cName = NowINCSubClass Then
+                                If IncContent(pageIndex).cName = NowINCSubClass Then
                                     ' IncContent takes the stored values, already divided by frmRatio,
                                     ' not the on-screen pixels.
-                                    IncContent(idkkl).cName = TitleLabel.Text
-                                    IncContent(idkkl).bkImage = arString(9)
-                                    IncContent(idkkl).cHeight = arString(6)
-                                    IncContent(idkkl).cLeft = arString(3)
-                                    IncContent(idkkl).cTop = arString(4)
-                                    IncContent(idkkl).cWidth = arString(5)
+                                    IncContent(pageIndex).cName = TitleLabel.Text
+                                    IncContent(pageIndex).bkImage = arString(9)
+                                    IncContent(pageIndex).cHeight = arString(6)
+                                    IncContent(pageIndex).cLeft = arString(3)
+                                    IncContent(pageIndex).cTop = arString(4)
+                                    IncContent(pageIndex).cWidth = arString(5)
                                     Exit For
                                 End If
                             End If
@@ -825,11 +823,11 @@ Public Class fmLeftButtonEdit
     ''' Every close is cancelled, so this instance lives on and is reused. Each action ends with
     ''' DialogResult and Hide instead.
     ''' </summary>
-    Private Sub fmButtonEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub fmLeftButtonEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         e.Cancel = True
     End Sub
 
-    Private Sub fmButtonEdit_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+    Private Sub fmLeftButtonEdit_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         If Visible = True Then
         Else
         End If
@@ -868,7 +866,7 @@ Public Class fmLeftButtonEdit
                 LeftlblAfterEdit.Left += 1
             End If
 
-            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
             LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
 
@@ -906,7 +904,7 @@ Public Class fmLeftButtonEdit
                 LeftlblAfterEdit.Left -= 1
             End If
 
-            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
             LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
 
@@ -940,7 +938,7 @@ Public Class fmLeftButtonEdit
                 LeftlblAfterEdit.Top += 1
             End If
 
-            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
             LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
 
@@ -974,7 +972,7 @@ Public Class fmLeftButtonEdit
                 LeftlblAfterEdit.Top -= 1
             End If
 
-            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
             LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
 
@@ -1018,7 +1016,7 @@ Public Class fmLeftButtonEdit
             End If
 
 
-            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
             LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
 
@@ -1053,7 +1051,7 @@ Public Class fmLeftButtonEdit
                 LeftlblAfterEdit.Width -= 1
             End If
 
-            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
             LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
 
@@ -1089,7 +1087,7 @@ Public Class fmLeftButtonEdit
                 LeftlblAfterEdit.Height += 1
             End If
 
-            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
             LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
 
@@ -1126,7 +1124,7 @@ Public Class fmLeftButtonEdit
             End If
 
 
-            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+            LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
             LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
 
@@ -1156,7 +1154,7 @@ Public Class fmLeftButtonEdit
             LeftlblAfterEdit.Height = Val(sender.text)
         End If
         ' The caption is kept 1 * frmRatio pixels below the button and centred under it.
-        LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio * 1
+        LeftlblAfterEditText.Top = LeftlblAfterEdit.Top + LeftlblAfterEdit.Height + 1 * frmRatio
 
         LeftlblAfterEditText.Left = LeftlblAfterEdit.Left + (LeftlblAfterEdit.Width - LeftlblAfterEditText.Width) / 2
     End Sub

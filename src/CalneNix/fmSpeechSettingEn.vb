@@ -63,7 +63,7 @@ Public Class fmSpeechSettingEn
 
     End Sub
 
-    Private Sub fmSpeechSetting_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub fmSpeechSettingEn_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ReadTTSSetting(MyLangSetting)
         txtCancel.Text = SR_Cancel
         txtMachineName.Text = SR_MachineName
@@ -78,7 +78,7 @@ Public Class fmSpeechSettingEn
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\" & VendorName & "\Setting", "SR_Timeout", SR_Timeout.ToString, Microsoft.Win32.RegistryValueKind.String)
         End If
         lblTimeout.Text = SR_Timeout
-        TrackBar1.Value = Int32.Parse(SR_Timeout)
+        TrackBar1.Value = SR_Timeout
 
     End Sub
 
