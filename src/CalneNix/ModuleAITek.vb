@@ -5,7 +5,7 @@ Module ModuleAITek
     Public AITekWaveFolder As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles & "\BraraNix\" & VendorName & "\aitek"
     Public AITekWaveExe As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonProgramFiles) & "\BraraNix\" & VendorName & "\aitek\awaken.exe"
 
-    Public CmdWater As New System.IO.FileSystemWatcher
+    Public CmdWatcher As New System.IO.FileSystemWatcher
     Private lastWrite As DateTime = DateTime.MinValue
     Dim vol = BraraNix.VolumeControl.SystemVolume.GetMasterVolume
 
@@ -15,17 +15,17 @@ Module ModuleAITek
     ''' </summary>
     Public Sub RunAiWake()
         Try
-            CmdWater.Dispose()
-            CmdWater = Nothing
-            CmdWater = New FileSystemWatcher
-            With CmdWater
+            CmdWatcher.Dispose()
+            CmdWatcher = Nothing
+            CmdWatcher = New FileSystemWatcher
+            With CmdWatcher
                 .Path = AITekWaveFolder.Replace("\", IO.Path.DirectorySeparatorChar)
                 .NotifyFilter = (NotifyFilters.LastWrite)
                 .Filter = "cmd.log"
                 .IncludeSubdirectories = False
                 .EnableRaisingEvents = True
             End With
-            AddHandler CmdWater.Changed, AddressOf CmdWater_Changed
+            AddHandler CmdWatcher.Changed, AddressOf CmdWatcher_Changed
             ' Existing awaken processes are stopped first so only one recognizer writes cmd.log; a
             ' process that cannot be killed is skipped.
             Dim running_procs As Process() = Process.GetProcessesByName("awaken")
@@ -54,7 +54,7 @@ Module ModuleAITek
 
     ' One event at a time (Mono raises them on several threads at once), so repeats of a write are dropped below.
     <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)>
-    Public Sub CmdWater_Changed(sender As Object, e As System.IO.FileSystemEventArgs)
+    Public Sub CmdWatcher_Changed(sender As Object, e As System.IO.FileSystemEventArgs)
         ' A write can raise several Changed events and may still hold the file; up to ten attempts
         ' 100 ms apart (about one second) retry after read errors.
         For t As Integer = 1 To 10
@@ -65,11 +65,11 @@ Module ModuleAITek
                 Dim lastWriteTime = File.GetLastWriteTime(e.FullPath)
                 ' An event with an unchanged write time is a duplicate and is ignored.
                 If lastWriteTime <> lastWrite Then
-                    Dim ggg = File.ReadAllText(e.FullPath)
+                    Dim cmdText = File.ReadAllText(e.FullPath)
 
                     ' The whole file must equal the keyword exactly; any other text, even with a
                     ' trailing newline, is parsed as a command result.
-                    If ggg = "wakeup" Then
+                    If cmdText = "wakeup" Then
                         If MyLangSetting = "CHT" Or MyLangSetting = "CHS" Then
                             Speak("在", False)
                         Else
@@ -80,14 +80,14 @@ Module ModuleAITek
                         vol = BraraNix.VolumeControl.SystemVolume.GetMasterVolume()
                         Thread.Sleep(100)
                         BraraNix.VolumeControl.SystemVolume.SetMasterVolume(10)
-                    ElseIf ggg = "nothing" Then
+                    ElseIf cmdText = "nothing" Then
                         BraraNix.VolumeControl.SystemVolume.SetMasterVolume(vol)
                         If MyLangSetting = "CHT" Or MyLangSetting = "CHS" Then
                             Speak("請再說一次", False)
                         Else
                             Speak("Could you say that again?", False)
                         End If
-                    ElseIf ggg = "nothing2" Then
+                    ElseIf cmdText = "nothing2" Then
                         BraraNix.VolumeControl.SystemVolume.SetMasterVolume(vol)
                         If MyLangSetting = "CHT" Or MyLangSetting = "CHS" Then
                             Speak("再見", False)
@@ -95,7 +95,7 @@ Module ModuleAITek
                             Speak("Please call my name", False)
                         End If
                     Else
-                        Dim aAiTekResult As New BraraNix.NetworkController.AITek.AITEK_RESULT(ggg)
+                        Dim aAiTekResult As New BraraNix.NetworkController.AITek.AITEK_RESULT(cmdText)
                         If aAiTekResult.controlID <> "" Then
 
                             BraraNix.VolumeControl.SystemVolume.SetMasterVolume(vol)

@@ -50,7 +50,7 @@ Public Class VoiceTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         f.btnEnableSR.Checked = False
-        CmdWater.EnableRaisingEvents = False
+        CmdWatcher.EnableRaisingEvents = False
         For Each p In Process.GetProcesses()
             If File.Exists("/proc/" & p.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(dir) Then p.Kill()
         Next
