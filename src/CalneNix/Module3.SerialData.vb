@@ -347,12 +347,12 @@ Partial Module Module3
                         ' A trigger fires only when removing every occurrence of its code leaves
                         ' nothing. The read must therefore consist solely of one or more repeats
                         ' of the code, matched either in spaced hex or as text.
-                        str3 = str1.Replace(y.dj, "")
+                        str3 = str1.Replace(y.ComTriggerDataCmd, "")
                         If str3 = "" Then
                             bTriggerStatus = True
                         End If
 
-                        str3 = str2.Replace(y.dj, "")
+                        str3 = str2.Replace(y.ComTriggerDataCmd, "")
                         If str3 = "" Then
                             bTriggerStatus = True
                         End If

@@ -227,14 +227,14 @@ Partial Module Module3
                         ' In hex mode a leading "*" is removed. For example, "*A0 01" becomes "A0
                         ' 01".
                         If SubClass1Content(i).TriggerSendSignalIsHex = True And SubClass1Content(i).TriggerSendSignalCmd(j).StartsWith("*") = True Then
-                            ComTriggerData1.dj = SubClass1Content(i).TriggerSendSignalCmd(j).Substring(1, SubClass1Content(i).TriggerSendSignalCmd(j).Length - 1)
+                            ComTriggerData1.ComTriggerDataCmd = SubClass1Content(i).TriggerSendSignalCmd(j).Substring(1, SubClass1Content(i).TriggerSendSignalCmd(j).Length - 1)
                         ElseIf SubClass1Content(i).TriggerSendSignalIsHex = True Then
-                            ComTriggerData1.dj = SubClass1Content(i).TriggerSendSignalCmd(j)
+                            ComTriggerData1.ComTriggerDataCmd = SubClass1Content(i).TriggerSendSignalCmd(j)
                         Else
-                            ComTriggerData1.dj = SubClass1Content(i).TriggerSendSignalCmd(j)
+                            ComTriggerData1.ComTriggerDataCmd = SubClass1Content(i).TriggerSendSignalCmd(j)
                         End If
                         ComTriggerData1.IgnorePeriod = SubClass1Content(i).TriggerSendSignalNextTriggerPeriod(j)
-                        If ComTriggerData1.dj <> "" Then
+                        If ComTriggerData1.ComTriggerDataCmd <> "" Then
                             ComTriggerDic.Add(ComTriggerData1)
                         Else
                             Console.WriteLine("")

@@ -124,7 +124,7 @@ Partial Module Module3
     Public Class ComTriggerData
         Public ComTriggerDataComPort As String
         Public SubClassSn As Integer
-        Public dj As String
+        Public ComTriggerDataCmd As String
         Public ComTriggerDataDesc As String
         Public NextEnableTime As New DateTime
         Public IgnorePeriod As Integer
