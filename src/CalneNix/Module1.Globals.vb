@@ -62,10 +62,10 @@ Partial Module Module1
     Public Sub StartOsk()
         Dim windir = System.Environment.ExpandEnvironmentVariables("%windir%")
         Dim system32 = System.IO.Path.Combine(windir, "System32")
-        Dim servermanagercmd = System.IO.Path.Combine(system32, "osk.exe")
+        Dim oskPath = System.IO.Path.Combine(system32, "osk.exe")
         ' This first check runs with redirection still on, so under WOW64 it can report False even
         ' when the keyboard exists.
-        Dim isaccessible = System.IO.File.Exists(servermanagercmd)
+        Dim isaccessible = System.IO.File.Exists(oskPath)
         System.Diagnostics.Debug.WriteLine(
             "Is ServerManagerCmd.exe accessible:\t" + isaccessible.ToString())
 
@@ -79,8 +79,8 @@ Partial Module Module1
         ' Where redirection cannot be turned off (no WOW64, as on 32-bit Windows) System32 is already
         ' the native folder, and the keyboard is started from it as it is.
         If returnVal Then
-            isaccessible = System.IO.File.Exists(servermanagercmd)
-            System.Diagnostics.Process.Start(servermanagercmd)
+            isaccessible = System.IO.File.Exists(oskPath)
+            System.Diagnostics.Process.Start(oskPath)
 
             System.Diagnostics.Debug.WriteLine(
                 "Is ServerManagerCmd.exe accessible:\t" + isaccessible.ToString())
@@ -88,7 +88,7 @@ Partial Module Module1
             ' file access on this thread the usual view.
             rc = Wow64RevertWow64FsRedirection(oldValue)
         Else
-            System.Diagnostics.Process.Start(servermanagercmd)
+            System.Diagnostics.Process.Start(oskPath)
         End If
     End Sub
 

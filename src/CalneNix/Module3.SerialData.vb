@@ -19,13 +19,13 @@ Partial Module Module3
             Dim str2 As String = ByteArrayToStr(readbuff)
             Dim str3 As String = ""
 
-            Dim Subclass As SerialDevice
+            Dim Device As SerialDevice
             ' Devices are matched by port name, and the first match is used. A port with no device
             ' falls through to the trigger table.
-            Subclass = AllSerialDevice.Find(Function(K) K.PortName = sp.PortName)
+            Device = AllSerialDevice.Find(Function(K) K.PortName = sp.PortName)
 
 
-            If Subclass IsNot Nothing Then
+            If Device IsNot Nothing Then
 
                 Dim val As Double
                 Dim Temp As Double
@@ -37,7 +37,7 @@ Partial Module Module3
                 ' "And" does not short-circuit, so every index in the condition is read even when
                 ' the length test fails. A read shorter than 3 bytes therefore throws and is
                 ' dropped by the Catch.
-                If Subclass.SerialDeviceSensorType = SerialDeviceSensorType.GY_39_4In1 And readbuff.Length = 24 And readbuff(0) = &H5A And readbuff(1) = &H5A And readbuff(2) = &H15 Then
+                If Device.SerialDeviceSensorType = SerialDeviceSensorType.GY_39_4In1 And readbuff.Length = 24 And readbuff(0) = &H5A And readbuff(1) = &H5A And readbuff(2) = &H15 Then
                     Dim intTemp As Integer() = {0, 0, 0, 0}
                     intTemp(0) = readbuff(4)
                     intTemp(1) = readbuff(5)
@@ -52,7 +52,7 @@ Partial Module Module3
 
                 End If
 
-                If Subclass.SerialDeviceSensorType = SerialDeviceSensorType.GY_39_4In1 And readbuff.Length = 24 Then
+                If Device.SerialDeviceSensorType = SerialDeviceSensorType.GY_39_4In1 And readbuff.Length = 24 Then
                     ' A second frame begins at offset 9 of the same 24-byte read. Its header must
                     ' match too, or no label is updated.
                     If readbuff(9) = &H5A And readbuff(10) = &H5A And readbuff(11) = &H45 Then
@@ -87,7 +87,7 @@ Partial Module Module3
                         ' divided by 100.
                         Atm = TempInt2
 
-                        Dim lblFroms = Array.FindAll(SubClass1Content, Function(k) k.SerialDevice_Guid = Subclass.Guid)
+                        Dim lblFroms = Array.FindAll(SubClass1Content, Function(k) k.SerialDevice_Guid = Device.Guid)
 
                         For Each item In lblFroms
 
@@ -108,7 +108,7 @@ Partial Module Module3
 
 
                         Next
-                        fmMain1.BeginInvoke(Sub() ShowSensorStatus(Subclass, Temp & "," & Humi & "," & Lum & "," & Atm))
+                        fmMain1.BeginInvoke(Sub() ShowSensorStatus(Device, Temp & "," & Humi & "," & Lum & "," & Atm))
 
                     End If
 
@@ -116,7 +116,7 @@ Partial Module Module3
 
 
                 ' The frame must be exactly 17 bytes with this two-byte header.
-                If Subclass.SerialDeviceSensorType = SerialDeviceSensorType.SM400D2_7_In1 And readbuff.Length = 17 And readbuff(0) = &H3C And readbuff(1) = &H2 Then
+                If Device.SerialDeviceSensorType = SerialDeviceSensorType.SM400D2_7_In1 And readbuff.Length = 17 And readbuff(0) = &H3C And readbuff(1) = &H2 Then
 
                     Dim SensorValues = New Double(6) {}
 
@@ -157,7 +157,7 @@ Partial Module Module3
                     intTemp(1) = readbuff(11)
                     SensorValues(6) = intTemp(0) + intTemp(1)
 
-                    Dim lblFroms = Array.FindAll(SubClass1Content, Function(k) k.SerialDevice_Guid = Subclass.Guid)
+                    Dim lblFroms = Array.FindAll(SubClass1Content, Function(k) k.SerialDevice_Guid = Device.Guid)
 
                     For Each item In lblFroms
 
@@ -169,7 +169,7 @@ Partial Module Module3
                         ' decimal values from bytes 12 to 15, then the five 16-bit values.
                         lblSubClass1(y).Invoke(Sub() lblSubClass1(y).CustomNameAndValue = String.Join(",", SensorValues))
                     Next
-                    fmMain1.BeginInvoke(Sub() ShowSensorStatus(Subclass, String.Join(",", SensorValues)))
+                    fmMain1.BeginInvoke(Sub() ShowSensorStatus(Device, String.Join(",", SensorValues)))
                     Debug.WriteLine(Temp)
                     Debug.WriteLine(Lum)
                     Debug.WriteLine(Humi)
@@ -180,12 +180,12 @@ Partial Module Module3
 
                 ' The length must be a multiple of 6, but only the first 6-byte frame is decoded.
                 ' Several frames arriving in one read show only the first value.
-                If Subclass.SerialDeviceSensorType = SerialDeviceSensorType.CJ_200B_CO And readbuff.Length Mod 6 = 0 And readbuff(0) = &H2C Then
+                If Device.SerialDeviceSensorType = SerialDeviceSensorType.CJ_200B_CO And readbuff.Length Mod 6 = 0 And readbuff(0) = &H2C Then
 
                     ' Bytes 1 and 2 are big-endian. For example, 01 F4 gives 500.
                     Dim CoValue As Integer = readbuff(1) * 256 + readbuff(2)
 
-                    Dim lblFroms = Array.FindAll(SubClass1Content, Function(k) k.SerialDevice_Guid = Subclass.Guid)
+                    Dim lblFroms = Array.FindAll(SubClass1Content, Function(k) k.SerialDevice_Guid = Device.Guid)
 
                     For Each item In lblFroms
 
@@ -196,7 +196,7 @@ Partial Module Module3
                         lblSubClass1(y).Invoke(Sub() lblSubClass1(y).CustomNameAndValue = CoValue)
                         fmMain1.SerialSensorValues(item, "CO", CoValue)
                     Next
-                    fmMain1.BeginInvoke(Sub() ShowSensorStatus(Subclass, CoValue))
+                    fmMain1.BeginInvoke(Sub() ShowSensorStatus(Device, CoValue))
                     Debug.WriteLine(Temp)
                     Debug.WriteLine(Lum)
                     Debug.WriteLine(Humi)
@@ -206,7 +206,7 @@ Partial Module Module3
 
                 ' This branch has no length check. A read shorter than 9 bytes throws inside it
                 ' and is dropped by the Catch.
-                If Subclass.SerialDeviceSensorType = SerialDeviceSensorType.DL_S24G_102_R24VD1_Human_Detect And readbuff(0) = &H55 Then
+                If Device.SerialDeviceSensorType = SerialDeviceSensorType.DL_S24G_102_R24VD1_Human_Detect And readbuff(0) = &H55 Then
                     Dim hight As Integer = readbuff(3)
                     Dim d = New Byte(1) {}
                     d(0) = readbuff(4)
@@ -229,7 +229,7 @@ Partial Module Module3
                             '讀值出錯
                         End If
                         If HumanStatus <> -1 Then
-                            Dim lblFroms = Array.FindAll(SubClass1Content, Function(k) k.SerialDevice_Guid = Subclass.Guid)
+                            Dim lblFroms = Array.FindAll(SubClass1Content, Function(k) k.SerialDevice_Guid = Device.Guid)
 
                             For Each item In lblFroms
 
@@ -243,7 +243,7 @@ Partial Module Module3
                                 End If
 
                             Next
-                            fmMain1.BeginInvoke(Sub() ShowSensorStatus(Subclass, HumanStatus))
+                            fmMain1.BeginInvoke(Sub() ShowSensorStatus(Device, HumanStatus))
                         End If
 
                     End If
@@ -253,7 +253,7 @@ Partial Module Module3
                 ' This block tests the control type rather than the sensor type, and it checks no
                 ' header or length. Any read of at least 7 bytes from such a device is decoded,
                 ' provided byte 1 is 3.
-                If Subclass.SerialDeviceControlType = SerialDeviceControlType.HD4504M_Dimms Then
+                If Device.SerialDeviceControlType = SerialDeviceControlType.HD4504M_Dimms Then
 
                     Dim humanCount As Integer = readbuff(1)
                     Dim d = New Byte(3) {}
@@ -320,7 +320,7 @@ Partial Module Module3
                         Next
 
 
-                        Dim lblFroms = Array.FindAll(SubClass1Content, Function(k) k.SerialDevice_Guid = Subclass.Guid)
+                        Dim lblFroms = Array.FindAll(SubClass1Content, Function(k) k.SerialDevice_Guid = Device.Guid)
 
                         For Each item In lblFroms
 
@@ -333,7 +333,7 @@ Partial Module Module3
                             End If
 
                         Next
-                        fmMain1.BeginInvoke(Sub() ShowSensorStatus(Subclass, String.Join(",", DimmerLevels)))
+                        fmMain1.BeginInvoke(Sub() ShowSensorStatus(Device, String.Join(",", DimmerLevels)))
 
                     End If
                 End If

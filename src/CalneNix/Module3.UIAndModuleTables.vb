@@ -146,21 +146,21 @@ Partial Module Module3
             sSaverTAB = IO.File.ReadAllLines(SaverTabPath, System.Text.Encoding.UTF8)
             For ii = 0 To sSaverTAB.Length - 1
 
-                Dim RemoteTabData() As String = Split(sSaverTAB(ii), ",", -1, CompareMethod.Binary)
-                If RemoteTabData.Length > 1 Then
+                Dim SaverTabData() As String = Split(sSaverTAB(ii), ",", -1, CompareMethod.Binary)
+                If SaverTabData.Length > 1 Then
                     ' Only lines whose first and last comma-separated fields are "[" and "]" are
                     ' records, and all other lines are skipped. Fields 1 to 5 are read as SN,
                     ' DeviceID, DeviceName, DevicelogoPath and DeviceTip.
-                    If Trim(RemoteTabData(0)) = "[" And Trim(RemoteTabData(RemoteTabData.Length - 1)) = "]" And RemoteTabData.Length > 6 Then
+                    If Trim(SaverTabData(0)) = "[" And Trim(SaverTabData(SaverTabData.Length - 1)) = "]" And SaverTabData.Length > 6 Then
                         ' The array grows by one slot per record, so it ends with exactly xx
                         ' entries. If no line matches, the array is never resized and keeps
                         ' whatever it held before.
                         ReDim Preserve Saver(xx)
-                        Saver(xx).SN = Trim(RemoteTabData(1))
-                        Saver(xx).DeviceID = Trim(RemoteTabData(2))
-                        Saver(xx).DeviceName = Trim(RemoteTabData(3))
-                        Saver(xx).DevicelogoPath = Trim(RemoteTabData(4))
-                        Saver(xx).DeviceTip = Trim(RemoteTabData(5))
+                        Saver(xx).SN = Trim(SaverTabData(1))
+                        Saver(xx).DeviceID = Trim(SaverTabData(2))
+                        Saver(xx).DeviceName = Trim(SaverTabData(3))
+                        Saver(xx).DevicelogoPath = Trim(SaverTabData(4))
+                        Saver(xx).DeviceTip = Trim(SaverTabData(5))
                         xx += 1
                     End If
                 End If
@@ -207,22 +207,22 @@ Partial Module Module3
             sZWaveTAB = IO.File.ReadAllLines(ZWaveTabPath, System.Text.Encoding.UTF8)
             For ii = 0 To sZWaveTAB.Length - 1
 
-                Dim RemoteTabData() As String = Split(sZWaveTAB(ii), ",", -1, CompareMethod.Binary)
-                If RemoteTabData.Length > 1 Then
+                Dim ZWaveTabData() As String = Split(sZWaveTAB(ii), ",", -1, CompareMethod.Binary)
+                If ZWaveTabData.Length > 1 Then
                     ' Records use the same bracket framing as the remotes, but with an extra
                     ' DeviceType at field 4. That shifts the logo path to field 5 and the tip to
                     ' field 6, so a record needs at least 8 fields including the brackets.
-                    If Trim(RemoteTabData(0)) = "[" And Trim(RemoteTabData(RemoteTabData.Length - 1)) = "]" And RemoteTabData.Length > 7 Then
+                    If Trim(ZWaveTabData(0)) = "[" And Trim(ZWaveTabData(ZWaveTabData.Length - 1)) = "]" And ZWaveTabData.Length > 7 Then
                         ReDim Preserve ZWave(xx)
                         ZWave(xx) = New ZWaveContent
-                        ZWave(xx).SN = Trim(RemoteTabData(1))
-                        ZWave(xx).DeviceID = Trim(RemoteTabData(2))
-                        ZWave(xx).DeviceName = Trim(RemoteTabData(3))
+                        ZWave(xx).SN = Trim(ZWaveTabData(1))
+                        ZWave(xx).DeviceID = Trim(ZWaveTabData(2))
+                        ZWave(xx).DeviceName = Trim(ZWaveTabData(3))
                         ' DeviceType is the only field that ZWave records have and remote records
                         ' do not.
-                        ZWave(xx).DeviceType = Trim(RemoteTabData(4))
-                        ZWave(xx).DevicelogoPath = Trim(RemoteTabData(5))
-                        ZWave(xx).DeviceTip = Trim(RemoteTabData(6))
+                        ZWave(xx).DeviceType = Trim(ZWaveTabData(4))
+                        ZWave(xx).DevicelogoPath = Trim(ZWaveTabData(5))
+                        ZWave(xx).DeviceTip = Trim(ZWaveTabData(6))
                         xx += 1
                         yy = 0
                     End If
