@@ -565,9 +565,9 @@ Partial Module Module3
         Try
 
             If File.Exists(Path) Then
-                Dim intTX As String = System.IO.File.ReadAllText(Path, System.Text.Encoding.UTF8)
+                Dim incText As String = System.IO.File.ReadAllText(Path, System.Text.Encoding.UTF8)
                 ' Collapses doubled line breaks and rewrites the file before it is read.
-                System.IO.File.WriteAllText(Path, intTX.Replace(vbCrLf & vbCrLf, vbCrLf), System.Text.Encoding.UTF8)
+                System.IO.File.WriteAllText(Path, incText.Replace(vbCrLf & vbCrLf, vbCrLf), System.Text.Encoding.UTF8)
             End If
 
             Dim Counter As UInt32 = 0

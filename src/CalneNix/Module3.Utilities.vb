@@ -489,12 +489,12 @@ A1:
 
         AllSerialDevice.Clear()
         If System.IO.File.Exists(SerialDevicePath) Then
-            Dim sSerilaDevice() As String = System.IO.File.ReadAllLines(SerialDevicePath, System.Text.Encoding.UTF8)
-            For i As Integer = 0 To sSerilaDevice.Length - 1
+            Dim sSerialDevice() As String = System.IO.File.ReadAllLines(SerialDevicePath, System.Text.Encoding.UTF8)
+            For i As Integer = 0 To sSerialDevice.Length - 1
                 Try
                     ' Fields are comma-separated and need at least eight per line; shorter lines
                     ' throw and are skipped. Field 1 is not read.
-                    Dim s() As String = Split(sSerilaDevice(i), ",")
+                    Dim s() As String = Split(sSerialDevice(i), ",")
                     Dim tempSerialDevice As New SerialDevice
                     tempSerialDevice.Name = s(0)
                     Try

@@ -69,28 +69,28 @@ Module ModuleNet
 
         Try
             Dim receivedMessage As String = System.Text.Encoding.UTF8.GetString(e.Message)
-            Dim specifictResponse As RokidAdapter.TMallResponse = Newtonsoft.Json.JsonConvert.DeserializeObject(Of
+            Dim specificResponse As RokidAdapter.TMallResponse = Newtonsoft.Json.JsonConvert.DeserializeObject(Of
                 RokidAdapter.TMallResponse)(receivedMessage)
             liveCenterLog.Info("MqttClient_MqttMsgPublishReceived" + receivedMessage)
 
-            Dim actionCommd As String = ""
+            Dim actionCommand As String = ""
             For i = 0 To SubClass1Content.Length - 1
-                If SubClass1Content(i).SN.ToString = specifictResponse.payload.deviceId.ToString Then
+                If SubClass1Content(i).SN.ToString = specificResponse.payload.deviceId.ToString Then
                     If SubClass1Content(i).IsUseTMall And SubClass1Content(i).TMallType = "scene" Then
                         fmMain1.GenShoot("", SubClass1Content(i).SN.ToString + "|" + SubClass1Content(i).cName)
-                    ElseIf SubClass1Content(i).IsUseTMall And specifictResponse.header.name = "TurnOn" And SubClass1Content(i).TMallType = "on" Then
+                    ElseIf SubClass1Content(i).IsUseTMall And specificResponse.header.name = "TurnOn" And SubClass1Content(i).TMallType = "on" Then
                         fmMain1.GenShoot("", SubClass1Content(i).SN.ToString + "|" + SubClass1Content(i).cName)
-                    ElseIf SubClass1Content(i).IsUseTMall And specifictResponse.header.name = "TurnOff" And SubClass1Content(i).TMallType = "off" Then
+                    ElseIf SubClass1Content(i).IsUseTMall And specificResponse.header.name = "TurnOff" And SubClass1Content(i).TMallType = "off" Then
                         fmMain1.GenShoot("", SubClass1Content(i).SN.ToString + "|" + SubClass1Content(i).cName)
                     Else
-                        actionCommd = SubClass1Content(i).cName
+                        actionCommand = SubClass1Content(i).cName
                     End If
                     Exit For
                 End If
             Next
 
 
-            If actionCommd <> "" Then
+            If actionCommand <> "" Then
             End If
         Catch ex As Exception
             liveCenterLog.Info(ex)
