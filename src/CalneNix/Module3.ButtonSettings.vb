@@ -18,7 +18,7 @@ Partial Module Module3
             ' disk.
             sSubClass1TAB = System.IO.File.ReadAllLines(Path, System.Text.Encoding.UTF8)
             If sSubClass1TAB.Length = 0 Then
-                Dim result As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr51, My.Application.Info.Title.ToString, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", "")
+                Dim result As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr51, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", "")
             End If
             For j As Integer = 0 To sSubClass1TAB.Length - 1
                 Dim tab2 As String() = Split(sSubClass1TAB(j), ",")

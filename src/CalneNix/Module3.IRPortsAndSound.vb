@@ -268,7 +268,7 @@ Partial Module Module3
             b_tryGetIRSaveDone = False
             If PortRes = "0" Then
                 fmMain1.UseSaver2.ForeColor = Color.Red
-                Dim dr As cMessagebox.DialogResult = cMessagebox.Show(Lan_rStr41, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Dim dr As cMessagebox.DialogResult = cMessagebox.Show(Lan_rStr41, My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Error)
                 fmMain1.btnSaverRecord2.Image = My.Resources.MyResource.baseline_toggle_off_black_36dp
             Else
                 fmMain1.UseSaver2.ForeColor = Color.White
@@ -299,7 +299,7 @@ Partial Module Module3
                             SaveFile.FileName = ""
                             Dim tmpStatus As String = CStr(dll_IRSaver.irsStatus)
                             Delay(100)
-                            Debug.Print("irsStatus = " & tmpStatus.ToString)
+                            Debug.Print("irsStatus = " & tmpStatus)
                             ' Status 2 means a code is ready to download, and status 1 means keep
                             ' polling. Any other value leaves the inner loop, and a new read is
                             ' started.
@@ -354,7 +354,7 @@ Partial Module Module3
         Catch ex As Exception
             debugAP(ex)
             fmMain1.UseSaver2.ForeColor = Color.Red
-            Dim dr As cMessagebox.DialogResult = cMessagebox.Show(Lan_rStr41, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Dim dr As cMessagebox.DialogResult = cMessagebox.Show(Lan_rStr41, My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             ' IsSaverStop is reset so the next call is not stopped at once.
             fmMain1.IsSaverStop = False

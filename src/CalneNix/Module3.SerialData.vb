@@ -370,7 +370,7 @@ Partial Module Module3
                                 Application.DoEvents()
 
                                 ' A "1" is prepended to the label's current value text.
-                                lblSubClass1(y.SubClassSn).Invoke(Sub() lblSubClass1(y.SubClassSn).CustomNameAndValue = lblSubClass1(y.SubClassSn).CustomNameAndValue.ToString.Insert(0, "1"))
+                                lblSubClass1(y.SubClassSn).Invoke(Sub() lblSubClass1(y.SubClassSn).CustomNameAndValue = lblSubClass1(y.SubClassSn).CustomNameAndValue.Insert(0, "1"))
                                 Application.DoEvents()
                                 ' Only the server type runs the scene, while the button's triggers are
                                 ' armed (security mode); otherwise just the label changes.

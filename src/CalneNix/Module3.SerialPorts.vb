@@ -62,7 +62,7 @@ Partial Module Module3
                 If Microsoft.VisualBasic.Trim(SubClassItem(0)).ToUpper = "S" And Microsoft.VisualBasic.Trim(SubClassItem(SubClassItem.Length - 1)).ToUpper() = "E" Then
                     For k As Integer = 0 To SubClass1Content.Length - 1
 
-                        If SubClassItem(1) = SubClass1Content(k).SN And SubClass1Content(k).SN = CDbl("33") Then
+                        If SubClassItem(1) = SubClass1Content(k).SN And SubClass1Content(k).SN = 33 Then
                             SubClass1Content(k).ZTriggerDeviceID(0) = SubClassItem(2)
                         End If
                         ' Field 1 is the device SN. Only the first device with that SN is updated,
@@ -268,7 +268,7 @@ Partial Module Module3
                     ' If no serial device has this Guid, the device is skipped with no log entry.
                     Dim Device As SerialDevice = AllSerialDevice.Find(Function(f) f.Guid = SubClass1Content(i).SerialDevice_Guid)
                     If Device IsNot Nothing Then
-                        Dim SerialPort As New RJCP.IO.Ports.SerialPortStream(Device.PortName, Integer.Parse(Device.Baudrate), 8, RJCP.IO.Ports.Parity.None, RJCP.IO.Ports.StopBits.One)
+                        Dim SerialPort As New RJCP.IO.Ports.SerialPortStream(Device.PortName, Device.Baudrate, 8, RJCP.IO.Ports.Parity.None, RJCP.IO.Ports.StopBits.One)
 
                         SerialPort.ReadBufferSize = 8192
                         SerialPort.WriteBufferSize = 8192
@@ -313,7 +313,7 @@ Partial Module Module3
                                 Device = AllSerialDevice.Find(Function(f) f.Guid = SerialDeviceID)
                                 If Device Is Nothing Then Continue For
 
-                                Dim SerialPort As New RJCP.IO.Ports.SerialPortStream(Device.PortName, Integer.Parse(Device.Baudrate), 8, RJCP.IO.Ports.Parity.None, RJCP.IO.Ports.StopBits.One)
+                                Dim SerialPort As New RJCP.IO.Ports.SerialPortStream(Device.PortName, Device.Baudrate, 8, RJCP.IO.Ports.Parity.None, RJCP.IO.Ports.StopBits.One)
                                 SerialPort.ReadBufferSize = 8192
                                 SerialPort.WriteBufferSize = 8192
 

@@ -59,7 +59,7 @@ Partial Module Module3
             End If
         Catch ex As Exception
             debugAP(ex)
-            cMessagebox.Show(Lan_rStr48, My.Application.Info.Title.ToString, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
+            cMessagebox.Show(Lan_rStr48, My.Application.Info.Title, cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 

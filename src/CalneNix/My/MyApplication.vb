@@ -88,7 +88,7 @@ Partial Class MyApplication
         Try
             Dim result As CustomMessageBox.cMessagebox.DialogResult
             result = CustomMessageBox.cMessagebox.Show("MyApplication_UnhandledException" & e.Exception.Message & vbCrLf & e.Exception.Data.ToString & vbCrLf & e.Exception.Source.ToString,
-                                   My.Application.Info.Title.ToString,
+                                   My.Application.Info.Title,
                                    CustomMessageBox.cMessagebox.MessageBoxButtons.OK,
                                    MessageBoxIcon.Error, "", "")
             result = CustomMessageBox.cMessagebox.Show("MyApplication_UnhandledException2" & e.Exception.InnerException.ToString)
