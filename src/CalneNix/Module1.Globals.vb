@@ -112,8 +112,7 @@ Partial Module Module1
         ' The stream is left open on purpose: an Image built with Image.FromStream needs its
         ' stream for as long as the image is used.
         ms = New IO.MemoryStream(b64)
-        Dim img = Image.FromStream(ms)
-        Return img
+        Return Image.FromStream(ms)
     End Function
 
     ''' <summary>

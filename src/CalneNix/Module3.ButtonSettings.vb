@@ -102,11 +102,9 @@ Partial Module Module3
                 End If
             Next
         Else
-            Dim emptyText As String = ""
-
             ' Appending empty text creates an empty file if none exists and leaves existing
             ' content untouched.
-            System.IO.File.AppendAllText(Path, emptyText, System.Text.Encoding.UTF8)
+            System.IO.File.AppendAllText(Path, "", System.Text.Encoding.UTF8)
         End If
         ' These readers must run after the layout array is filled, because each one matches lines
         ' by SN against SubClass1Content. Lines whose SN matches no button are ignored.

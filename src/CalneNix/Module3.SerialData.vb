@@ -620,9 +620,7 @@ Partial Module Module3
                 Next
 
             Else
-                Dim AppendContent = ""
-
-                File.AppendAllText(Path, AppendContent, System.Text.Encoding.UTF8)
+                File.AppendAllText(Path, "", System.Text.Encoding.UTF8)
             End If
 
             ' If no valid row was found, a default one-row layout is written to IncSubClassPath

@@ -166,8 +166,7 @@ Partial Module Module3
                 End If
             Next
         Else
-            Dim RemoteStr As String = ""
-            IO.File.AppendAllText(SaverTabPath, RemoteStr, System.Text.Encoding.UTF8)
+            IO.File.AppendAllText(SaverTabPath, "", System.Text.Encoding.UTF8)
         End If
     End Sub
 
@@ -196,8 +195,7 @@ Partial Module Module3
                 End If
             Next
         Else
-            Dim RemoteStr As String = ""
-            IO.File.AppendAllText(RemoteTabPath, RemoteStr, System.Text.Encoding.UTF8)
+            IO.File.AppendAllText(RemoteTabPath, "", System.Text.Encoding.UTF8)
         End If
     End Sub
     Public Sub ReadZWaveData2ZWaveContent()
@@ -229,8 +227,7 @@ Partial Module Module3
                 End If
             Next
         Else
-            Dim RemoteStr As String = ""
-            IO.File.AppendAllText(ZWaveTabPath, RemoteStr, System.Text.Encoding.UTF8)
+            IO.File.AppendAllText(ZWaveTabPath, "", System.Text.Encoding.UTF8)
         End If
     End Sub
     Public Sub ReadDogData2subClass1Content(Path As String)

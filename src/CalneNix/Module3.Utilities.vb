@@ -38,15 +38,13 @@ Partial Module Module3
         Return Str1
     End Function
     Public Function MyDateDiff(ByVal FunctionName As String, ByVal DateTime1 As Date, ByVal DateTime2 As Date) As String
-        Dim strStr As String = Nothing
         Dim d1 As New TimeSpan(DateTime1.Ticks)
         Dim d2 As New TimeSpan(DateTime2.Ticks)
         ' Duration() makes the result non-negative, so the order of the two dates does not matter.
         Dim d3 As TimeSpan = d1.Subtract(d2).Duration()
         ' Days is the whole-day part, and Hours, Minutes and Seconds are remainders. For 26h 3m 4s
         ' the result is "name:1天2小時3分鐘4秒".
-        strStr = FunctionName & ":" & d3.Days.ToString & "天" & d3.Hours.ToString & "小時" & d3.Minutes.ToString & "分鐘" & d3.Seconds.ToString & "秒"
-        Return strStr
+        Return FunctionName & ":" & d3.Days.ToString & "天" & d3.Hours.ToString & "小時" & d3.Minutes.ToString & "分鐘" & d3.Seconds.ToString & "秒"
     End Function
 
 
@@ -476,9 +474,8 @@ A1:
                 End Try
             Next
         Else
-            Dim sSchTABstring As String = ""
             ' A missing file is created empty, so the next start finds it.
-            System.IO.File.AppendAllText(SchPath, sSchTABstring, System.Text.Encoding.UTF8)
+            System.IO.File.AppendAllText(SchPath, "", System.Text.Encoding.UTF8)
         End If
 
 
