@@ -3,8 +3,8 @@ Imports System.Text
 
 ''' <summary>
 ''' AES-256-CBC with PKCS7 padding; the key is the SHA-256 of the key text and the IV the first
-''' 16 bytes of the SHA-256 of the IV text. Nothing selects the class's own default key and IV
-''' (the phone app's key and IV are not in the checkout). Base64 out.
+''' 16 bytes of the SHA-256 of the IV text. Nothing selects the class's own default key and IV.
+''' Base64 out.
 ''' </summary>
 Public Class AesCrypto
     Private Const DefaultKey As String = "CalneNix"
