@@ -18,7 +18,7 @@ Partial Module Module3
             ' disk.
             sSubClass1TAB = System.IO.File.ReadAllLines(Path, System.Text.Encoding.UTF8)
             If sSubClass1TAB.Length = 0 Then
-                Dim result As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr51, My.Application.Info.Title.ToString, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", "")
+                Dim result As CustomMessageBox.cMessagebox.DialogResult = CustomMessageBox.cMessagebox.Show(Lan_rStr51, My.Application.Info.Title, CustomMessageBox.cMessagebox.MessageBoxButtons.OK, MessageBoxIcon.Information, "", "")
             End If
             For j As Integer = 0 To sSubClass1TAB.Length - 1
                 Dim tab2 As String() = Split(sSubClass1TAB(j), ",")
@@ -102,11 +102,9 @@ Partial Module Module3
                 End If
             Next
         Else
-            Dim emptyText As String = ""
-
             ' Appending empty text creates an empty file if none exists and leaves existing
             ' content untouched.
-            System.IO.File.AppendAllText(Path, emptyText, System.Text.Encoding.UTF8)
+            System.IO.File.AppendAllText(Path, "", System.Text.Encoding.UTF8)
         End If
         ' These readers must run after the layout array is filled, because each one matches lines
         ' by SN against SubClass1Content. Lines whose SN matches no button are ignored.
