@@ -94,14 +94,19 @@ namespace BraraNix.Tests
         [Fact]
         public void LinesWrittenFromSeveralThreadsAllReachTheLogFile()
         {
-            string tag = Guid.NewGuid().ToString();
+            string tag = Guid.NewGuid().ToString(), path = Path.Combine(Dir, "log.txt");
+            long before = new FileInfo(path).Length;
             Thread[] threads = Enumerable.Range(0, 8).Select(t => new Thread(() => { for (int i = 0; i < 300; i++) Log.Write(tag); })).ToArray();
             foreach (Thread t in threads) t.Start();
             foreach (Thread t in threads) t.Join();
-            // The file is read once it stops growing: a read during a write makes the write fail.
-            long size = -1;
-            for (int i = 0; i < 50 && size != (size = new FileInfo(Path.Combine(Dir, "log.txt")).Length); i++) Thread.Sleep(300);
-            Assert.Equal(2400, File.ReadAllLines(Path.Combine(Dir, "log.txt")).Count(l => l.EndsWith(tag)));
+            // The file is read once it has grown and stops growing: a read during a write makes the write fail.
+            for (long i = 0, size = before, now; i < 50; i++, size = now)
+            {
+                Thread.Sleep(300);
+                now = new FileInfo(path).Length;
+                if (now > before && now == size) break;
+            }
+            Assert.Equal(2400, File.ReadAllLines(path).Count(l => l.EndsWith(tag)));
         }
 
         [Fact]
